@@ -1,0 +1,71 @@
+Namespace Isin.eOckovani
+Partial Class FormIsin
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lbl_TitP As System.Windows.Forms.Label
+    Friend WithEvents Txt_TitZ As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_TitP As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_SubIco As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_SubNaz As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_SubJmePri As System.Windows.Forms.TextBox
+    Friend WithEvents Lbl_SubJmePri As System.Windows.Forms.Label
+    Friend WithEvents Lbl_SubNaz As System.Windows.Forms.Label
+    Friend WithEvents Lbl_SubIco As System.Windows.Forms.Label
+    Friend WithEvents Txt_IndikaceJina As System.Windows.Forms.TextBox
+    Friend WithEvents Lbl_IndikaceJina As System.Windows.Forms.Label
+    Friend WithEvents Txt_PRc As System.Windows.Forms.TextBox
+    Friend WithEvents Lbl_PRc As System.Windows.Forms.Label
+    Friend WithEvents ButOpravitVakcinaci As System.Windows.Forms.Button
+    Friend WithEvents Lbl_IdDavky As System.Windows.Forms.Label
+    Friend WithEvents Cmb_IdDavky As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_PocetDavek As System.Windows.Forms.Label
+    Friend WithEvents Lbl_OckovaciLatka As System.Windows.Forms.Label
+    Friend WithEvents Cmb_OckovaciLatka As System.Windows.Forms.ComboBox
+    Friend WithEvents Dtp_DatumVakcinace As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Lbl_DatumVakcinace As System.Windows.Forms.Label
+    Friend WithEvents Lbl_TypVykonu As System.Windows.Forms.Label
+    Friend WithEvents Cmb_TypVykonu As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_Ind1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Ind2 As System.Windows.Forms.Label
+    Friend WithEvents Cmb_Indikace6 As System.Windows.Forms.ComboBox
+    Friend WithEvents Cmb_Indikace5 As System.Windows.Forms.ComboBox
+    Friend WithEvents Cmb_Indikace4 As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_Ind6 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Ind5 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Ind4 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Ind3 As System.Windows.Forms.Label
+    Friend WithEvents Cmb_AplikacniCesta As System.Windows.Forms.ComboBox
+    Friend WithEvents Chk_NotifikovatSms As System.Windows.Forms.CheckBox
+    Friend WithEvents Chk_NotifikovatEmail As System.Windows.Forms.CheckBox
+    Friend WithEvents Chk_UkazVsechnyVakciny As System.Windows.Forms.CheckBox
+    Friend WithEvents Txt_Sarze As System.Windows.Forms.TextBox
+    Friend WithEvents Lbl_CisloSarze As System.Windows.Forms.Label
+    Friend WithEvents Lbl_AplikacniCesta As System.Windows.Forms.Label
+    Friend WithEvents Lbl_MistoAplikace As System.Windows.Forms.Label
+    Friend WithEvents Cmb_MistoAplikace As System.Windows.Forms.ComboBox
+    Friend WithEvents Txt_DavkaSubIco As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_DavkaSubNaz As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_DavkaSubJmePri As System.Windows.Forms.TextBox
+    Friend WithEvents Lbl_DavkaSubJmePri As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DavkaSubNaz As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DavkaSubIco As System.Windows.Forms.Label
+    Friend WithEvents Txt_DavkaPozn As System.Windows.Forms.TextBox
+    Friend WithEvents Dtp_DatumExpirace As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Lbl_DatumExpirace As System.Windows.Forms.Label
+    Friend WithEvents Lbl_DavkaPozn As System.Windows.Forms.Label
+    Friend WithEvents ButOpravitDavku As System.Windows.Forms.Button
+    Friend WithEvents ButUlozitNovouVakcinaci As System.Windows.Forms.Button
+    Friend WithEvents ButVytvoritNovouDavku As System.Windows.Forms.Button
+    Friend WithEvents ButVyhledaniPacienta As System.Windows.Forms.Button
+    Friend WithEvents Dtp_DatumNarozeni As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Lbl_DatumNarozeni As System.Windows.Forms.Label
+    Friend WithEvents Cmb_ZemObcan As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_ZemObcan As System.Windows.Forms.Label
+    Friend WithEvents ButZalozeniCizince As System.Windows.Forms.Button
+    Friend WithEvents ButCertifikat As System.Windows.Forms.Button
+    Friend WithEvents Cmb_Psc As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_Pacos As System.Windows.Forms.Label
+    Friend WithEvents ButPrehledy As System.Windows.Forms.Button
+    Friend WithEvents ButZrusitVakcinaci As System.Windows.Forms.Button
+End Class
+End Namespace
