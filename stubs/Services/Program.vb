@@ -1,0 +1,14 @@
+' Stand-in services: starts every service family on its own 127.0.0.1 port (Ports.vb) and runs until Enter or kill.
+Public Class Program
+    ''' <summary>Each family adds its starter here; a starter opens its hosts and returns.</summary>
+    Public Shared ReadOnly Starters As New List(Of Action(Of String())) From {
+    }
+
+    Public Shared Sub Main(ByVal args As String())
+        For Each start In Starters
+            start(args)
+        Next
+        Console.WriteLine("Services running on " & Host & ". Ctrl+C ends.")
+        Threading.Thread.Sleep(Threading.Timeout.Infinite)
+    End Sub
+End Class
