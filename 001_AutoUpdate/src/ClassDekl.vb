@@ -142,12 +142,14 @@ Public Class ClassDekl
     ''' </summary>
     Public Shared Sub Nastav_CestyWeb()
 
+        ' The host comes from the appSetting UpdateWeb (App.config), else the live web server.
+        Dim web As String = If(System.Configuration.ConfigurationManager.AppSettings("UpdateWeb"), "https://www.examplesystems.example/")
         ' True selects the test folders, False the live ones on the same host.
         If GlobalParams.Tupd = True Then
-            WebPath = "https://www.examplesystems.example/_update_file_test/"
+            WebPath = web & "_update_file_test/"
             FtpWebPath = "ftp://www.examplesystems.example/web/_update_file_test/"
         Else
-            WebPath = "https://www.examplesystems.example/_update_file/"
+            WebPath = web & "_update_file/"
             FtpWebPath = "ftp://www.examplesystems.example/web/_update_file/"
         End If
         ' Only data/update gets an FTP address; every other folder has an HTTPS address alone.

@@ -106,7 +106,8 @@ Public Class FormAUpd
     End Function
 
     Private Shared Function IsConnectionAvailable() As Boolean
-        Dim uriString As Uri = New Uri("https://www.google.com")
+        ' The appSetting ConnectionCheck (App.config) names the address to try, else www.google.com.
+        Dim uriString As Uri = New Uri(If(System.Configuration.ConfigurationManager.AppSettings("ConnectionCheck"), "https://www.google.com"))
         Dim wreq As WebRequest = WebRequest.Create(uriString)
         Try
             Dim wresp As WebResponse = wreq.GetResponse()
@@ -517,7 +518,12 @@ Public Class FormAUpd
         Dim mystr = e.UserState.ToString
         RemoveHandler _webClient.DownloadProgressChanged, AddressOf Client_ProgressChanged
         RemoveHandler _webClient.DownloadFileCompleted, AddressOf Client_DownloadCompleted
-        If UCase(mystr) = "CISE" Then
+        If e.Error IsNot Nothing Then
+            ' A failed download leaves no file behind and its part of the update not OK.
+            ClassFce.ErrorWriteFileTxt(e.Error.Message, "Client_DownloadCompleted", UriPathFile(0), _gCestaDataUpd + FileName(0), "")
+            ClassFce.File_Kill(_gCestaDataUpd + FileName(0))
+            If UCase(mystr) = "POMS" Then _downLoadPomSoubOk = False
+        ElseIf UCase(mystr) = "CISE" Then
             If Not ClassDekl.GNoveCiseGz Then
                 If ClassFce.File_Delete(_gCestaCise + CFileNoveCiseMdb) And ClassFce.File_Delete(_gCestaCise + CFileNoveCiseLdb) Then
                     Application.DoEvents()

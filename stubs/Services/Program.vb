@@ -2,6 +2,7 @@
 Public Class Program
     ''' <summary>Each family adds its starter here; a starter opens its hosts and returns.</summary>
     Public Shared ReadOnly Starters As New List(Of Action(Of String())) From {
+        AddressOf UpdateServer.Start
     }
 
     Public Shared Sub Main(ByVal args As String())
