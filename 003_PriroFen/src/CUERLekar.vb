@@ -67,7 +67,8 @@ Public Class CUERLekar
         ' Each request goes to whatever Url holds when that request is sent. A caller that
         ' needs a different endpoint must assign Url after construction and before the first
         ' call.
-        Me.Url = "https://lekar-soap.test-erecept.sukl.cz/cuer/Lekar"
+        ' The setting CUERLekar_Url of the exe's config points it elsewhere, such as a test host.
+        Me.Url = If(System.Configuration.ConfigurationManager.AppSettings("CUERLekar_Url"), "https://lekar-soap.test-erecept.sukl.cz/cuer/Lekar")
     End Sub
     
     ''' <summary>

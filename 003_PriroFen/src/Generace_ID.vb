@@ -71,8 +71,8 @@ Public Class Generace_ID
             Next
         Next
         Dim paddingPos As Integer
-        ' Mod binds looser than * and /, so this evaluates as Data.Length Mod 8.0, rounded up.
-        Dim bitsFill As Integer = Math.Ceiling(Data.Length Mod 5 * 8 / 5)
+        ' Characters that the bytes of the last, partial 5-byte group fill.
+        Dim bitsFill As Integer = Math.Ceiling((Data.Length Mod 5) * 8 / 5)
         paddingPos = result.Length - (8 - bitsFill)
 
         ' With empty input the queue and result are empty and paddingPos is negative, so nothing

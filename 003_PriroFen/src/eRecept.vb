@@ -39,6 +39,11 @@ Public Class eRecept
     Private Shared Lok_Answer As Mod2_Dekl.gTyp_Answer = Nothing
 
     ''' <summary>
+    ''' The request element of ZalozitPredpis, named as CUERLekar writes it on the wire.
+    ''' </summary>
+    Private Shared ReadOnly Koren_ZalozeniPredpisuDotaz As New XmlRootAttribute("ZalozeniPredpisuDotaz") With {.Namespace = "http://www.sukl.cz/erp/201704"}
+
+    ''' <summary>
     ''' Entry point. Copies the input to the eRecepty folder, clears the old XML files there, reads
     ''' and checks the copy, opens both databases, then builds, signs and saves the XML and writes
     ''' Answer.tmp. Each failing step leaves exactly one message in Answer.tmp. The steps that
@@ -164,7 +169,7 @@ Public Class eRecept
                     If doXmlSign(Certificate, xmlDoc) Then
 
                         ' Send the XML document
-                        Return SendXML()
+                        Return SendXML(xmlDoc)
                     End If
                 Else
                     Call Zapis_Chyby_do_Answer_TMP("Nebyl vybrán žádný certifikát,  eRecept nemohl být vytvořen ...")
@@ -181,7 +186,7 @@ Public Class eRecept
                     ' Sign the XML document
                     If doXmlSign(CertificateSign, xmlDoc) Then
                         ' Send the XML document
-                        Return SendXML()
+                        Return SendXML(xmlDoc)
                     End If
                 Else
                     Call Zapis_Chyby_do_Answer_TMP("Nebyl vybrán žádný certifikát, eRecept nemohl být vytvořen ...")
@@ -559,14 +564,23 @@ Public Class eRecept
 
 
     ''' <summary>
-    ''' Fills Lok_Answer through Naplneni_Answer, removes any old Answer.tmp and writes the success
-    ''' record. The order matters, because Zapis_Answer_TMP reads Lok_Answer. Each failing step has
-    ''' already written its own message before False is returned.
+    ''' Sends the signed document to CUER (ZalozitPredpis), fills Lok_Answer from its response
+    ''' through Naplneni_Answer, removes any old Answer.tmp and writes the success record; a
+    ''' rejected prescription brings its error codes in Chyba. A failed call (no connection, SOAP
+    ''' fault) leaves its text in Answer.tmp. The order matters, because Zapis_Answer_TMP reads
+    ''' Lok_Answer. Each failing step has already written its own message before False is returned.
     ''' </summary>
-    Private Shared Function SendXML() As Boolean
+    Private Shared Function SendXML(ByVal xmlDoc As XmlDocument) As Boolean
 
         Try
-            If Naplneni_Answer() Then
+            ' The request object is read back from the signed document, signature included.
+            Dim zalozeni As zalozeni_predpisu_erp_dotaz_type
+            Using ctenar As New XmlNodeReader(xmlDoc.DocumentElement)
+                zalozeni = CType(New XmlSerializer(GetType(zalozeni_predpisu_erp_dotaz_type), Koren_ZalozeniPredpisuDotaz).Deserialize(ctenar), zalozeni_predpisu_erp_dotaz_type)
+            End Using
+            Dim odpoved As ulozeni_dokladu_odpoved_type = New CUERLekar().ZalozitPredpis(zalozeni)
+
+            If Naplneni_Answer(odpoved) Then
                 If Vymazani_Answer_TMP() Then
                     If Zapis_Answer_TMP() Then
                         Return True
@@ -1026,11 +1040,6 @@ Public Class eRecept
             signer.ComputeSignature()
 
             Dim xmlDigitalSignature As XmlElement = signer.GetXml()
-            ' Every element of the signature that lies in the XML-DSig namespace gets the prefix
-            ' "ds".
-            For Each node As XmlNode In xmlDigitalSignature.SelectNodes("descendant-or-self::*[namespace-uri()='http://www.w3.org/2000/09/xmldsig#']")
-                node.Prefix = "ds"
-            Next
             ' GetXml returns an element that belongs to another document, so it must be imported
             ' before it can be appended here.
             xmlDoc.DocumentElement.AppendChild(xmlDoc.ImportNode(xmlDigitalSignature, True))
@@ -1225,9 +1234,11 @@ Public Class eRecept
     Private Shared Function SerializeToXml(Of T)(ByVal BodyXml As T) As String
 
         Dim oXmlSerializerNamespaces As New XmlSerializerNamespaces()
-        Dim oXmlSerializer As New XmlSerializer(GetType(T))
+        Dim oXmlSerializer As New XmlSerializer(GetType(T), Koren_ZalozeniPredpisuDotaz)
 
-        oXmlSerializerNamespaces.Add("v230", "http://www.sukl.cz/erp/201704")
+        ' The schema namespace is the default one, as CUERLekar writes the request on the wire,
+        ' so the signed document and the sent one canonicalise alike and the signature verifies.
+        oXmlSerializerNamespaces.Add("", "http://www.sukl.cz/erp/201704")
 
 
         Dim settings As New XmlWriterSettings()
@@ -2500,66 +2511,22 @@ Public Class eRecept
     End Sub
 
     ''' <summary>
-    ''' Builds a response object with fixed values and copies it field by field into Lok_Answer.
-    ''' Both response arrays have two entries, so Lok_Answer.Doklad_.LP_ and Lok_Answer.Chyba_ need
-    ''' at least two. A shorter array throws and ends up in Answer.tmp.
+    ''' Copies the CUER response field by field into Lok_Answer. Lok_Answer.Doklad_.LP_ and
+    ''' Lok_Answer.Chyba_ have two entries each, so only the first two errors are kept; a response
+    ''' without errors leaves Chyba_ empty.
     ''' </summary>
-    Private Shared Function Naplneni_Answer(Optional ByVal AnoPrint As Boolean = False) As Boolean
-        Dim zalozeni As ulozeni_dokladu_odpoved_type
-
+    Private Shared Function Naplneni_Answer(ByVal zalozeni As ulozeni_dokladu_odpoved_type, Optional ByVal AnoPrint As Boolean = False) As Boolean
 
         Call Vynulovani_Answ()
         Try
 
-            ' Doklad
-            zalozeni = New ulozeni_dokladu_odpoved_type
-            With zalozeni
-                .Doklad = New ulozeni_dokladu_doklad_odpoved_type
-                .Doklad.LP = New ulozeni_lp_odpoved_type(1) {}
-                .Doklad.LP(0) = New ulozeni_lp_odpoved_type
-                .Doklad.LP(1) = New ulozeni_lp_odpoved_type
-                .Chyba = New chyba_type(1) {}
-                .Chyba(0) = New chyba_type
-                .Chyba(1) = New chyba_type
-                .Zprava = New zprava_odpoved_type
-
-                With .Doklad
-                    .ID_Dokladu = "ID_Dokladu"
-                    .LP(0).ID_LP_Zdroj = "ID_LP_Zdroj 0"
-                    .LP(0).ID_LP = "ID_LP 0"
-                    .LP(1).ID_LP_Zdroj = "ID_LP_Zdroj 1"
-                    .LP(1).ID_LP = "ID_LP 1"
-
-                End With
-
-                .Chyba(0).Kod = "Kod 0"
-                .Chyba(0).Skupina = "Skupina 0"
-                .Chyba(0).Popis = "Popis 0"
-                .Chyba(0).Doporuceni = "Doporuceni 0"
-                .Chyba(1).Kod = "Kod 1"
-                .Chyba(1).Skupina = "Skupina 1"
-                .Chyba(1).Popis = "Popis 1"
-                .Chyba(1).Doporuceni = "Doporuceni 1"
-
-                With .Zprava
-                    .ID_Zpravy = "ID_Zpravy"
-                    .Verze = "Verze"
-                    ' The round trip through dd.MM.yyyy text drops the time, so both values hold
-                    ' today at midnight. Convert.ToDateTime parses with the current culture.
-                    .Odeslano = Convert.ToDateTime(Now.ToString("dd.MM.yyyy"))
-                    .ID_Podani = "ID_Podani"
-                    .Prijato = Convert.ToDateTime(Now.ToString("dd.MM.yyyy"))
-                End With
-
-            End With
-
-
-            Lok_Answer.Doklad_.ID_Dokladu_ = zalozeni.Doklad.ID_Dokladu
+            ' A rejected prescription comes back without Doklad, with its errors in Chyba.
+            Lok_Answer.Doklad_.ID_Dokladu_ = zalozeni.Doklad?.ID_Dokladu
             ' Debug.Print is compiled only into DEBUG builds, so AnoPrint has no effect in a
             ' release build.
             If AnoPrint Then Debug.Print(Lok_Answer.Doklad_.ID_Dokladu_)
             Dim iP As Integer = 0
-            For Each LP As ulozeni_lp_odpoved_type In zalozeni.Doklad.LP
+            For Each LP As ulozeni_lp_odpoved_type In If(zalozeni.Doklad?.LP, New ulozeni_lp_odpoved_type() {})
                 Lok_Answer.Doklad_.LP_(iP).ID_LP_Zdroj_ = LP.ID_LP_Zdroj
                 Lok_Answer.Doklad_.LP_(iP).ID_LP_ = LP.ID_LP
 
@@ -2571,7 +2538,8 @@ Public Class eRecept
 
             iP = 0
 
-            For Each Err As chyba_type In zalozeni.Chyba
+            For Each Err As chyba_type In If(zalozeni.Chyba, New chyba_type() {})
+                If iP > UBound(Lok_Answer.Chyba_) Then Exit For
                 Lok_Answer.Chyba_(iP).Kod_ = Err.Kod
                 Lok_Answer.Chyba_(iP).Skupina_ = Err.Skupina
                 Lok_Answer.Chyba_(iP).Popis_ = Err.Popis

@@ -2,7 +2,13 @@
 Public Class Program
     ''' <summary>Each family adds its starter here; a starter opens its hosts and returns.</summary>
     Public Shared ReadOnly Starters As New List(Of Action(Of String())) From {
-        AddressOf UpdateServer.Start
+        AddressOf Np.Start,
+        AddressOf Eet.Start,
+        AddressOf Cuer.Start,
+        AddressOf Cuep.Start,
+        AddressOf Cuzo.Start,
+        AddressOf UpdateServer.Start,
+        AddressOf DpnSluzby.Start
     }
 
     Public Shared Sub Main(ByVal args As String())

@@ -49,13 +49,13 @@ Partial Public Class ClassDpnPripravPodani
                         ' unknown or padded code is silently sent as Item101 instead of raising an
                         ' error.
                         Select Case dpnPripravPodani.HlavickaDpn.SpravcePoj
-                            Case "101" : .SpravcePojisteni = DpnPripravPodani.SpravcePojisteniType.Item101
-                            Case "102" : .SpravcePojisteni = DpnPripravPodani.SpravcePojisteniType.Item102
-                            Case "103" : .SpravcePojisteni = DpnPripravPodani.SpravcePojisteniType.Item103
-                            Case "104" : .SpravcePojisteni = DpnPripravPodani.SpravcePojisteniType.Item104
-                            Case "105" : .SpravcePojisteni = DpnPripravPodani.SpravcePojisteniType.Item105
-                            Case "199" : .SpravcePojisteni = DpnPripravPodani.SpravcePojisteniType.Item199
-                            Case Else : .SpravcePojisteni = DpnPripravPodani.SpravcePojisteniType.Item101
+                            Case "101" : .SpravcePojisteni = MelvoVan.DpnPripravPodani.SpravcePojisteniType.Item101
+                            Case "102" : .SpravcePojisteni = MelvoVan.DpnPripravPodani.SpravcePojisteniType.Item102
+                            Case "103" : .SpravcePojisteni = MelvoVan.DpnPripravPodani.SpravcePojisteniType.Item103
+                            Case "104" : .SpravcePojisteni = MelvoVan.DpnPripravPodani.SpravcePojisteniType.Item104
+                            Case "105" : .SpravcePojisteni = MelvoVan.DpnPripravPodani.SpravcePojisteniType.Item105
+                            Case "199" : .SpravcePojisteni = MelvoVan.DpnPripravPodani.SpravcePojisteniType.Item199
+                            Case Else : .SpravcePojisteni = MelvoVan.DpnPripravPodani.SpravcePojisteniType.Item101
 
                         End Select
 
@@ -64,9 +64,9 @@ Partial Public Class ClassDpnPripravPodani
                         ' Only the exact text "1" marks a corrective submission. Every other
                         ' value, including empty, is sent as N.
                         If dpnPripravPodani.HlavickaDpn.OprPod = "1" Then
-                            .OpravnePodani = DpnPripravPodani.PriznakType.A
+                            .OpravnePodani = MelvoVan.DpnPripravPodani.PriznakType.A
                         Else
-                            .OpravnePodani = DpnPripravPodani.PriznakType.N
+                            .OpravnePodani = MelvoVan.DpnPripravPodani.PriznakType.N
                         End If
                         'Pojistenec
                         .Pojistenec = New DpnPripravPodani.PojistenecDpnType
@@ -198,9 +198,9 @@ Partial Public Class ClassDpnPripravPodani
                                 ' including empty, is sent as URZ, so this element is never left
                                 ' out.
                                 If UCase(dpnPripravPodani.PracovniNeschopnostUkonceni.UpresneniNeschopnosti.NemUrz) = "NEM" Then
-                                    .KodDruhuNemoci = DpnPripravPodani.KodDruhuNemociType.NEM
+                                    .KodDruhuNemoci = MelvoVan.DpnPripravPodani.KodDruhuNemociType.NEM
                                 Else
-                                    .KodDruhuNemoci = DpnPripravPodani.KodDruhuNemociType.URZ
+                                    .KodDruhuNemoci = MelvoVan.DpnPripravPodani.KodDruhuNemociType.URZ
                                 End If
 
                                 ' The three injury flags are read from PracovniNeschopnostZacatek,
@@ -209,26 +209,26 @@ Partial Public Class ClassDpnPripravPodani
                                 ' is set to True in both branches, so XmlSerializer always writes
                                 ' these elements.
                                 If UCase(dpnPripravPodani.PracovniNeschopnostZacatek.UpresneniNeschopnosti.PracUraz) = "1" Then
-                                    .PracovniUraz = DpnPripravPodani.PriznakType.A
+                                    .PracovniUraz = MelvoVan.DpnPripravPodani.PriznakType.A
                                     .PracovniUrazSpecified = True
                                 Else
-                                    .PracovniUraz = DpnPripravPodani.PriznakType.N
+                                    .PracovniUraz = MelvoVan.DpnPripravPodani.PriznakType.N
                                     .PracovniUrazSpecified = True
                                 End If
 
                                 If UCase(dpnPripravPodani.PracovniNeschopnostZacatek.UpresneniNeschopnosti.UrazJOs) = "1" Then
-                                    .UrazJinaOsoba = DpnPripravPodani.PriznakType.A
+                                    .UrazJinaOsoba = MelvoVan.DpnPripravPodani.PriznakType.A
                                     .UrazJinaOsobaSpecified = True
                                 Else
-                                    .UrazJinaOsoba = DpnPripravPodani.PriznakType.N
+                                    .UrazJinaOsoba = MelvoVan.DpnPripravPodani.PriznakType.N
                                     .UrazJinaOsobaSpecified = True
                                 End If
 
                                 If UCase(dpnPripravPodani.PracovniNeschopnostZacatek.UpresneniNeschopnosti.AlkOma) = "1" Then
-                                    .AlkoholOmamneLatky = DpnPripravPodani.PriznakType.A
+                                    .AlkoholOmamneLatky = MelvoVan.DpnPripravPodani.PriznakType.A
                                     .AlkoholOmamneLatkySpecified = True
                                 Else
-                                    .AlkoholOmamneLatky = DpnPripravPodani.PriznakType.N
+                                    .AlkoholOmamneLatky = MelvoVan.DpnPripravPodani.PriznakType.N
                                     .AlkoholOmamneLatkySpecified = True
                                 End If
 
@@ -335,13 +335,13 @@ Partial Public Class ClassDpnPripravPodani
                         ' code again becomes Item101. Both lists must be kept in step when a code
                         ' is added.
                         Select Case dpnPripravPodani.HlavickaDpn.SpravcePoj
-                            Case "101" : .SpravcePojisteni = DpnPripravPodani.SpravcePojisteniType.Item101
-                            Case "102" : .SpravcePojisteni = DpnPripravPodani.SpravcePojisteniType.Item102
-                            Case "103" : .SpravcePojisteni = DpnPripravPodani.SpravcePojisteniType.Item103
-                            Case "104" : .SpravcePojisteni = DpnPripravPodani.SpravcePojisteniType.Item104
-                            Case "105" : .SpravcePojisteni = DpnPripravPodani.SpravcePojisteniType.Item105
-                            Case "199" : .SpravcePojisteni = DpnPripravPodani.SpravcePojisteniType.Item199
-                            Case Else : .SpravcePojisteni = DpnPripravPodani.SpravcePojisteniType.Item101
+                            Case "101" : .SpravcePojisteni = MelvoVan.DpnPripravPodani.SpravcePojisteniType.Item101
+                            Case "102" : .SpravcePojisteni = MelvoVan.DpnPripravPodani.SpravcePojisteniType.Item102
+                            Case "103" : .SpravcePojisteni = MelvoVan.DpnPripravPodani.SpravcePojisteniType.Item103
+                            Case "104" : .SpravcePojisteni = MelvoVan.DpnPripravPodani.SpravcePojisteniType.Item104
+                            Case "105" : .SpravcePojisteni = MelvoVan.DpnPripravPodani.SpravcePojisteniType.Item105
+                            Case "199" : .SpravcePojisteni = MelvoVan.DpnPripravPodani.SpravcePojisteniType.Item199
+                            Case Else : .SpravcePojisteni = MelvoVan.DpnPripravPodani.SpravcePojisteniType.Item101
 
                         End Select
 

@@ -21,12 +21,6 @@ Imports OnBarcode.Barcode
 Namespace eOckovani
 Partial Public Class ClasseOckovani
 
-    Private Shared ReadOnly Logger As Logger
-
-    Private Shared _rtfBackColor As Color
-
-    Private Shared _gIdDokladu As String
-
 #Region "REVOKE_OCKOVANI"
 
     ''' <summary>

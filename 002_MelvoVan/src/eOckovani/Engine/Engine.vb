@@ -20,7 +20,7 @@ Public Class Engine
 
     Public Shared OckovaniTestUrl As String = ""
     Public Shared OckovaniTestCertUrl As String = "https://testprehledy.sukl.cz/"
-    Public Shared OckovaniProdUrl As String = "https://prehledy.sukl.cz/"
+    Public Shared OckovaniProdUrl As String = If(System.Configuration.ConfigurationManager.AppSettings("SUKL_PREHLEDY_URL"), "https://prehledy.sukl.cz/")
     Public Shared Property Prostredi As Endpoint
     Public Shared Property CertificateSerialNumber As String
 
@@ -74,8 +74,7 @@ Public Class Engine
                 ' A Nothing Content makes StartsWith throw, and the caller's Catch then returns
                 ' Nothing.
                 If response.Content.StartsWith("{""errors"":[") Then
-                    rerror = JsonConvert.DeserializeObject(Of Entity.ResponseErrorModel)(response.Content)
-                    response.Data.ResponseError = rerror.ResponseError
+                    response.Data.ResponseError = JsonConvert.DeserializeObject(Of Entity.ResponseErrorModel)(response.Content)
                 End If
             End If
         End If

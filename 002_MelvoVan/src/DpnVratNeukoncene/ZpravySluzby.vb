@@ -1,0 +1,201 @@
+' Types of the DpnVratNeukoncene service reference that its callers use and no other piece of it holds:
+' message contracts (one bare body element each), the service contract, and types repeated
+' from a sibling Dpn namespace with the same XML type.
+Option Strict On
+Option Explicit On
+
+Namespace DpnVratNeukoncene
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+     System.ServiceModel.ServiceContractAttribute(Name:="IkreDpnVratNeukonceneDpnPortType-v1", [Namespace]:="urn:cz:isvs:cssz:services:IkreDpnVratNeukonceneDpn:v1", ConfigurationName:="DpnVratNeukoncene.IkreDpnVratNeukonceneDpnPortTypev1")>  _
+    Public Interface IkreDpnVratNeukonceneDpnPortTypev1
+        
+        <System.ServiceModel.OperationContractAttribute(Action:="IkreDpnVratNeukonceneDpnDleRc", ReplyAction:="*"),  _
+         System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true),  _
+         System.ServiceModel.ServiceKnownTypeAttribute(GetType(IkrOdpovedDataAbstractType)),  _
+         System.ServiceModel.ServiceKnownTypeAttribute(GetType(IkrOdpovedAbstractType)),  _
+         System.ServiceModel.ServiceKnownTypeAttribute(GetType(IkrPozadavekDataAbstractType)),  _
+         System.ServiceModel.ServiceKnownTypeAttribute(GetType(IkreHlavickaAbstractType)),  _
+         System.ServiceModel.ServiceKnownTypeAttribute(GetType(IkrPozadavekAbstractType))>  _
+        Function IkreDpnVratNeukonceneDpnDleRc(ByVal request As IkreDpnVratNeukonceneDpnDleRcRequest) As IkreDpnVratNeukonceneDpnDleRcResponse
+        
+        <System.ServiceModel.OperationContractAttribute(Action:="IkreDpnVratNeukonceneDpnDleRc", ReplyAction:="*")>  _
+        Function IkreDpnVratNeukonceneDpnDleRcAsync(ByVal request As IkreDpnVratNeukonceneDpnDleRcRequest) As System.Threading.Tasks.Task(Of IkreDpnVratNeukonceneDpnDleRcResponse)
+        
+        <System.ServiceModel.OperationContractAttribute(Action:="IkreDpnVratNeukonceneDpnDleCislaRozhodnuti", ReplyAction:="*"),  _
+         System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true),  _
+         System.ServiceModel.ServiceKnownTypeAttribute(GetType(IkrOdpovedDataAbstractType)),  _
+         System.ServiceModel.ServiceKnownTypeAttribute(GetType(IkrOdpovedAbstractType)),  _
+         System.ServiceModel.ServiceKnownTypeAttribute(GetType(IkrPozadavekDataAbstractType)),  _
+         System.ServiceModel.ServiceKnownTypeAttribute(GetType(IkreHlavickaAbstractType)),  _
+         System.ServiceModel.ServiceKnownTypeAttribute(GetType(IkrPozadavekAbstractType))>  _
+        Function IkreDpnVratNeukonceneDpnDleCislaRozhodnuti(ByVal request As IkreDpnVratNeukonceneDpnDleCislaRozhodnutiRequest) As IkreDpnVratNeukonceneDpnDleRcResponse
+        
+        <System.ServiceModel.OperationContractAttribute(Action:="IkreDpnVratNeukonceneDpnDleCislaRozhodnuti", ReplyAction:="*")>  _
+        Function IkreDpnVratNeukonceneDpnDleCislaRozhodnutiAsync(ByVal request As IkreDpnVratNeukonceneDpnDleCislaRozhodnutiRequest) As System.Threading.Tasks.Task(Of IkreDpnVratNeukonceneDpnDleRcResponse)
+    End Interface
+    
+    ' Same type as DpnPripravPodani.AplikacniStatusKodType (same XML type).
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="urn:cz:isvs:cssz:schemas:IkrMessageTypes:v1")>  _
+    Public Enum AplikacniStatusKodType
+        
+        OK
+        
+        CHYBA
+        
+        VAROVANI
+        
+    End Enum    
+    ' Same type as DpnPripravPodani.ChybaSubKodType (same XML type).
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="urn:cz:isvs:cssz:schemas:IkrMessageTypes:v1")>  _
+    Public Enum ChybaSubKodType
+        
+        PREKROCEN_CAS
+        
+        PREKROCEN_SEZNAM
+        
+        NENI_OPRAVNENI
+        
+        NEPLATNY_CAS
+        
+        NEPLATNA_VERZE
+        
+        NENI_K_DISPOZICI
+        
+        NEVALIDNI_DATA
+        
+        APLIKACNI_CHYBA
+        
+        SPECIFIKACE_V_POPISU
+        
+    End Enum    
+    ' Same type as DpnNotifikace.ItemChoiceType (same XML type).
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.3761.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="urn:cz:isvs:cssz:schemas:IkrMessageTypes:v1", IncludeInSchema:=false)>  _
+    Public Enum ItemChoiceType
+        
+        ChybaSubKod
+        
+        VarovaniSubKod
+        
+        VysledekSubKod
+        
+    End Enum    
+    ' Same type as DpnPripravPodani.KanalIdType (same XML type).
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="urn:cz:isvs:cssz:schemas:IkrMessageTypes:v1")>  _
+    Public Enum KanalIdType
+        
+        PortalIKR
+        
+        IKRWS
+        
+        ePodani
+        
+        <System.Xml.Serialization.XmlEnumAttribute("e-Podatelna")>  _
+        ePodatelna
+        
+        <System.Xml.Serialization.XmlEnumAttribute("e-Vypravna")>  _
+        eVypravna
+        
+        MPSV
+        
+        B2B
+        
+        CzechPoint
+        
+        ISDS
+        
+        AccessPoint
+        
+        ZUR
+        
+        UI3001
+        
+        PortalWeb
+        
+        SIP
+        
+        MIP
+        
+        ISIM
+        
+        EVCZ
+        
+    End Enum    
+    ' Same type as DpnNotifikace.StatusKodType (same XML type).
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.3761.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="urn:cz:isvs:cssz:schemas:IkrMessageTypes:v1")>  _
+    Public Enum StatusKodType
+        
+        OK
+        
+        CHYBA
+        
+    End Enum    
+    ' Same type as DpnPripravPodani.TypKlientaType (same XML type).
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="urn:cz:isvs:cssz:schemas:IkrMessageTypes:v1")>  _
+    Public Enum TypKlientaType
+        
+        FO
+        
+        PO
+        
+        OSVC
+        
+        OVM
+        
+        PZS
+        
+        OVM_FO
+        
+        OVM_PFO
+        
+    End Enum    
+    ' Same type as DpnPripravPodani.PriznakType (same XML type).
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://schemas.cssz.cz/baseTypes")>  _
+    Public Enum PriznakType
+        
+        A
+        
+        N
+        
+    End Enum    
+    <System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+     System.ServiceModel.MessageContractAttribute(IsWrapped:=false)>  _
+    Public Class IkreDpnVratNeukonceneDpnDleRcRequest
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:cz:isvs:cssz:schemas:IkreDpnVratNeukonceneDpn:v1", Order:=0)>  _
+        Public IkreDpnVratNeukonceneDpnDleRc As IkreDpnVratNeukonceneDpnDleRcType
+    End Class
+    
+    <System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+     System.ServiceModel.MessageContractAttribute(IsWrapped:=false)>  _
+    Public Class IkreDpnVratNeukonceneDpnDleRcResponse
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:cz:isvs:cssz:schemas:IkreDpnVratNeukonceneDpn:v1", Order:=0)>  _
+        Public IkreDpnVratNeukonceneDpnOdpoved As IkreDpnVratNeukonceneDpnOdpovedType
+    End Class
+    
+    <System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+     System.ServiceModel.MessageContractAttribute(IsWrapped:=false)>  _
+    Public Class IkreDpnVratNeukonceneDpnDleCislaRozhodnutiRequest
+        
+        <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="urn:cz:isvs:cssz:schemas:IkreDpnVratNeukonceneDpn:v1", Order:=0)>  _
+        Public IkreDpnVratNeukonceneDpnDleCislaRozhodnuti As IkreDpnVratNeukonceneDpnDleCislaRozhodnutiType
+    End Class
+End Namespace
