@@ -168,7 +168,9 @@ Namespace Common
 
                         ' Nastavení hashovacího algortimu SHA-256 (pro Windows XP není podporováno)
                         ' Pokud je tzv. nonstandard algorithm, je třeba ho přidat do CryptoConfig (nově u .NET 4.0)
-                        CryptoConfig.AddAlgorithm(GetType(RSAPKCS1SHA256SignatureDescription), "http://www.w3.org/2001/04/xmldsig-more#rsa-sha256")
+                        ' Mono maps rsa-sha256 itself and lacks the type, so the registration
+                        ' stands in its own method that Mono never compiles.
+                        If Type.GetType("Mono.Runtime") Is Nothing Then Registrace_RsaSha256()
                         ' Vytvoření objektu pro elmenetví objektu a přiřazení hodnot
                         Dim httpsXml As New SignedXml(myDoc)
                         httpsXml.SigningKey = signingKey
@@ -263,6 +265,10 @@ Namespace Common
             End Try
 
         End Function
+
+        Private Shared Sub Registrace_RsaSha256()
+            CryptoConfig.AddAlgorithm(GetType(RSAPKCS1SHA256SignatureDescription), "http://www.w3.org/2001/04/xmldsig-more#rsa-sha256")
+        End Sub
 
         Public Sub AfterReceiveReply(ByRef reply As System.ServiceModel.Channels.Message, ByVal correlationState As Object) Implements IClientMessageInspector.AfterReceiveReply
 

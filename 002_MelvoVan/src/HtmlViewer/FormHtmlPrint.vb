@@ -25,8 +25,12 @@ Public Class FormHtmlPrint
                 Application.DoEvents()
             Loop
 
+            ' Prints the page _copies times, then the timer closes the form.
             If WB.ReadyState = WebBrowserReadyState.Complete Then
-                Print()
+                For i As Integer = 1 To _copies
+                    WB.Print()
+                Next
+                Tmr.Start()
             End If
             WB = Nothing
 
