@@ -33,6 +33,19 @@ Public Class AppRun
         End Using
     End Sub
 
+    ''' <summary>Sets an appSetting in this copy's MelvoVan.exe.config (e.g. ConnectionCheck to a stand-in the test runs).</summary>
+    Public Sub Nastav(ByVal klic As String, ByVal hodnota As String)
+        Dim cfg = Soubor("MelvoVan.exe.config")
+        Dim x = XDocument.Load(cfg)
+        Dim prvek = x.Root.Element("appSettings").Elements("add").SingleOrDefault(Function(e) e.@key = klic)
+        If prvek Is Nothing Then
+            x.Root.Element("appSettings").Add(New XElement("add", New XAttribute("key", klic), New XAttribute("value", hodnota)))
+        Else
+            prvek.@value = hodnota
+        End If
+        x.Save(cfg)
+    End Sub
+
     ''' <summary>Writes a job's input file into Temp, one field a line, as the caller does.</summary>
     Public Sub Pis_Tmp(ByVal jmeno As String, ParamArray radky As String())
         File.WriteAllLines(Soubor(Path.Combine("Temp", jmeno)), radky, Encoding.Default)
