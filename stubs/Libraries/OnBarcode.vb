@@ -39,7 +39,10 @@ Namespace OnBarcode.Barcode
         Friend Shared Sub Ulozit(ByVal obrazek As Bitmap, ByVal resolution As Integer, ByVal format As ImageFormat, ByVal fileName As String)
             Using obrazek
                 If resolution > 0 Then obrazek.SetResolution(resolution, resolution)
-                obrazek.Save(fileName, format)
+                ' Through a managed stream: libgdiplus would take the caller's backslash path literally.
+                Using soubor = IO.File.Create(fileName)
+                    obrazek.Save(soubor, format)
+                End Using
             End Using
         End Sub
     End Class

@@ -11,8 +11,9 @@ Imports Services.CUEPService
 ' path /cuep. ZalozitPoukaz checks the XML signature HackBehavior puts into the request element and the
 ' voucher's required fields, numbers the voucher and its items and keeps it in memory; ZrusitPoukaz,
 ' NacistPoukaz, ZmenitStavPoukazu, ZalozitVydej and StahnoutPruvodku (a PDF written from the held
-' voucher) work on what it holds; AppPing/AppPingZEP answer with the time received. Errors go back
-' as the Chyba list where the reply has one, else as a SOAP fault. Other operations answer a fault.
+' voucher) work on what it holds; AppPing/AppPingZEP answer with the time received. A rejection goes
+' back as a SOAP fault, the error route the ePoukazy code reads, with the Chyba list as its detail.
+' Other operations answer a fault.
 ' SoapPomoc below (host, signature check, copying by name, PDF) also serves Cuzo.vb.
 Public Class Cuep
     Private Shared _host As ServiceHost
@@ -56,15 +57,17 @@ Public Class CuepSluzba
             .Aplikace = "CUEP", .ID_Podani = NoveCislo("POD"), .Prijato = Now}
     End Function
 
-    Private Shared Function ChybaSeznam(ByVal seznam As List(Of String())) As chyba_type()
-        Return seznam.Select(Function(c) New chyba_type With {.Kod = c(0), .Skupina = "CUEP", .Popis = c(1), .Doporuceni = "Opravte údaje a odešlete znovu."}).ToArray()
+    ''' <summary>The rejection: a SOAP fault whose reason lists the errors and whose detail is the Chyba list.</summary>
+    Private Shared Function Odmitnuti(ByVal seznam As List(Of String())) As FaultException
+        Dim chyby = seznam.Select(Function(c) New chyba_type With {.Kod = c(0), .Skupina = "CUEP", .Popis = c(1), .Doporuceni = "Opravte údaje a odešlete znovu."}).ToArray()
+        Return New FaultException(Of chyba_type())(chyby, String.Join(" ", chyby.Select(Function(c) c.Kod & ": " & c.Popis)))
     End Function
 
-    ''' <summary>The held voucher, or a SOAP fault where the reply has no Chyba list.</summary>
+    ''' <summary>The held voucher, else the rejection.</summary>
     Private Shared Function Drzeny(ByVal id As String) As PoukazZaznam
         Dim p As PoukazZaznam = Nothing
-        If id Is Nothing OrElse Not Poukazy.TryGetValue(id, p) Then Throw New FaultException("Poukaz " & id & " neexistuje.")
-        If p.Zruseno Then Throw New FaultException("Poukaz " & id & " byl zrušen.")
+        If id Is Nothing OrElse Not Poukazy.TryGetValue(id, p) Then Throw Odmitnuti(New List(Of String()) From {New String() {"DOKLAD", "Poukaz " & id & " neexistuje."}})
+        If p.Zruseno Then Throw Odmitnuti(New List(Of String()) From {New String() {"STAV", "Poukaz " & id & " byl zrušen."}})
         Return p
     End Function
 
@@ -108,19 +111,16 @@ Public Class CuepSluzba
                 chyby.Add({"ZP", "Zdravotnický prostředek bez kódu nebo množství."})
             End If
         End If
+        If chyby.Count > 0 Then Throw Odmitnuti(chyby)
         Dim odp As New ulozeni_dokladu_odpoved_type With {.ZpravaOdpoved = Odpoved(dotaz?.Zprava)}
-        If chyby.Count > 0 Then
-            odp.Chyba = ChybaSeznam(chyby)
-        Else
-            Dim p As New PoukazZaznam With {.IdDokladu = NoveCislo("EP"), .Doklad = d}
-            Dim zpl = Polozky(d)
-            For i = 0 To zpl.Length - 1
-                p.IdZp.Add(p.IdDokladu & (i + 1).ToString("D2"))
-            Next
-            Poukazy(p.IdDokladu) = p
-            odp.Doklad = New ulozeni_dokladu_doklad_odpoved_type With {.ID_Dokladu = p.IdDokladu,
-                .ZPL = zpl.Select(Function(z, i) New ulozeni_zp_odpoved_type With {.ID_ZP_Zdroj = z.ID_ZP_Zdroj, .ID_ZP = p.IdZp(i)}).ToArray()}
-        End If
+        Dim p As New PoukazZaznam With {.IdDokladu = NoveCislo("EP"), .Doklad = d}
+        Dim zp = Polozky(d)
+        For i = 0 To zp.Length - 1
+            p.IdZp.Add(p.IdDokladu & (i + 1).ToString("D2"))
+        Next
+        Poukazy(p.IdDokladu) = p
+        odp.Doklad = New ulozeni_dokladu_doklad_odpoved_type With {.ID_Dokladu = p.IdDokladu,
+            .ZPL = zp.Select(Function(z, i) New ulozeni_zp_odpoved_type With {.ID_ZP_Zdroj = z.ID_ZP_Zdroj, .ID_ZP = p.IdZp(i)}).ToArray()}
         Return New ZalozitPoukazResponse With {.ZalozeniPredpisuOdpoved = odp}
     End Function
 
@@ -130,9 +130,9 @@ Public Class CuepSluzba
         Dim odp As New zruseni_dokladu_odpoved_type With {.ZpravaOdpoved = Odpoved(dotaz?.Zprava)}
         Dim p As PoukazZaznam = Nothing
         If id Is Nothing OrElse Not Poukazy.TryGetValue(id, p) OrElse p.Zruseno Then
-            odp.Chyba = ChybaSeznam(New List(Of String()) From {New String() {"DOKLAD", "Poukaz " & id & " neexistuje nebo už byl zrušen."}})
+            Throw Odmitnuti(New List(Of String()) From {New String() {"DOKLAD", "Poukaz " & id & " neexistuje nebo už byl zrušen."}})
         ElseIf p.Vydeje.Count > 0 Then
-            odp.Chyba = ChybaSeznam(New List(Of String()) From {New String() {"STAV", "Poukaz " & id & " už byl vydán a nelze jej zrušit."}})
+            Throw Odmitnuti(New List(Of String()) From {New String() {"STAV", "Poukaz " & id & " už byl vydán a nelze jej zrušit."}})
         Else
             p.Zruseno = True
             p.Zmena = Now
@@ -168,7 +168,7 @@ Public Class CuepSluzba
         Dim odp As New ulozeni_dokladu_odpoved_type With {.ZpravaOdpoved = Odpoved(dotaz?.Zprava)}
         Dim p As PoukazZaznam = Nothing
         If id Is Nothing OrElse Not Poukazy.TryGetValue(id, p) OrElse p.Zruseno Then
-            odp.Chyba = ChybaSeznam(New List(Of String()) From {New String() {"DOKLAD", "Poukaz " & id & " neexistuje nebo byl zrušen."}})
+            Throw Odmitnuti(New List(Of String()) From {New String() {"DOKLAD", "Poukaz " & id & " neexistuje nebo byl zrušen."}})
         Else
             p.Stav = dotaz.Doklad.Stav
             p.Zmena = Now
@@ -193,17 +193,14 @@ Public Class CuepSluzba
                 chyby.Add({"ZP", "Prostředek " & z?.ID_ZP_EPO & " není na poukazu " & p.IdDokladu & "."})
             Next
         End If
+        If chyby.Count > 0 Then Throw Odmitnuti(chyby)
         Dim odp As New ulozeni_dokladu_odpoved_type With {.ZpravaOdpoved = Odpoved(dotaz?.Zprava)}
-        If chyby.Count > 0 Then
-            odp.Chyba = ChybaSeznam(chyby)
-        Else
-            p.Vydeje.Add(d)
-            p.Stav = d.StavPoukazu
-            p.Zmena = Now
-            Dim idVydeje = NoveCislo("VY")
-            odp.Doklad = New ulozeni_dokladu_doklad_odpoved_type With {.ID_Dokladu = idVydeje,
-                .ZPL = d.VZPL.Select(Function(z, i) New ulozeni_zp_odpoved_type With {.ID_ZP_Zdroj = z.ID_ZP_Zdroj, .ID_ZP = idVydeje & (i + 1).ToString("D2")}).ToArray()}
-        End If
+        p.Vydeje.Add(d)
+        p.Stav = d.StavPoukazu
+        p.Zmena = Now
+        Dim idVydeje = NoveCislo("VY")
+        odp.Doklad = New ulozeni_dokladu_doklad_odpoved_type With {.ID_Dokladu = idVydeje,
+            .ZPL = d.VZPL.Select(Function(z, i) New ulozeni_zp_odpoved_type With {.ID_ZP_Zdroj = z.ID_ZP_Zdroj, .ID_ZP = idVydeje & (i + 1).ToString("D2")}).ToArray()}
         Return New ZalozitVydejResponse With {.ZalozeniVydejeOdpoved = odp}
     End Function
 
@@ -467,9 +464,27 @@ Public Class SoapPomoc
         Dim ep = h.AddServiceEndpoint(kontrakt, New BasicHttpBinding(BasicHttpSecurityMode.None) With {.MaxReceivedMessageSize = 16000000, .HostNameComparisonMode = HostNameComparisonMode.Exact}, "")
         ep.EndpointBehaviors.Add(New SoapPomoc())
         h.Description.Behaviors.Find(Of ServiceDebugBehavior)().IncludeExceptionDetailInFaults = True
-        h.Open()
+        Otevri_Host(h)
         Return h
     End Function
+
+    ''' <summary>
+    ''' Mono's ServiceHost.Open leaves its TransactionScope behind as the ambient transaction of the
+    ''' thread that opens it, and SQLite's Open then fails there: the host opens on a thread of its own.
+    ''' </summary>
+    Public Shared Sub Otevri_Host(ByVal h As ServiceHost)
+        Dim chyba As Exception = Nothing
+        Dim vlakno As New Threading.Thread(Sub()
+                                               Try
+                                                   h.Open()
+                                               Catch ex As Exception
+                                                   chyba = ex
+                                               End Try
+                                           End Sub)
+        vlakno.Start()
+        vlakno.Join()
+        If chyba IsNot Nothing Then Throw chyba
+    End Sub
 
     Public Shared Function Neumi(ByVal operace As String) As FaultException
         Return New FaultException("Operaci " & operace & " zástupná služba neposkytuje.")

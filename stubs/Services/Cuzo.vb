@@ -231,7 +231,7 @@ Public Class CuzoSluzba
         Else
             Dim seznam = Vyber(dotaz.Doklad)
             odp.Doklad = New vypis_provedeneho_ockovani_doklad_odpoved_type With {
-                .Pacient = New lz_totoznost_type With {.Jmeno = t.Jmeno, .DatumNarozeni = t.DatumNarozeni},
+                .Pacient = New lz_totoznost_type With {.Jmeno = t.Jmeno, .DatumNarozeni = t.DatumNarozeni, .DatumNarozeniSpecified = t.DatumNarozeniSpecified},
                 .OckujiciSeznam = seznam.GroupBy(Function(z) z.Doklad.Ockujici.Uzivatel).Select(Function(g) CType(SoapPomoc.Prenes(Ockujici(g.First().Doklad.Ockujici), GetType(lz_nacteni_ockujici_type)), lz_nacteni_ockujici_type)).ToArray(),
                 .OckovaniSeznam = seznam.Select(Function(z)
                                                     Dim o = CType(SoapPomoc.Prenes(z.Doklad, GetType(lz_nacteni_ockovani_doklad_odpoved_type)), lz_nacteni_ockovani_doklad_odpoved_type)

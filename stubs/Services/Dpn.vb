@@ -80,7 +80,7 @@ Public Class DpnSluzby
         binding.ReaderQuotas.MaxStringContentLength = Integer.MaxValue
         binding.ReaderQuotas.MaxArrayLength = Integer.MaxValue
         h.AddServiceEndpoint(kontrakt, binding, "")
-        h.Open()
+        SoapPomoc.Otevri_Host(h)
         _hosty.Add(h)
     End Sub
 

@@ -43,7 +43,7 @@ Public Class Np
     Private Shared Sub Otevri(ByVal sluzba As Type, ByVal kontrakt As Type, ByVal cesta As String)
         Dim h As New ServiceHost(sluzba, New Uri("http://" & Host & ":" & Ports.Np & "/" & cesta))
         h.AddServiceEndpoint(kontrakt, New BasicHttpBinding(BasicHttpSecurityMode.None) With {.MaxReceivedMessageSize = 16000000, .HostNameComparisonMode = HostNameComparisonMode.Exact}, "")
-        h.Open()
+        SoapPomoc.Otevri_Host(h)
         _hosty.Add(h)
     End Sub
 

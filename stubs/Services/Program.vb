@@ -5,13 +5,18 @@ Public Class Program
         AddressOf Np.Start,
         AddressOf Eet.Start,
         AddressOf Cuer.Start,
+        AddressOf Sms.Start,
         AddressOf Cuep.Start,
         AddressOf Cuzo.Start,
         AddressOf UpdateServer.Start,
+        AddressOf Isin.Start,
         AddressOf DpnSluzby.Start
     }
 
     Public Shared Sub Main(ByVal args As String())
+        ' Mono's WCF hosts each hold a pool thread; with the default minimum (one per CPU) the
+        ' HttpListener hosts got no thread for their requests for seconds after the start.
+        Threading.ThreadPool.SetMinThreads(64, 64)
         For Each start In Starters
             start(args)
         Next

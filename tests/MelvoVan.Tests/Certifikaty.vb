@@ -18,8 +18,7 @@ Public Class Certifikaty
             sn = Guid.NewGuid().ToByteArray()
             sn(0) = sn(0) And CByte(&H7F)
         Else
-            ' Mono.Security keeps the serial little-endian.
-            sn = Enumerable.Range(0, serial.Length \ 2).Select(Function(i) Convert.ToByte(serial.Substring(i * 2, 2), 16)).Reverse().ToArray()
+            sn = Enumerable.Range(0, serial.Length \ 2).Select(Function(i) Convert.ToByte(serial.Substring(i * 2, 2), 16)).ToArray()
         End If
         Dim b As New Mono.Security.X509.X509CertificateBuilder(3) With {
             .SerialNumber = sn, .IssuerName = "CN=" & cn, .SubjectName = "CN=" & cn, .SubjectPublicKey = rsa, .Hash = "SHA256",

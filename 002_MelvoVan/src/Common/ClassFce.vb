@@ -190,7 +190,8 @@ Public Module ClassFce
         Dim datum As Date, minDatum As Date
         Try
             If Not Je_Text(inDateStr) Then Return inMoznoPrazdny
-            If Not Date.TryParseExact(inDateStr.Trim(), formats, CultureInfo.InvariantCulture, DateTimeStyles.None, datum) Then Return False
+            ' Convert.ToString(Date) adds the time of day ("15.12.2026 0:00:00"); an unset Date is 1.1.0001.
+            If Not Date.TryParseExact(inDateStr.Trim().Split(" "c)(0), formats, CultureInfo.InvariantCulture, DateTimeStyles.None, datum) OrElse datum = Date.MinValue Then Return False
             If Je_Text(inMinDatum) AndAlso Date.TryParseExact(inMinDatum.Trim(), formats, CultureInfo.InvariantCulture, DateTimeStyles.None, minDatum) Then
                 If datum < minDatum Then Return False
             End If
@@ -236,10 +237,11 @@ Public Module ClassFce
         Return Regex.IsMatch(MyStr(inCisOri, True), "^([0-9]{1,4}|[0-9]{1,3}[A-Za-z])$")
     End Function
     ''' <summary>
-    ''' Decision number: 18 digits, or one letter E-Z except K and 7 digits.
+    ''' Decision number: 17 digits and a digit or a letter E-Z except K (DPN all digits, NP e.g.
+    ''' 95209383241227006L), or 7 digits and such a letter, before or after them (NP, e.g. 1234561N).
     ''' </summary>
     Public Function Test_CislaRozhodnuti(ByVal inCislo As String) As Boolean
-        Return Regex.IsMatch(MyStr(inCislo, True), "^([0-9]{18}|[E-JL-Z][0-9]{7})$")
+        Return Regex.IsMatch(MyStr(inCislo, True), "^([0-9]{17}[0-9E-JL-Z]|[0-9]{7}[E-JL-Z]|[E-JL-Z][0-9]{7})$")
     End Function
 #End Region
 
@@ -564,7 +566,7 @@ Public Module ClassFce
         outIcpE = "95222333"
         outNazOrd = "Ordinace Vzorová"
         outPriJmeLek = "MUDr. Jana Vzorová"
-        outVerzeSluzby = ""
+        outVerzeSluzby = "1.16.0"
         outVarSym = "1234567890"
         outIdDatSchr = "abc1234"
         outIcz = "95222000"

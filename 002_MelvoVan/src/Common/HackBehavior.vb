@@ -140,7 +140,9 @@ Namespace Common
                         Else
                             cspParams.KeyNumber = 2
                         End If
-                        Dim signingKey As New RSACryptoServiceProvider(cspParams)
+                        ' Mono keeps the key by its store container alone and would make a fresh key here;
+                        ' its own provider already signs RSA-SHA256, so it signs with the certificate's key.
+                        Dim signingKey As RSACryptoServiceProvider = If(Type.GetType("Mono.Runtime") Is Nothing, New RSACryptoServiceProvider(cspParams), rsaKey)
 
                         ' Příprava celé SOAP zprávy
                         Dim soapEnvelopeXml2 As New XmlDocument()

@@ -67,6 +67,7 @@ Public Class FormPdfView
                 Me.PDFViewer.Visible = True
                 Me.PDFViewer.TabIndex = 0
                 Me.PDFViewer.Dock = DockStyle.Fill
+                Me.Controls.Add(Me.PDFViewer)
                 ' The path is a plain concatenation, so _cesta must end with a separator, e.g.
                 ' "C:\tisk\" & "a.pdf" gives "C:\tisk\a.pdf".
                 If Me.PDFViewer.LoadFile(_cesta & _soubor) Then

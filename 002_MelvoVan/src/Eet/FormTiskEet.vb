@@ -86,6 +86,8 @@ Public Class FormTiskEet
             ' Set before Print so anything reading ClassEet.GPocKopii while this document prints
             ' gets this form's copy count.
             ClassEet.GPocKopii = _numOfCopies
+            ' Mono's preview control leaves its preview controller on the document: print to the printer again.
+            _lokpDoc.PrintController = New StandardPrintController()
             _lokpDoc.Print()
             ' The form closes after printing whether it succeeded or failed.
             Close()

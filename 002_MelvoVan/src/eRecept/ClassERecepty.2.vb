@@ -20,7 +20,7 @@ Partial Public Class ClassERecepty
     ''' every step reads from it.
     ''' </summary>
     Private Shared _lokeRecept As TypERecept
-    Private Shared ReadOnly Logger As NLog.Logger
+    Private Shared ReadOnly Logger As NLog.Logger = NLog.LogManager.GetCurrentClassLogger()
 
     ''' <summary>
     ''' Creates the prescription at the service and, on success, draws the barcode and QR code,
@@ -66,6 +66,11 @@ Partial Public Class ClassERecepty
             Dim lOdpoved As New ulozeni_dokladu_odpoved_type
             '----------------------------------------------------------------------------------
             lOdpoved = lUsluga.ZalozitPredpis(lDotaz)
+            ' Odmítnutý recept přijde bez dokladu, důvody nese seznam Chyba.
+            If IsNothing(lOdpoved.Doklad) Then
+                Call Common.ClassFce.Zapis_Chyby_do_Answer_TMP(String.Join(vbCrLf, If(lOdpoved.Chyba, {}).Select(Function(c) c.Kod & ": " & c.Popis)), "Zalozit_Predpis")
+                Exit Sub
+            End If
             '----------------------------------------------------------------------------------
             If GlobalParams.HlaAll Then
                 ' The detailed log is built only when HlaAll is set. It is used just for display

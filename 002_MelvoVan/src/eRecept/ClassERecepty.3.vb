@@ -21,6 +21,12 @@ Partial Public Class ClassERecepty
 
 #Region "Importy funkcí porovnanání komponent a vybrání certifikátu"
 
+    ' Dialog výběru certifikátu z Windows (cryptui.dll), jen pod Windows.
+    <DllImport("cryptui.dll", CharSet:=CharSet.Auto, SetLastError:=True)>
+    Private Shared Function CryptUIDlgSelectCertificateFromStore(ByVal hCertStore As IntPtr, ByVal hwnd As IntPtr, ByVal pwszTitle As String,
+        ByVal pwszDisplayString As String, ByVal dwDontUseColumn As Integer, ByVal dwFlags As Integer, ByVal pvReserved As IntPtr) As IntPtr
+    End Function
+
     Private Shared Function DoSelectCertificate() As X509Certificate2
         Dim subject As String = ""
         Dim isser As String = ""

@@ -657,7 +657,7 @@ Partial Public Class ClassERecepty
                 End With
                 With .Zprava
                     .Verze = "201704E"
-                    .SwKlienta = "Vzorsoftsro"
+                    .SwKlienta = "Vzorsoft sro"
                 End With
                 If ClassFce.MyCInt(_lokeRecept.PocLeku) > 0 Then
                     ' Numbering starts at 2000 and is incremented before use, so PocLeku 3 gives

@@ -824,5 +824,40 @@ Partial Public Class ClassERecepty
 
     End Function
 
+    ''' <summary>
+    ''' Založení eReceptu: bez ZVb6 vzorový recept scénáře inTestScenar do eRecept.tmp, pak načtení
+    ''' eRecept.tmp s kontrolou a odeslání (Zalozit_Predpis píše Answer.tmp).
+    ''' </summary>
+    Public Shared Sub Send_Zalozit_Predpis(inTestScenar As Integer)
+        Try
+            ' The item arrays (Plp and each Iplp.Slozka) exist only after Initialize.
+            _lokeRecept.Doklad.Initialize()
+            For i As Integer = 0 To _lokeRecept.Doklad.Plp.Length - 1
+                _lokeRecept.Doklad.Plp(i).Iplp.Initialize()
+            Next
+
+            File_Kill(GCestaTemp & "Answer.tmp")
+            File_Kill(GCestaTemp & "BarCode.jpg")
+            File_Kill(GCestaTemp & "QRCode.jpg")
+
+            If Not Generace_eReceptu(inTestScenar) Then Exit Sub
+
+            If Not File_Exists(GCestaTemp & "eRecept.tmp") Then
+                Zapis_Chyby_do_Answer_TMP("Nebyl nalezen vstupní soubor:  'eRecept.tmp' !", "Send_Zalozit_Predpis")
+                Exit Sub
+            End If
+
+            ' Nacteni_eReceptu runs Kontrola_Naplneni_eReceptu itself, before it turns the dates
+            ' into yyyy-MM-dd.
+            If Not Nacteni_eReceptu(GCestaTemp & "eRecept.tmp") Then Exit Sub
+
+            Zalozit_Predpis()
+
+        Catch ex As Exception
+            Logger.Error(ex)
+            Zapis_Chyby_do_Answer_TMP(ex.Message, "Send_Zalozit_Predpis")
+        End Try
+    End Sub
+
 End Class
 End Namespace

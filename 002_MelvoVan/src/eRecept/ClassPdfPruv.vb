@@ -17,7 +17,7 @@ Public Class ClassPdfPruv
     ''' Single shared record. Every method reads and writes it, so only one slip can be built at a
     ''' time.
     ''' </summary>
-    Public Shared RecEReceptXmlPdfPruv As EReceptXmlPdfPruv
+    Public Shared RecEReceptXmlPdfPruv As New EReceptXmlPdfPruv
 
     Private Const PageWidth As Double = 210   ' A4 sirka
     Private Const PageHeight As Double = 297  ' A4 vyska

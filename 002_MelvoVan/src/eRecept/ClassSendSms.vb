@@ -351,7 +351,8 @@ Public Class ClassSendSms
 
     Private Const CLogin = "YOUR_LOGIN"
     Private Const CPassword = "YOUR_PASSWORD"
-    Private Const MyUrl As String = "https://api.smsbrana.cz/smsconnect/http.php"
+    ' SMS gateway; the appSetting SMS_URL may point it elsewhere.
+    Private Shared ReadOnly MyUrl As String = If(System.Configuration.ConfigurationManager.AppSettings("SMS_URL"), "https://api.smsbrana.cz/smsconnect/http.php")
 
     Public Shared Function SendSms(odKoho As Boolean) As Boolean
         Dim myFullUrl As String = ""

@@ -24,7 +24,7 @@ Namespace Isin.Api
         ''' Následně je možné pomocí metody Zapsat zadanku vytvořit nový covid test.
         ''' </summary>
         Public Shared Function VyhledatZadanku(request As VyhledatZadankuRequest) As VyhledatZadankuResponse
-            Return IsinEngine.RunGet(Of VyhledatZadankuResponse)("v1/covidtesty/NacistDetailyPacienta/" & request.CisloZadanky, request)
+            Return IsinEngine.RunGet(Of VyhledatZadankuResponse)("v1/covidtesty/VyhledatZadanku/" & request.CisloZadanky, request)
         End Function
 
         ''' <summary>

@@ -45,7 +45,7 @@ Namespace Isin.Api
         ''' <returns>Response</returns>
         Public Shared Function VyhledatPacientaDleId2(request As VyhledatPacientaDleIdRequest2) As PacientResponseV2
             ' Takes the same Id as VyhledatPacientaDleId1 but returns the v2 response type.
-            Return IsinEngine.RunGet(Of PacientResponseV2)("v1/pacienti/VyhledatPacientaDleId/" & request.Id, request)
+            Return IsinEngine.RunGet(Of PacientResponseV2)("v2/pacienti/VyhledatPacientaDleId/" & request.Id, request)
         End Function
 
         ''' <summary>

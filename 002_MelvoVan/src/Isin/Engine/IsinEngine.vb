@@ -14,9 +14,9 @@ Namespace Isin.Engine
     Public Class IsinEngine
 		'prostredi
 		Public Shared IsinBaseUrl As String = ""
-		Public Shared IsinTestUrl As String = "https://apidoc.uzis.cz/api/"
-		Public Shared IsinTestCertUrl As String = "https://apitest.uzis.cz/api/"
-		Public Shared IsinProdUrl As String = "https://api.uzis.cz/api/"
+		Public Shared IsinTestUrl As String = If(System.Configuration.ConfigurationManager.AppSettings("ISIN_URL"), "https://apidoc.uzis.cz/api/")
+		Public Shared IsinTestCertUrl As String = If(System.Configuration.ConfigurationManager.AppSettings("ISIN_URL"), "https://apitest.uzis.cz/api/")
+		Public Shared IsinProdUrl As String = If(System.Configuration.ConfigurationManager.AppSettings("ISIN_URL"), "https://api.uzis.cz/api/")
 		Public Shared IsinTestUrlDgAri As String = "https://apitest.uzis.cz/registr/ARI/api/"
 		Public Shared IsinProdUrlDgAri As String = "https://api.uzis.cz/Registr/ARI/api/"
 

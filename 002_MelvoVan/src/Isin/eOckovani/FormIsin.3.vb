@@ -5,7 +5,7 @@ Namespace Isin.eOckovani
 Partial Public Class FormIsin
     Inherits System.Windows.Forms.Form
 
-    Private Shared ReadOnly Logger As NLog.Logger
+    Private Shared ReadOnly Logger As NLog.Logger = NLog.LogManager.GetCurrentClassLogger()
 
 #Region "Naplnění ComboBoxu"
     Private Sub Naplneni_Cmb_Psc_Vse()

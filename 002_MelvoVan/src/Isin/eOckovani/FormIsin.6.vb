@@ -535,9 +535,9 @@ Namespace Isin.eOckovani
                 Me.UseWaitCursor = True
                 Application.DoEvents()
 
-                ' Called without a dose id to create a dose. Oprava_Davky passes the selected dose
+                ' Nothing as the dose id creates a dose. Oprava_Davky passes the selected dose
                 ' id to correct one.
-                If Vytvor_Nebo_Zmen_Davku() Then
+                If Vytvor_Nebo_Zmen_Davku(Nothing) Then
                     ' The success message appears only after the vaccination list reloads.
                     If Nacist_Vakcinace_Pacienta() Then
                         ClassFce.MsgFrm("Nová dávka byla úspěšně založena.", "", "", "uložení nové dávky", "&OK")

@@ -1,6 +1,5 @@
 Imports System.ComponentModel
 Imports System.Data.OleDb
-Imports System.Windows.Forms.DataGridViewAutoSizeColumnMode
 Imports NLog
 Imports MelvoVan.Common
 Imports MelvoVan.Common.ClassDekl
