@@ -36,8 +36,8 @@ Public Class JobTests
         Catch ex As Exception
             ' Another test host (MelvoVan's tests) already serves the stand-in's port.
         End Try
-        Dim lekar = PfRun.Certifikat("PriroFen lekar")
-        Dim sukl = PfRun.Certifikat("PriroFen SUKL")
+        Dim lekar = Certifikaty.Pridej("PriroFen lekar")
+        Dim sukl = Certifikaty.Pridej("PriroFen SUKL")
         Try
             Dim app As New PfRun()
             Zapis_eRecept(app, lekar.SerialNumber, sukl.SerialNumber)
@@ -60,14 +60,14 @@ Public Class JobTests
             sx.LoadXml(CType(doc.GetElementsByTagName("Signature", SignedXml.XmlDsigNamespaceUrl)(0), XmlElement))
             Assert.True(sx.CheckSignature(lekar, True))
         Finally
-            PfRun.Odstran(lekar)
-            PfRun.Odstran(sukl)
+            Certifikaty.Odstran(lekar)
+            Certifikaty.Odstran(sukl)
         End Try
     End Sub
 
     <Fact>
     Public Sub Ercp_Odmitne_Certifikat_Mimo_Uloziste()
-        Dim sukl = PfRun.Certifikat("PriroFen SUKL")
+        Dim sukl = Certifikaty.Pridej("PriroFen SUKL")
         Try
             Dim app As New PfRun()
             Zapis_eRecept(app, "0DEADBEEF0DEADBEEF", sukl.SerialNumber)
@@ -77,13 +77,13 @@ Public Class JobTests
             Assert.EndsWith("Nebyl nalezen kvalifikovaný certifikát s příslušným sériovým číslem !", answer.Last())
             Assert.Empty(Directory.GetFiles(app.Soubor("eRecepty"), "*.xml"))
         Finally
-            PfRun.Odstran(sukl)
+            Certifikaty.Odstran(sukl)
         End Try
     End Sub
 
     <Fact>
     Public Sub Wrtsgn_Podepise_Dekurs_Certifikatem_Z_EP_SerNum()
-        Dim lekar = PfRun.Certifikat("PriroFen dekurs")
+        Dim lekar = Certifikaty.Pridej("PriroFen dekurs")
         Try
             Dim app As New PfRun()
             File.WriteAllLines(app.Soubor("Temp\EP_SerNum.sn"), {lekar.SerialNumber, "PriroFen dekurs"})
@@ -100,7 +100,7 @@ Public Class JobTests
             Assert.True(sx.CheckSignature(lekar, True))
             Assert.False(File.Exists(app.Soubor("Temp\Source.Xml")))
         Finally
-            PfRun.Odstran(lekar)
+            Certifikaty.Odstran(lekar)
         End Try
     End Sub
 
