@@ -29,11 +29,7 @@ Public Class Cuer
     End Sub
 
     Public Shared Sub Start()
-        _listener = New HttpListener()
-        _listener.Prefixes.Add("http://" & Host & ":" & Ports.Cuer & "/")
-        _listener.Start()
-        Dim vlakno As New Threading.Thread(AddressOf Obsluha) With {.IsBackground = True}
-        vlakno.Start(_listener)
+        _listener = Naslouchej(Ports.Cuer, "Cuer", AddressOf Obsluha)
     End Sub
 
     Public Shared Sub Zastav()
@@ -41,54 +37,34 @@ Public Class Cuer
         _listener = Nothing
     End Sub
 
-    Private Shared Sub Obsluha(ByVal listener As Object)
-        Dim lst = CType(listener, HttpListener)
-        While lst.IsListening
-            Dim ctx As HttpListenerContext
-            Try
-                ctx = lst.GetContext()
-            Catch ex As Exception
-                Exit While
-            End Try
-            Try
-                Dim dotaz As New XmlDocument With {.PreserveWhitespace = True}
-                dotaz.Load(ctx.Request.InputStream)
-                Dim ns As New XmlNamespaceManager(dotaz.NameTable)
-                ns.AddNamespace("s", SoapNs)
-                Dim prvek = CType(dotaz.SelectSingleNode("/s:Envelope/s:Body/*", ns), XmlElement)
-                Dim chyby As New List(Of String())
-                Dim odpoved As String = Nothing
-                If prvek Is Nothing OrElse (prvek.NamespaceURI <> Erp AndAlso prvek.NamespaceURI <> "") OrElse Not Nazvy.ContainsKey(prvek.LocalName) Then
-                    chyby.Add({"OPERACE", "Tuto operaci náhrada CUER neposkytuje."})
-                ElseIf prvek.LocalName = "ZalozeniPredpisuDotaz" Then
-                    odpoved = ZalozitPredpis(prvek)
-                Else
-                    If prvek.LocalName = "AppPingZEPDotaz" Then Kontrola_Podpisu(prvek, chyby)
-                    If Text(prvek, "Zprava/ID_Zpravy") = "" Then chyby.Add({"POVINNY_UDAJ", "Schází povinný údaj Zprava/ID_Zpravy."})
-                    If chyby.Count = 0 Then odpoved = Zprava(prvek)
-                End If
-                Dim xml As String
-                If odpoved Is Nothing Then
-                    ctx.Response.StatusCode = 500
-                    xml = "<s:Fault><faultcode>s:Client</faultcode><faultstring>" &
-                          Security.SecurityElement.Escape(String.Join("; ", chyby.Select(Function(c) c(0) & ": " & c(1)))) & "</faultstring></s:Fault>"
-                Else
-                    Dim nazev = Nazvy(prvek.LocalName)
-                    xml = "<" & nazev & If(prvek.NamespaceURI = "", "", " xmlns=""" & Erp & """") & ">" & odpoved & "</" & nazev & ">"
-                End If
-                Dim data = Encoding.UTF8.GetBytes("<?xml version=""1.0"" encoding=""utf-8""?><s:Envelope xmlns:s=""" & SoapNs & """><s:Body>" & xml & "</s:Body></s:Envelope>")
-                ctx.Response.ContentType = "text/xml; charset=utf-8"
-                ctx.Response.ContentLength64 = data.Length
-                ctx.Response.OutputStream.Write(data, 0, data.Length)
-            Catch ex As Exception
-                Console.WriteLine("Cuer: " & ex.Message)
-            Finally
-                Try
-                    ctx.Response.Close()
-                Catch
-                End Try
-            End Try
-        End While
+    Private Shared Sub Obsluha(ByVal ctx As HttpListenerContext)
+        Dim dotaz As New XmlDocument With {.PreserveWhitespace = True}
+        dotaz.Load(ctx.Request.InputStream)
+        Dim ns As New XmlNamespaceManager(dotaz.NameTable)
+        ns.AddNamespace("s", SoapNs)
+        Dim prvek = CType(dotaz.SelectSingleNode("/s:Envelope/s:Body/*", ns), XmlElement)
+        Dim chyby As New List(Of String())
+        Dim odpoved As String = Nothing
+        If prvek Is Nothing OrElse (prvek.NamespaceURI <> Erp AndAlso prvek.NamespaceURI <> "") OrElse Not Nazvy.ContainsKey(prvek.LocalName) Then
+            chyby.Add({"OPERACE", "Tuto operaci náhrada CUER neposkytuje."})
+        ElseIf prvek.LocalName = "ZalozeniPredpisuDotaz" Then
+            odpoved = ZalozitPredpis(prvek)
+        Else
+            If prvek.LocalName = "AppPingZEPDotaz" Then Kontrola_Podpisu(prvek, chyby)
+            If Text(prvek, "Zprava/ID_Zpravy") = "" Then chyby.Add({"POVINNY_UDAJ", "Schází povinný údaj Zprava/ID_Zpravy."})
+            If chyby.Count = 0 Then odpoved = Zprava(prvek)
+        End If
+        Dim xml As String
+        If odpoved Is Nothing Then
+            ctx.Response.StatusCode = 500
+            xml = "<s:Fault><faultcode>s:Client</faultcode><faultstring>" &
+                  Security.SecurityElement.Escape(String.Join("; ", chyby.Select(Function(c) c(0) & ": " & c(1)))) & "</faultstring></s:Fault>"
+        Else
+            Dim nazev = Nazvy(prvek.LocalName)
+            xml = "<" & nazev & If(prvek.NamespaceURI = "", "", " xmlns=""" & Erp & """") & ">" & odpoved & "</" & nazev & ">"
+        End If
+        Dim data = Encoding.UTF8.GetBytes("<?xml version=""1.0"" encoding=""utf-8""?><s:Envelope xmlns:s=""" & SoapNs & """><s:Body>" & xml & "</s:Body></s:Envelope>")
+        Odpovez(ctx, data, "text/xml; charset=utf-8")
     End Sub
 
     ''' <summary>

@@ -21,11 +21,7 @@ Public Class Cuzo
         Dim i = Array.FindIndex(args, Function(a) a.ToUpperInvariant() = "SARZE")
         If i >= 0 AndAlso i + 1 < args.Length Then SouborSarzi = Path.GetFullPath(args(i + 1))
         _host = SoapPomoc.Otevri(GetType(CuzoSluzba), GetType(CuzoWebServiceSoap), Ports.Cuzo, "cuzo")
-        _listener = New HttpListener()
-        _listener.Prefixes.Add("http://" & Host & ":" & (Ports.Cuzo + 1) & "/")
-        _listener.Start()
-        Dim vlakno As New Threading.Thread(AddressOf Obsluha) With {.IsBackground = True}
-        vlakno.Start(_listener)
+        _listener = Naslouchej((Ports.Cuzo + 1), "Cuzo sarze", AddressOf Obsluha)
         Console.WriteLine("Cuzo: http://" & Host & ":" & Ports.Cuzo & "/cuzo, sarze: http://" & Host & ":" & (Ports.Cuzo + 1) & "/ from " & SouborSarzi)
     End Sub
 
@@ -41,44 +37,24 @@ Public Class Cuzo
     End Function
 
     ''' <summary>GET vakciny/sarze answers every batch of the file, vakciny/sarze/{kod} those of one SUKL code.</summary>
-    Private Shared Sub Obsluha(ByVal listener As Object)
-        Dim lst = CType(listener, HttpListener)
-        While lst.IsListening
-            Dim ctx As HttpListenerContext
-            Try
-                ctx = lst.GetContext()
-            Catch ex As Exception
-                Exit While
-            End Try
-            Try
-                Dim cesta = ctx.Request.Url.AbsolutePath.Trim("/"c).Split("/"c)
-                Dim telo As String
-                If cesta.Length < 2 OrElse cesta(0) <> "vakciny" OrElse cesta(1) <> "sarze" OrElse cesta.Length > 3 Then
-                    ctx.Response.StatusCode = 404
-                    telo = "{""errors"":[{""message"":""Neznámý zdroj.""}],""kodChyby"":""404"",""popisChyby"":""Neznámý zdroj " & ctx.Request.Url.AbsolutePath & "."",""detailChyby"":[]}"
-                ElseIf Not File.Exists(SouborSarzi) Then
-                    ctx.Response.StatusCode = 503
-                    telo = "{""errors"":[{""message"":""Seznam šarží není k dispozici.""}],""kodChyby"":""503"",""popisChyby"":""Seznam šarží není k dispozici."",""detailChyby"":[]}"
-                Else
-                    Dim sarze = File.ReadAllLines(SouborSarzi, Encoding.UTF8).Where(Function(r) r.Trim() <> "").Select(Function(r) r.Split(";"c)).
-                        Where(Function(p) p.Length >= 5 AndAlso (cesta.Length = 2 OrElse p(0) = cesta(2))).ToList()
-                    telo = "{""data"":[" & String.Join(",", sarze.Select(Function(p) "{""kodSUKL"":" & Json(p(0)) & ",""nazev"":" & Json(p(1)) & ",""sarze"":" & Json(p(2)) &
-                        ",""propustenoDne"":" & Json(p(3)) & ",""expirace"":" & Json(p(4)) & "}")) & "],""celkem"":" & sarze.Count &
-                        ",""posledniZmena"":" & Json(File.GetLastWriteTime(SouborSarzi).ToString("yyyy-MM-ddTHH:mm:ss")) & "}"
-                End If
-                Dim data = Encoding.UTF8.GetBytes(telo)
-                ctx.Response.ContentType = "application/json; charset=utf-8"
-                ctx.Response.ContentLength64 = data.Length
-                ctx.Response.OutputStream.Write(data, 0, data.Length)
-            Catch ex As Exception
-                Console.WriteLine("Cuzo sarze: " & ex.Message)
-            Finally
-                Try
-                    ctx.Response.Close()
-                Catch
-                End Try
-            End Try
-        End While
+    Private Shared Sub Obsluha(ByVal ctx As HttpListenerContext)
+        Dim cesta = ctx.Request.Url.AbsolutePath.Trim("/"c).Split("/"c)
+        Dim telo As String
+        If cesta.Length < 2 OrElse cesta(0) <> "vakciny" OrElse cesta(1) <> "sarze" OrElse cesta.Length > 3 Then
+            ctx.Response.StatusCode = 404
+            telo = "{""errors"":[{""message"":""Neznámý zdroj.""}],""kodChyby"":""404"",""popisChyby"":""Neznámý zdroj " & ctx.Request.Url.AbsolutePath & "."",""detailChyby"":[]}"
+        ElseIf Not File.Exists(SouborSarzi) Then
+            ctx.Response.StatusCode = 503
+            telo = "{""errors"":[{""message"":""Seznam šarží není k dispozici.""}],""kodChyby"":""503"",""popisChyby"":""Seznam šarží není k dispozici."",""detailChyby"":[]}"
+        Else
+            Dim sarze = File.ReadAllLines(SouborSarzi, Encoding.UTF8).Where(Function(r) r.Trim() <> "").Select(Function(r) r.Split(";"c)).
+                Where(Function(p) p.Length >= 5 AndAlso (cesta.Length = 2 OrElse p(0) = cesta(2))).ToList()
+            telo = "{""data"":[" & String.Join(",", sarze.Select(Function(p) "{""kodSUKL"":" & Json(p(0)) & ",""nazev"":" & Json(p(1)) & ",""sarze"":" & Json(p(2)) &
+                ",""propustenoDne"":" & Json(p(3)) & ",""expirace"":" & Json(p(4)) & "}")) & "],""celkem"":" & sarze.Count &
+                ",""posledniZmena"":" & Json(File.GetLastWriteTime(SouborSarzi).ToString("yyyy-MM-ddTHH:mm:ss")) & "}"
+        End If
+        Dim data = Encoding.UTF8.GetBytes(telo)
+        Odpovez(ctx, data, "application/json; charset=utf-8")
     End Sub
 End Class
 

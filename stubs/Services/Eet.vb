@@ -22,11 +22,7 @@ Public Class Eet
 
     ''' <summary>Starter.</summary>
     Public Shared Sub Start(ByVal args As String())
-        _listener = New HttpListener()
-        _listener.Prefixes.Add("http://" & Host & ":" & Ports.Eet & "/")
-        _listener.Start()
-        Dim vlakno As New Threading.Thread(AddressOf Obsluha) With {.IsBackground = True}
-        vlakno.Start(_listener)
+        _listener = Naslouchej(Ports.Eet, "Eet", AddressOf Obsluha)
         Console.WriteLine("Eet: http://" & Host & ":" & Ports.Eet & "/")
     End Sub
 
@@ -35,33 +31,21 @@ Public Class Eet
         _listener = Nothing
     End Sub
 
-    Private Shared Sub Obsluha(ByVal listener As Object)
-        Dim lst = CType(listener, HttpListener)
-        While lst.IsListening
-            Dim ctx As HttpListenerContext
-            Try
-                ctx = lst.GetContext()
-            Catch ex As Exception
-                Exit While
-            End Try
-            Try
-                If ctx.Request.HttpMethod <> "POST" Then
-                    ctx.Response.StatusCode = 405
-                Else
-                    Dim text As String
-                    Using r As New StreamReader(ctx.Request.InputStream, Encoding.UTF8)
-                        text = r.ReadToEnd()
-                    End Using
-                    Dim obsah = Encoding.UTF8.GetBytes(Odpoved(text).ToString(SaveOptions.DisableFormatting))
-                    ctx.Response.ContentType = "text/xml; charset=utf-8"
-                    ctx.Response.ContentLength64 = obsah.Length
-                    ctx.Response.OutputStream.Write(obsah, 0, obsah.Length)
-                End If
-            Catch ex As Exception
-                ctx.Response.StatusCode = 500
-            End Try
-            ctx.Response.Close()
-        End While
+    Private Shared Sub Obsluha(ByVal ctx As HttpListenerContext)
+        Try
+            If ctx.Request.HttpMethod <> "POST" Then
+                ctx.Response.StatusCode = 405
+            Else
+                Dim text As String
+                Using r As New StreamReader(ctx.Request.InputStream, Encoding.UTF8)
+                    text = r.ReadToEnd()
+                End Using
+                Dim obsah = Encoding.UTF8.GetBytes(Odpoved(text).ToString(SaveOptions.DisableFormatting))
+                Odpovez(ctx, obsah, "text/xml; charset=utf-8")
+            End If
+        Catch ex As Exception
+            ctx.Response.StatusCode = 500
+        End Try
     End Sub
 
     ''' <summary>The answer envelope to one posted message.</summary>

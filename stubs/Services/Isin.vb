@@ -38,11 +38,7 @@ Public Class Isin
             If Data(klic) Is Nothing Then Data(klic) = New JArray
         Next
         If Data("covidTesty") Is Nothing Then Data("covidTesty") = New JObject
-        _listener = New HttpListener()
-        _listener.Prefixes.Add("http://" & Host & ":" & Ports.Isin & "/")
-        _listener.Start()
-        Dim vlakno As New Threading.Thread(AddressOf Obsluha) With {.IsBackground = True}
-        vlakno.Start(_listener)
+        _listener = Naslouchej(Ports.Isin, "Isin", AddressOf Obsluha)
     End Sub
 
     Public Shared Sub Zastav()
@@ -50,49 +46,33 @@ Public Class Isin
         _listener = Nothing
     End Sub
 
-    Private Shared Sub Obsluha(ByVal listener As Object)
-        Dim lst = CType(listener, HttpListener)
-        While lst.IsListening
-            Dim ctx As HttpListenerContext
-            Try
-                ctx = lst.GetContext()
-            Catch ex As Exception
-                Exit While
-            End Try
-            Dim data As Byte(), typ = "application/json; charset=utf-8"
-            Try
-                Dim telo As String
-                Using sr As New StreamReader(ctx.Request.InputStream, Encoding.UTF8)
-                    telo = sr.ReadToEnd()
-                End Using
-                Dim cesta = ctx.Request.Url.AbsolutePath.Split("/"c).Where(Function(s) s <> "").Select(Function(s) Uri.UnescapeDataString(s)).ToList()
-                Dim od = cesta.FindIndex(Function(s) s.ToLowerInvariant() = "v1" OrElse s.ToLowerInvariant() = "v2")
-                If od < 0 Then Throw New ChybaIsin("", "Neznámý zdroj: " & ctx.Request.Url.AbsolutePath)
-                Dim vysledek As Object
-                SyncLock Zamek
-                    vysledek = Zpracuj(ctx.Request.HttpMethod, cesta.Skip(od).ToArray(), ctx.Request.QueryString,
-                                       If(telo.Trim().StartsWith("{"), JObject.Parse(telo), New JObject))
-                End SyncLock
-                If TypeOf vysledek Is Byte() Then
-                    data = CType(vysledek, Byte()) : typ = "application/pdf"
-                Else
-                    data = Encoding.UTF8.GetBytes(CType(vysledek, JToken).ToString(Formatting.None))
-                End If
-            Catch ex As Exception
-                Dim pole = If(TryCast(ex, ChybaIsin)?.Pole, "")
-                ctx.Response.StatusCode = If(TypeOf ex Is ChybaIsin, 400, 500)
-                Dim chyby As New JObject From {{"errors", New JArray(New JObject From {{"fieldName", pole}, {"message", ex.Message}})}}
-                data = Encoding.UTF8.GetBytes(chyby.ToString(Formatting.None))
-            End Try
-            Try
-                ctx.Response.ContentType = typ
-                ctx.Response.ContentLength64 = data.Length
-                ctx.Response.OutputStream.Write(data, 0, data.Length)
-                ctx.Response.Close()
-            Catch ex As Exception
-                Console.WriteLine("Isin: " & ex.Message)
-            End Try
-        End While
+    Private Shared Sub Obsluha(ByVal ctx As HttpListenerContext)
+        Dim data As Byte(), typ = "application/json; charset=utf-8"
+        Try
+            Dim telo As String
+            Using sr As New StreamReader(ctx.Request.InputStream, Encoding.UTF8)
+                telo = sr.ReadToEnd()
+            End Using
+            Dim cesta = ctx.Request.Url.AbsolutePath.Split("/"c).Where(Function(s) s <> "").Select(Function(s) Uri.UnescapeDataString(s)).ToList()
+            Dim od = cesta.FindIndex(Function(s) s.ToLowerInvariant() = "v1" OrElse s.ToLowerInvariant() = "v2")
+            If od < 0 Then Throw New ChybaIsin("", "Neznámý zdroj: " & ctx.Request.Url.AbsolutePath)
+            Dim vysledek As Object
+            SyncLock Zamek
+                vysledek = Zpracuj(ctx.Request.HttpMethod, cesta.Skip(od).ToArray(), ctx.Request.QueryString,
+                                   If(telo.Trim().StartsWith("{"), JObject.Parse(telo), New JObject))
+            End SyncLock
+            If TypeOf vysledek Is Byte() Then
+                data = CType(vysledek, Byte()) : typ = "application/pdf"
+            Else
+                data = Encoding.UTF8.GetBytes(CType(vysledek, JToken).ToString(Formatting.None))
+            End If
+        Catch ex As Exception
+            Dim pole = If(TryCast(ex, ChybaIsin)?.Pole, "")
+            ctx.Response.StatusCode = If(TypeOf ex Is ChybaIsin, 400, 500)
+            Dim chyby As New JObject From {{"errors", New JArray(New JObject From {{"fieldName", pole}, {"message", ex.Message}})}}
+            data = Encoding.UTF8.GetBytes(chyby.ToString(Formatting.None))
+        End Try
+        Odpovez(ctx, data, typ)
     End Sub
 
 #Region "Zdroje"

@@ -24,11 +24,7 @@ Public Class Sms
     End Sub
 
     Public Shared Sub Start()
-        _listener = New HttpListener()
-        _listener.Prefixes.Add("http://" & Host & ":" & Ports.Sms & "/")
-        _listener.Start()
-        Dim vlakno As New Threading.Thread(AddressOf Obsluha) With {.IsBackground = True}
-        vlakno.Start(_listener)
+        _listener = Naslouchej(Ports.Sms, "Sms", AddressOf Obsluha)
     End Sub
 
     Public Shared Sub Zastav()
@@ -36,51 +32,31 @@ Public Class Sms
         _listener = Nothing
     End Sub
 
-    Private Shared Sub Obsluha(ByVal listener As Object)
-        Dim lst = CType(listener, HttpListener)
-        While lst.IsListening
-            Dim ctx As HttpListenerContext
-            Try
-                ctx = lst.GetContext()
-            Catch ex As Exception
-                Exit While
-            End Try
-            Try
-                Dim q = Web.HttpUtility.ParseQueryString(ctx.Request.Url.Query, Encoding.UTF8)
-                Dim heslo As String = Nothing
-                Dim xml As String
-                If ctx.Request.Url.AbsolutePath <> "/smsconnect/http.php" Then
-                    ctx.Response.StatusCode = 404
-                    xml = Chyba(4, "Neznámá adresa.")
-                ElseIf q("login") Is Nothing OrElse Not Ucty.TryGetValue(q("login"), heslo) OrElse q("time") Is Nothing OrElse q("salt") Is Nothing OrElse
-                       q("auth") <> Otisk(heslo & q("time") & q("salt")) Then
-                    ctx.Response.StatusCode = 403
-                    xml = Chyba(1, "Neplatné přihlášení (login, auth).")
-                ElseIf q("action") <> "send_sms" Then
-                    ctx.Response.StatusCode = 400
-                    xml = Chyba(3, "Neznámá akce: " & q("action"))
-                ElseIf String.IsNullOrWhiteSpace(q("number")) OrElse String.IsNullOrWhiteSpace(q("message")) Then
-                    ctx.Response.StatusCode = 400
-                    xml = Chyba(2, "Schází číslo nebo text zprávy.")
-                Else
-                    Zpravy.Enqueue({q("number"), q("message")})
-                    Dim id = Threading.Interlocked.Increment(_cislo)
-                    Console.WriteLine("Sms: " & id & " na " & q("number"))
-                    xml = "<result><err>0</err><sms_id>" & id & "</sms_id></result>"
-                End If
-                Dim data = Encoding.UTF8.GetBytes("<?xml version=""1.0"" encoding=""utf-8""?>" & xml)
-                ctx.Response.ContentType = "text/xml; charset=utf-8"
-                ctx.Response.ContentLength64 = data.Length
-                ctx.Response.OutputStream.Write(data, 0, data.Length)
-            Catch ex As Exception
-                Console.WriteLine("Sms: " & ex.Message)
-            Finally
-                Try
-                    ctx.Response.Close()
-                Catch
-                End Try
-            End Try
-        End While
+    Private Shared Sub Obsluha(ByVal ctx As HttpListenerContext)
+        Dim q = Web.HttpUtility.ParseQueryString(ctx.Request.Url.Query, Encoding.UTF8)
+        Dim heslo As String = Nothing
+        Dim xml As String
+        If ctx.Request.Url.AbsolutePath <> "/smsconnect/http.php" Then
+            ctx.Response.StatusCode = 404
+            xml = Chyba(4, "Neznámá adresa.")
+        ElseIf q("login") Is Nothing OrElse Not Ucty.TryGetValue(q("login"), heslo) OrElse q("time") Is Nothing OrElse q("salt") Is Nothing OrElse
+               q("auth") <> Otisk(heslo & q("time") & q("salt")) Then
+            ctx.Response.StatusCode = 403
+            xml = Chyba(1, "Neplatné přihlášení (login, auth).")
+        ElseIf q("action") <> "send_sms" Then
+            ctx.Response.StatusCode = 400
+            xml = Chyba(3, "Neznámá akce: " & q("action"))
+        ElseIf String.IsNullOrWhiteSpace(q("number")) OrElse String.IsNullOrWhiteSpace(q("message")) Then
+            ctx.Response.StatusCode = 400
+            xml = Chyba(2, "Schází číslo nebo text zprávy.")
+        Else
+            Zpravy.Enqueue({q("number"), q("message")})
+            Dim id = Threading.Interlocked.Increment(_cislo)
+            Console.WriteLine("Sms: " & id & " na " & q("number"))
+            xml = "<result><err>0</err><sms_id>" & id & "</sms_id></result>"
+        End If
+        Dim data = Encoding.UTF8.GetBytes("<?xml version=""1.0"" encoding=""utf-8""?>" & xml)
+        Odpovez(ctx, data, "text/xml; charset=utf-8")
     End Sub
 
     Private Shared Function Chyba(ByVal kod As Integer, ByVal popis As String) As String

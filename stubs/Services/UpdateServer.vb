@@ -17,11 +17,7 @@ Public Class UpdateServer
     ''' <summary>Serves inSlozka as the web root until Zastav.</summary>
     Public Shared Sub Start(ByVal inSlozka As String)
         _slozka = Path.GetFullPath(inSlozka)
-        _listener = New HttpListener()
-        _listener.Prefixes.Add("http://" & Host & ":" & Ports.UpdateServer & "/")
-        _listener.Start()
-        Dim vlakno As New Threading.Thread(AddressOf Obsluha) With {.IsBackground = True}
-        vlakno.Start(_listener)
+        _listener = Naslouchej(Ports.UpdateServer, "UpdateServer", AddressOf Obsluha)
     End Sub
 
     Public Shared Sub Zastav()
@@ -29,38 +25,18 @@ Public Class UpdateServer
         _listener = Nothing
     End Sub
 
-    Private Shared Sub Obsluha(ByVal listener As Object)
-        Dim lst = CType(listener, HttpListener)
-        While lst.IsListening
-            Dim ctx As HttpListenerContext
-            Try
-                ctx = lst.GetContext()
-            Catch ex As Exception
-                Exit While
-            End Try
-            Try
-                Dim relCesta = Uri.UnescapeDataString(ctx.Request.Url.AbsolutePath).TrimStart("/"c)
-                Dim soubor = Path.Combine(_slozka, relCesta)
-                Dim data As Byte() = Nothing
-                If relCesta = "" Then
-                    data = Encoding.ASCII.GetBytes("OK")
-                ElseIf File.Exists(soubor) Then
-                    data = File.ReadAllBytes(soubor)
-                Else
-                    ctx.Response.StatusCode = 404
-                    data = Encoding.ASCII.GetBytes("Not found: " & relCesta)
-                End If
-                ctx.Response.ContentType = "application/octet-stream"
-                ctx.Response.ContentLength64 = data.Length
-                ctx.Response.OutputStream.Write(data, 0, data.Length)
-            Catch ex As Exception
-                Console.WriteLine("UpdateServer: " & ex.Message)
-            Finally
-                Try
-                    ctx.Response.Close()
-                Catch
-                End Try
-            End Try
-        End While
+    Private Shared Sub Obsluha(ByVal ctx As HttpListenerContext)
+        Dim relCesta = Uri.UnescapeDataString(ctx.Request.Url.AbsolutePath).TrimStart("/"c)
+        Dim soubor = Path.Combine(_slozka, relCesta)
+        Dim data As Byte() = Nothing
+        If relCesta = "" Then
+            data = Encoding.ASCII.GetBytes("OK")
+        ElseIf File.Exists(soubor) Then
+            data = File.ReadAllBytes(soubor)
+        Else
+            ctx.Response.StatusCode = 404
+            data = Encoding.ASCII.GetBytes("Not found: " & relCesta)
+        End If
+        Odpovez(ctx, data, "application/octet-stream")
     End Sub
 End Class
