@@ -46,6 +46,15 @@ Public Class AppRun
         Return Run(Nothing, args)
     End Function
 
+    ''' <summary>Waits up to 30 s for a window (or a control in it) whose name holds the text (ASCII: xdotool matches no other).</summary>
+    Public Shared Function Okno(ByVal text As String) As Boolean
+        Using x = Process.Start(New ProcessStartInfo("xdotool", "search --sync --name """ & text & """") With {.UseShellExecute = False})
+            If x.WaitForExit(30000) Then Return x.ExitCode = 0
+            x.Kill()
+            Return False
+        End Using
+    End Function
+
     ''' <summary>A path under the run folder, written with the code's backslashes.</summary>
     Public Function Soubor(ByVal relCesta As String) As String
         Return Path.Combine(Dir, relCesta.Replace("\", "/"))

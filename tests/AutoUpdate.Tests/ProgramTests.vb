@@ -63,7 +63,7 @@ Public Class ProgramTests
         Dim app As New AppRun()
         Using p = app.Start()
             ' FormInit reports the missing parameters in FormAUpdError, which waits for the user.
-            Threading.Thread.Sleep(6000)
+            Assert.True(AppRun.Okno("parametry ve spou"))
             Assert.False(p.HasExited)
             p.Kill()
         End Using

@@ -63,7 +63,7 @@ Public Class UpdateTests
     Public Sub Bez_Pripojeni_Okno_Ohlasi_Chybu_A_Nic_Nestahuje()
         Using p = App.Start(Argument(Povoleny))
             ' The connectivity check fails: FormAUpdError waits for the user.
-            Threading.Thread.Sleep(8000)
+            Assert.True(AppRun.Okno("k Internetu"))
             Assert.False(p.HasExited)
             p.Kill()
         End Using

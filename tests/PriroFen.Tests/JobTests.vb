@@ -112,7 +112,9 @@ Public Class JobTests
         File.WriteAllText(app.Soubor("Temp\EP_Dekurs.txt"), "text")
         Using p = app.Start("WRTSGN", "ERCP")
             ' The message box "Máte špatně nastavené parametry" waits for the user; no job runs.
-            Threading.Thread.Sleep(8000)
+            Using x = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("xdotool", "search --sync --name ""Chyba spou""") With {.UseShellExecute = False})
+                If Not x.WaitForExit(30000) Then x.Kill() : Assert.Fail("The message box did not open.")
+            End Using
             Assert.False(p.HasExited)
             p.Kill()
         End Using
