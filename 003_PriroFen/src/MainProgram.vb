@@ -12,9 +12,13 @@ Friend Class MainProgram
             uProcess = Procesy(i)
             ' ProcessName has no ".exe" extension. The title must equal the executable name for a
             ' match.
-            If UCase(uProcess.ProcessName) = UCase(InProcess) Then
-                lPocetPrg += 1
-            End If
+            ' A process that ends meanwhile has no name to read and is skipped.
+            Try
+                If UCase(uProcess.ProcessName) = UCase(InProcess) Then
+                    lPocetPrg += 1
+                End If
+            Catch ex As Exception
+            End Try
         Next i
 
         ' The running instance counts itself, so a second launch sees at least 2 matching

@@ -259,10 +259,10 @@ Module Mod2_Fce
         Platne_Datum = True
     End Function
     Public Function Bez_Lomitka(ByVal InRC As String) As String
-        Dim Pom_Bez_ As String = ""
+        Dim Pom_Bez_ As String = InRC
         Try
             ' Removes a "/" at the 7th character, so "123456/7890" becomes "1234567890". Input
-            ' without it there, or of 7 or fewer characters, returns "".
+            ' without it there, or of 7 or fewer characters, is returned as given.
             If InRC.Length > 7 Then
                 If InRC.Substring(6, 1) = "/" Then
                     Pom_Bez_ = InRC.Substring(0, 6) & InRC.Substring(7)

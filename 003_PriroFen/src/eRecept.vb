@@ -565,10 +565,11 @@ Public Class eRecept
 
     ''' <summary>
     ''' Sends the signed document to CUER (ZalozitPredpis), fills Lok_Answer from its response
-    ''' through Naplneni_Answer, removes any old Answer.tmp and writes the success record; a
-    ''' rejected prescription brings its error codes in Chyba. A failed call (no connection, SOAP
-    ''' fault) leaves its text in Answer.tmp. The order matters, because Zapis_Answer_TMP reads
-    ''' Lok_Answer. Each failing step has already written its own message before False is returned.
+    ''' through Naplneni_Answer, removes any old Answer.tmp, writes the success record and then the
+    ''' ERECEPTY rows (Zapis_do_MDB); a rejected prescription brings its error codes in Chyba. A
+    ''' failed call (no connection, SOAP fault) leaves its text in Answer.tmp. The order matters,
+    ''' because Zapis_Answer_TMP and Zapis_do_MDB read Lok_Answer. Each failing step has already
+    ''' written its own message before False is returned.
     ''' </summary>
     Private Shared Function SendXML(ByVal xmlDoc As XmlDocument) As Boolean
 
@@ -583,7 +584,7 @@ Public Class eRecept
             If Naplneni_Answer(odpoved) Then
                 If Vymazani_Answer_TMP() Then
                     If Zapis_Answer_TMP() Then
-                        Return True
+                        Return Zapis_do_MDB()
                     End If
                 End If
             End If
@@ -619,6 +620,7 @@ Public Class eRecept
         zalozeni.Doklad.PlatnostDo = CDate(Lok_eRecept.Doklad_.PlatnostDo_)
 
         zalozeni.Doklad.Opakovani = CInt(Lok_eRecept.Doklad_.Opakovani_)
+        zalozeni.Doklad.OpakovaniSpecified = True
 
         zalozeni.Doklad.Pacient = New ulozeni_pacient_type
         zalozeni.Doklad.Pacient.Totoznost = New totoznost_type
@@ -946,9 +948,9 @@ Public Class eRecept
         ' unset.
         Dim PomUL As String = Lok_eRecept.Doklad_.UpozornitLekare_
         If Je_Text(PomUL) Then
-            If MyCInt(PomUL) = 0 Then zalozeni.Doklad.UpozornitLekare = upozornit_lekare.PRISTI_NAVSTEVA
+            If MyCInt(PomUL) = 0 Then zalozeni.Doklad.UpozornitLekare = upozornit_lekare.PRISTI_NAVSTEVA : zalozeni.Doklad.UpozornitLekareSpecified = True
 
-            If MyCInt(PomUL) = 1 Then zalozeni.Doklad.UpozornitLekare = upozornit_lekare.BEZODKLADNE
+            If MyCInt(PomUL) = 1 Then zalozeni.Doklad.UpozornitLekare = upozornit_lekare.BEZODKLADNE : zalozeni.Doklad.UpozornitLekareSpecified = True
         End If
 
         ' 0 maps to KE_SCHVALENI, 1 to ZAMITNUTY, 2 to PREDEPSANY, 3 to PRIPRAVOVANY, 4 to

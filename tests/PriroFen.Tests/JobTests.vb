@@ -1,3 +1,5 @@
+Imports System.Data
+Imports System.Data.OleDb
 Imports System.Security.Cryptography.X509Certificates
 Imports System.Security.Cryptography.Xml
 Imports System.Text
@@ -15,17 +17,16 @@ Public Class JobTests
             certSn, "MUDr. Test", suklSn, "SUKL Test", app.Soubor("Cise") & "/", app.Soubor("Data") & "/", "KartotekaD.mdb", "0",
             Now.ToString("dd.MM.yyyy"), Now.AddDays(14).ToString("dd.MM.yyyy"), "0", "0", "0", "1",
             "Nováková", "Jana", "01.02.1970", "Dlouhá", "12", "", "3", "Praha", "Staré Město", "Praha", "11000", "", "", "",
-            "705201/1234", "111", "777123456", "jana@example.cz", "SMS", "", "62,5", "F",
+            "7554031234", "111", "777123456", "jana@example.cz", "SMS", "", "62,5", "F",
             "0f8fad5b-d9cb-469f-a165-70867728950e", "Interna", "12345678", "12345679", "12345678901", "222333444", "lekar@example.cz", "001", "heslo"}
         radky.AddRange(Enumerable.Repeat("", 9))
         radky.AddRange({"1", "1-0-1", "J06", "", "1", "0012345", "N02BE01", "PARALEN 500", "TBL NOB", "500MG", "POR", "20"})
         radky.AddRange({"2", "2x denně", "J06", "", "0", "0054321", "R05CB01", "ACC LONG", "TBL EFF", "600MG", "POR", "10"})
-        radky.AddRange({"Pozn.", "0", "2"})
+        radky.AddRange({"Pozn.", "1", "2"})
         File.WriteAllLines(app.Soubor("Temp\eRecept.tmp"), radky, New UTF8Encoding(False))
-        ' The patients' and code-list databases are only opened (Jet stand-in: a SQLite file).
-        Directory.CreateDirectory(app.Soubor("Data"))
+        ' The patients' database gets the ERECEPTY rows; the code-list database is only opened.
+        Zaloz_Databazi(app.Soubor("Data\KartotekaD.mdb"), Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Kartoteka.sql")).Dispose()
         Directory.CreateDirectory(app.Soubor("Cise"))
-        File.WriteAllBytes(app.Soubor("Data\KartotekaD.mdb"), {})
         File.WriteAllBytes(app.Soubor("Cise\Ciselniky.mdb"), {})
     End Sub
 
@@ -53,12 +54,23 @@ Public Class JobTests
             Assert.Equal(answer(1), answer(8))
             Assert.Equal(answer(10), answer(12))
             Assert.NotEqual(answer(5), answer(13))
+            ' ERECEPTY holds one row per medicine with the service's document and item IDs.
+            Dim dt As New DataTable()
+            Using cn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & app.Soubor("Data\KartotekaD.mdb"))
+                cn.Open()
+                Call New OleDbDataAdapter(New OleDbCommand("SELECT RC, KOD, ID_LP_ZDROJ, ANSW_DO_ID_DOKLADU, ANSW_DO_ID_LP FROM ERECEPTY ORDER BY ERECEPTY_ID", cn)).Fill(dt)
+            End Using
+            Assert.Equal({"7554031234 0012345 " & answer(2) & " " & answer(3) & " " & answer(5),
+                          "7554031234 0054321 " & answer(10) & " " & answer(11) & " " & answer(13)},
+                         dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))
             ' The saved request carries a signature that verifies with the doctor's certificate.
             Dim doc As New XmlDocument()
             doc.Load(Directory.GetFiles(app.Soubor("eRecepty"), "eRecept*.xml").Single())
             Dim sx As New SignedXml(doc)
             sx.LoadXml(CType(doc.GetElementsByTagName("Signature", SignedXml.XmlDsigNamespaceUrl)(0), XmlElement))
             Assert.True(sx.CheckSignature(lekar, True))
+            ' The insured number without a slash goes as given; the repeat and notify fields are sent.
+            Assert.Equal({"7554031234", "1", "BEZODKLADNE"}, {"CP", "Opakovani", "UpozornitLekare"}.Select(Function(n) doc.SelectSingleNode("//*[local-name()='" & n & "']")?.InnerText))
         Finally
             Certifikaty.Odstran(lekar)
             Certifikaty.Odstran(sukl)
