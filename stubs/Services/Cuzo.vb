@@ -147,7 +147,7 @@ Public Class CuzoSluzba
             odp.Doklad = New priprava_ockovani_doklad_odpoved_type With {.Pacient = CType(SoapPomoc.Prenes(d.Pacient, GetType(nacteni_pacient_type)), nacteni_pacient_type),
                 .Kod = d.Kod, .Sarze = d.Sarze, .DatumAplikace = Today, .ID_Pripravy = NoveCislo("PR"),
                 .Davka = drive.Where(Function(z) z.Doklad.Davka IsNot Nothing).SelectMany(Function(z) z.Doklad.Davka).ToArray(),
-                .Popis = "Záznam lze založit; dříve zaznamenaných očkování touto látkou: " & drive.Count & "."}
+                .Popis = "<div>Záznam lze založit; dříve zaznamenaných očkování touto látkou: " & drive.Count & ".</div>"}
         End If
         Return New PripravitZaznamOckovaniResponse With {.PripravaOckovaniOdpoved = odp}
     End Function

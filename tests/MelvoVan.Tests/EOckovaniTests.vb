@@ -137,16 +137,10 @@ Public Class EOckovaniTests
 
     <Fact>
     Public Sub StahnoutZaznamOckovani_ulozi_PDF_zaznamu()
-        ' A Debug build writes the job's sample input even with ZVB6 (#If Not DEBUG): document
-        ' DEWHXSO9I4 of the login 6D85DC19.
-        _certy.Add(Certifikaty.Pridej("MUDr. Vzor", "6D85DC19"))
-        Dim z = CuzoSluzba.Zaznamy(Zalozit()(1))
-        Kartoteka("UPDATE ERCPLOGIN SET CERTSN='6D85DC19'")
-        z.IdDokladu = "DEWHXSO9I4"
-        CuzoSluzba.Zaznamy(z.IdDokladu) = z
-        Kartoteka("UPDATE EOCKOVANI SET ID_DOKLADU='DEWHXSO9I4'")
-        _app.Run("StahnoutZaznamOckovani")
-        Assert.Contains("Zaznam o ockovani DEWHXSO9I4", Pdf("ZAZNAM_OCKOVANI_NOVAKOVA_EVA_*.PDF"))
+        Dim id = Zalozit()(1)
+        _app.Pis_Tmp("StahnoutZaznamOckovani.tmp", Hlavicka(Nothing).Concat({id, "", "", "", "", ""}).ToArray())
+        _app.Run("ZVB6", "StahnoutZaznamOckovani")
+        Assert.Contains("Zaznam o ockovani " & id, Pdf("ZAZNAM_OCKOVANI_NOVAKOVA_EVA_*.PDF"))
     End Sub
 
     <Fact>

@@ -390,7 +390,9 @@ Partial Public Class FormIsinDgv
                 GFormCekej_Show("Čekejte, probíhá aktualizace očkování do kartotéky ...")
                 Application.DoEvents()
 
-                If Aktualizovat_Moje_Ockovani() Then MsgFrm("Očkování bylo úspěšně aktualizováno !", "", "", "aktualizace očkování", "&OK", True)
+                Dim aktualizovano As Boolean = Aktualizovat_Moje_Ockovani()
+                GFormCekej_Close()
+                If aktualizovano Then MsgFrm("Očkování bylo úspěšně aktualizováno !", "", "", "aktualizace očkování", "&OK", True)
             End If
         Catch ex As Exception
             Logger.Error(ex)
