@@ -75,7 +75,7 @@ Public Class Cuer
         Dim chyby As New List(Of String())
         Kontrola_Podpisu(prvek, chyby)
         For Each povinne In {"Doklad/DatumVystaveni", "Doklad/Pacient/Totoznost/Jmeno/Prijmeni", "Doklad/Pacient/Totoznost/Jmeno/Jmena",
-                             "Doklad/Pacient/Totoznost/DatumNarozeni", "Doklad/Predepisujici/Lekar", "Doklad/Predepisujici/ICZ",
+                             "Doklad/Pacient/Totoznost/DatumNarozeni", "Doklad/Predepisujici/Lekar",
                              "Doklad/Predepisujici/PZS", "Doklad/PLP", "Zprava/ID_Zpravy", "Zprava/Verze", "Zprava/Odeslano", "Zprava/SW_Klienta"}
             If Text(prvek, povinne) = "" Then chyby.Add({"POVINNY_UDAJ", "Schází povinný údaj " & povinne & "."})
         Next

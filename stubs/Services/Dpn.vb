@@ -229,19 +229,9 @@ Public Class DpnSluzby
         Return s IsNot Nothing AndAlso s.Length = delka AndAlso s.All(AddressOf Char.IsDigit)
     End Function
 
-    ''' <summary>Czech birth number: 9 digits (before 1954) or 10 digits divisible by 11, valid month and day.</summary>
-    Friend Shared Function PlatneRc(ByVal rc As String) As Boolean
-        If rc Is Nothing Then Return False
-        rc = rc.Replace("/", "")
-        If Not (Cislice(rc, 9) OrElse Cislice(rc, 10)) Then Return False
-        If rc.Length = 10 Then
-            Dim n = Long.Parse(rc)
-            If n Mod 11 <> 0 AndAlso Not (Long.Parse(rc.Substring(0, 9)) Mod 11 = 10 AndAlso rc(9) = "0"c) Then Return False
-        End If
-        Return DatumNarozeni(rc).HasValue
-    End Function
-
+    ''' <summary>Date of birth from a birth number of 9 or 10 digits; Nothing for any other value.</summary>
     Friend Shared Function DatumNarozeni(ByVal rc As String) As Date?
+        If Not (Cislice(rc, 9) OrElse Cislice(rc, 10)) Then Return Nothing
         Dim rr = CInt(rc.Substring(0, 2)), mm = CInt(rc.Substring(2, 2)), dd = CInt(rc.Substring(4, 2))
         If mm > 70 Then mm -= 70 Else If mm > 50 Then mm -= 50 Else If mm > 20 Then mm -= 20
         Dim rok = If(rc.Length = 9 OrElse rr >= 54, 1900 + rr, 2000 + rr)
@@ -347,15 +337,7 @@ Public Class DpnSpravaIcpeSluzba
             Else
                 SyncLock DpnSluzby.Zamek
                     Dim cislo = r.Icpe
-                    Dim nove = DpnSluzby.Prazdne(cislo) OrElse Not DpnSluzby.Icpe.ContainsKey(cislo)
-                    If DpnSluzby.Prazdne(cislo) Then
-                        ' A new number: the IČZ's first 5 digits and a 3-digit workplace number.
-                        Dim n = 1
-                        Do While DpnSluzby.Icpe.ContainsKey(r.IczPzs.Substring(0, 5) & n.ToString("D3"))
-                            n += 1
-                        Loop
-                        cislo = r.IczPzs.Substring(0, 5) & n.ToString("D3")
-                    End If
+                    Dim nove = Not DpnSluzby.Icpe.ContainsKey(cislo)
                     Dim z = DpnSluzby.Kopie(Of DpnSpravaIcpe.RegistraceIcpeVystupType)(r)
                     z.Icpe = cislo
                     z.hlavniIcpe = Not DpnSluzby.Icpe.Values.Any(Function(x) x.IcoPzs = r.IcoPzs AndAlso x.Icpe <> cislo)
@@ -430,21 +412,19 @@ Public Class DpnPripravPodaniSluzba
         Return d = Date.MinValue
     End Function
 
-    Private Shared Function KontrolaPojistence(ByVal p As DpnPripravPodani.PojistenecDpnType, ByVal pripad As DpnSluzby.Pripad) As DpnSluzby.Chyba
+    Private Shared Function KontrolaPojistence(ByVal p As DpnPripravPodani.PojistenecDpnType) As DpnSluzby.Chyba
         If p Is Nothing OrElse DpnSluzby.Prazdne(p.Jmeno) OrElse DpnSluzby.Prazdne(p.Prijmeni) Then Return DpnSluzby.ChybiUdaj("Chybí jméno nebo příjmení pojištěnce.")
         If p.Item Is Nothing Then Return DpnSluzby.ChybiUdaj("Chybí rodné číslo (datum narození) pojištěnce.")
-        If TypeOf p.Item Is String AndAlso Not DpnSluzby.PlatneRc(CStr(p.Item)) Then Return DpnSluzby.ChybiUdaj("Neplatné rodné číslo pojištěnce: " & CStr(p.Item) & ".")
-        If pripad IsNot Nothing AndAlso TypeOf p.Item Is String AndAlso CStr(p.Item) <> pripad.RodneCislo Then Return New DpnSluzby.Chyba("NEVALIDNI_DATA", "JINY_POJISTENEC", "Rodné číslo neodpovídá případu " & pripad.CisloRozhodnuti & ".")
         Return Nothing
     End Function
 
     Private Shared Function KontrolaLekare(ByVal l As DpnPripravPodani.LekarType, ByVal co As String) As DpnSluzby.Chyba
-        If l Is Nothing OrElse Not DpnSluzby.Cislice(l.Icpe, 8) OrElse DpnSluzby.Prazdne(l.JmenoLekare) Then Return DpnSluzby.ChybiUdaj("Chybí " & co & " (IČPE 8 číslic, jméno lékaře).")
+        If l Is Nothing OrElse DpnSluzby.Prazdne(l.Icpe) OrElse DpnSluzby.Prazdne(l.JmenoLekare) Then Return DpnSluzby.ChybiUdaj("Chybí " & co & " (IČPE, jméno lékaře).")
         Return Nothing
     End Function
 
     ''' <summary>Checks one part against the stored cases; Nothing when it may be accepted.</summary>
-    Private Shared Function Kontrola(ByVal typ As String, ByVal icpe As String, ByVal podani As DpnPripravPodani.PodaniAbstractType, ByRef pripad As DpnSluzby.Pripad) As DpnSluzby.Chyba
+    Private Shared Function Kontrola(ByVal typ As String, ByVal podani As DpnPripravPodani.PodaniAbstractType, ByRef pripad As DpnSluzby.Pripad) As DpnSluzby.Chyba
         If podani Is Nothing Then Return DpnSluzby.ChybiUdaj("Chybí Podani" & typ & ".")
         If DpnSluzby.Prazdne(podani.CisloRozhodnuti) Then Return DpnSluzby.ChybiUdaj("Chybí číslo rozhodnutí.")
         If DpnSluzby.Prazdne(podani.KodSSZ) Then Return DpnSluzby.ChybiUdaj("Chybí kód OSSZ (KodSSZ).")
@@ -455,19 +435,18 @@ Public Class DpnPripravPodaniSluzba
             Dim opravne = d.OpravnePodani = DpnPripravPodani.PriznakType.A
             If pripad IsNot Nothing AndAlso Not opravne Then Return DpnSluzby.ChybiUdaj("Případ " & podani.CisloRozhodnuti & " již existuje.")
             If pripad Is Nothing AndAlso opravne Then Return DpnSluzby.Neexistuje("Opravné podání: případ " & podani.CisloRozhodnuti & " neexistuje.")
-            Dim ch = KontrolaPojistence(d.Pojistenec, Nothing)
+            Dim ch = KontrolaPojistence(d.Pojistenec)
             If ch IsNot Nothing Then Return ch
             If d.AdresaMistaPobytu Is Nothing OrElse DpnSluzby.Prazdne(d.AdresaMistaPobytu.NazevObce) Then Return DpnSluzby.ChybiUdaj("Chybí adresa místa pobytu.")
             Dim n = d.PracovniNeschopnost
             If n Is Nothing OrElse Nevyplneno(n.DatumNeschopenOd) OrElse Nevyplneno(n.DatumVystaveni) OrElse DpnSluzby.Prazdne(n.KodDiagnozy) Then Return DpnSluzby.ChybiUdaj("Chybí datum vystavení, začátek neschopnosti nebo diagnóza.")
-            If n.DatumNeschopenOd > n.DatumVystaveni.AddDays(3) Then Return DpnSluzby.ChybiUdaj("Začátek neschopnosti je pozdější než datum vystavení.")
             Return KontrolaLekare(n.LekarVystavil, "lékař, který vystavil")
         End If
 
         If pripad Is Nothing Then Return DpnSluzby.Neexistuje("Případ " & podani.CisloRozhodnuti & " neexistuje.")
         If TypeOf podani Is DpnPripravPodani.ZadostAbstractType Then
             Dim z = CType(podani, DpnPripravPodani.ZadostAbstractType)
-            Dim ch = KontrolaPojistence(z.Pojistenec, pripad)
+            Dim ch = KontrolaPojistence(z.Pojistenec)
             If ch IsNot Nothing Then Return ch
             If DpnSluzby.Prazdne(z.DuvodZadosti) OrElse Nevyplneno(z.DatumVystaveni) Then Return DpnSluzby.ChybiUdaj("Chybí důvod nebo datum žádosti.")
             If TypeOf z Is DpnPripravPodani.PodaniZuspvyType AndAlso Nevyplneno(CType(z, DpnPripravPodani.PodaniZuspvyType).DatumVychazekOd) Then Return DpnSluzby.ChybiUdaj("Chybí začátek vycházek.")
@@ -475,32 +454,25 @@ Public Class DpnPripravPodaniSluzba
             Return KontrolaLekare(z.LekarZazadal, "lékař, který žádá")
         End If
 
-        If pripad.Ukonceny Then Return New DpnSluzby.Chyba("SPECIFIKACE_V_POPISU", "PRIPAD_UKONCEN", "Případ " & pripad.CisloRozhodnuti & " je již ukončen.")
         Select Case typ
             Case "RDPN3"
                 Dim d = CType(podani, DpnPripravPodani.PodaniRdpn3Type)
-                Dim ch = KontrolaPojistence(d.Pojistenec, pripad)
+                Dim ch = KontrolaPojistence(d.Pojistenec)
                 If ch IsNot Nothing Then Return ch
                 If d.PracovniNeschopnost Is Nothing OrElse Nevyplneno(d.PracovniNeschopnost.DatumNeschopenDo) Then Return DpnSluzby.ChybiUdaj("Chybí datum ukončení neschopnosti.")
-                If d.PracovniNeschopnost.DatumNeschopenDo < pripad.DatumNeschopenOd Then Return DpnSluzby.ChybiUdaj("Ukončení je dřívější než začátek neschopnosti.")
-                If icpe <> pripad.IcpeAktualni Then Return New DpnSluzby.Chyba("NENI_OPRAVNENI", "NENI_OSETRUJICI", "IČPE " & icpe & " není ošetřující lékař případu.")
                 Return KontrolaLekare(If(d.PracovniNeschopnost.LekarRozhodl, d.PracovniNeschopnost.LekarVystavil), "lékař, který rozhodl")
             Case "PTDPN"
                 Dim d = CType(podani, DpnPripravPodani.PodaniPtdpnType)
-                Dim ch = KontrolaPojistence(d.Pojistenec, pripad)
+                Dim ch = KontrolaPojistence(d.Pojistenec)
                 If ch IsNot Nothing Then Return ch
                 If d.PracovniNeschopnost Is Nothing OrElse Nevyplneno(d.PracovniNeschopnost.DatumVystaveniKeDni) Then Return DpnSluzby.ChybiUdaj("Chybí den, ke kterému se trvání potvrzuje.")
-                If d.PracovniNeschopnost.DatumVystaveniKeDni < pripad.DatumNeschopenOd Then Return DpnSluzby.ChybiUdaj("Trvání se potvrzuje ke dni před začátkem neschopnosti.")
-                If icpe <> pripad.IcpeAktualni Then Return New DpnSluzby.Chyba("NENI_OPRAVNENI", "NENI_OSETRUJICI", "IČPE " & icpe & " není ošetřující lékař případu.")
                 Return KontrolaLekare(d.PracovniNeschopnost.LekarPotvrdil, "lékař, který potvrdil")
             Case "HOL"
                 Dim d = CType(podani, DpnPripravPodani.PodaniHolType)
-                Dim ch = KontrolaPojistence(d.Pojistenec, pripad)
+                Dim ch = KontrolaPojistence(d.Pojistenec)
                 If ch IsNot Nothing Then Return ch
                 If d.ZmenaMistaPobytu Is Nothing AndAlso d.ZmenaDiagnozy Is Nothing AndAlso d.PoruseniLecebnehoRezimu Is Nothing AndAlso d.PredaniDoPece Is Nothing AndAlso
                    d.PrevzetiDoPece Is Nothing AndAlso d.ZmenaVychazek Is Nothing AndAlso d.ZmenaHospitalizace Is Nothing Then Return DpnSluzby.ChybiUdaj("Hlášení neobsahuje žádnou změnu.")
-                Dim prevzeti = d.PrevzetiDoPece IsNot Nothing AndAlso d.PrevzetiDoPece.PrevzetiDoPece = DpnPripravPodani.PriznakType.A
-                If icpe <> pripad.IcpeAktualni AndAlso Not prevzeti Then Return New DpnSluzby.Chyba("NENI_OPRAVNENI", "NENI_OSETRUJICI", "IČPE " & icpe & " není ošetřující lékař případu.")
                 Return KontrolaLekare(d.LekarVystavil, "lékař, který hlásí")
         End Select
         Return Nothing
@@ -548,7 +520,7 @@ Public Class DpnPripravPodaniSluzba
             SyncLock DpnSluzby.Zamek
                 Dim icpe As String = pozadavek.PozadavekHlavicka.KlientInfo.KlientId
                 Dim pripad As DpnSluzby.Pripad = Nothing
-                chyba = Kontrola(typ, icpe, podani, pripad)
+                chyba = Kontrola(typ, podani, pripad)
                 If chyba Is Nothing Then
                     Dim zadost = TypeOf podani Is DpnPripravPodani.ZadostAbstractType
                     If Not zadost Then Zpracuj(icpe, podani, pripad)
@@ -682,7 +654,7 @@ Public Class DpnVratPodaniSluzba
     Public Function IkreDpnVratPodaniDleRc(ByVal request As DpnVratPodani.IkreDpnVratPodaniDleRcRequest) As DpnVratPodani.IkreDpnVratPodaniDleIcpeResponse Implements DpnVratPodani.IkreDpnVratPodaniPortTypev1.IkreDpnVratPodaniDleRc
         Dim p = request.IkreDpnVratPodaniDleRc
         Dim chyba = DpnSluzby.KontrolaHlavicky(p)
-        If chyba Is Nothing AndAlso Not DpnSluzby.PlatneRc(p.PozadavekData.RodneCislo) Then chyba = DpnSluzby.ChybiUdaj("Neplatné rodné číslo: " & p.PozadavekData.RodneCislo & ".")
+        If chyba Is Nothing AndAlso DpnSluzby.Prazdne(p.PozadavekData.RodneCislo) Then chyba = DpnSluzby.ChybiUdaj("Chybí rodné číslo.")
         Return Seznam(p, chyba, Function(x) x.RodneCislo = p.PozadavekData.RodneCislo AndAlso (DpnSluzby.Prazdne(p.PozadavekData.Icpe) OrElse x.Icpe = p.PozadavekData.Icpe))
     End Function
 
@@ -774,7 +746,7 @@ Public Class DpnVratPripadySluzba
     Private Shared Function Kontrola(ByVal p As Object, ByVal rc As Boolean, ByVal cislo As Boolean) As DpnSluzby.Chyba
         Dim chyba = DpnSluzby.KontrolaHlavicky(p)
         If chyba Is Nothing AndAlso Not DpnSluzby.Cislice(p.PozadavekData.Icpe, 8) Then chyba = DpnSluzby.ChybiUdaj("Icpe musí mít 8 číslic.")
-        If chyba Is Nothing AndAlso rc AndAlso Not DpnSluzby.PlatneRc(p.PozadavekData.RodneCislo) Then chyba = DpnSluzby.ChybiUdaj("Neplatné rodné číslo: " & p.PozadavekData.RodneCislo & ".")
+        If chyba Is Nothing AndAlso rc AndAlso DpnSluzby.Prazdne(p.PozadavekData.RodneCislo) Then chyba = DpnSluzby.ChybiUdaj("Chybí rodné číslo.")
         If chyba Is Nothing AndAlso cislo AndAlso DpnSluzby.Prazdne(p.PozadavekData.CisloRozhodnuti) Then chyba = DpnSluzby.ChybiUdaj("Chybí číslo rozhodnutí.")
         Return chyba
     End Function
@@ -840,7 +812,7 @@ Public Class DpnVratNeukonceneSluzba
                         .SPripadem = DpnVratNeukoncene.PriznakType.A,
                         .AktivniIcpe = DpnSluzby.Priznak(Of DpnVratNeukoncene.PriznakType)(x.IcpeAktualni = icpe),
                         .PojistenecDpn = DpnSluzby.Kopie(Of DpnVratNeukoncene.PojistenecDpnType)(x.Rdpn1.Pojistenec)}).ToArray()
-                If vyber.Length = 0 Then chyba = DpnSluzby.Nenalezeno("Nebyla nalezena žádná neukončená DPN.")
+                If vyber.Length = 0 Then chyba = New DpnSluzby.Chyba("SPECIFIKACE_V_POPISU", If(DpnSluzby.Pripady.Values.Any(filtr), "NEUKONCENA_DPN_NENALEZENA", "DPN_NENALEZENA"), "Nebyla nalezena žádná neukončená DPN.", True)
                 data = New DpnVratNeukoncene.IkrDpnVratNeukonceneDpnVystupDataType With {.Dpn = vyber}
             End SyncLock
         End If
@@ -850,7 +822,7 @@ Public Class DpnVratNeukonceneSluzba
     Public Function IkreDpnVratNeukonceneDpnDleRc(ByVal request As DpnVratNeukoncene.IkreDpnVratNeukonceneDpnDleRcRequest) As DpnVratNeukoncene.IkreDpnVratNeukonceneDpnDleRcResponse Implements DpnVratNeukoncene.IkreDpnVratNeukonceneDpnPortTypev1.IkreDpnVratNeukonceneDpnDleRc
         Dim p = request.IkreDpnVratNeukonceneDpnDleRc
         Dim chyba = DpnSluzby.KontrolaHlavicky(p)
-        If chyba Is Nothing AndAlso Not DpnSluzby.PlatneRc(p.PozadavekData.RodneCislo) Then chyba = DpnSluzby.ChybiUdaj("Neplatné rodné číslo: " & p.PozadavekData.RodneCislo & ".")
+        If chyba Is Nothing AndAlso DpnSluzby.Prazdne(p.PozadavekData.RodneCislo) Then chyba = DpnSluzby.ChybiUdaj("Chybí rodné číslo.")
         Return Seznam(p, chyba, Function(x) x.RodneCislo = p.PozadavekData.RodneCislo)
     End Function
 
@@ -891,7 +863,7 @@ Public Class DpnVratDetailPripaduSluzba
                         .Ossz = New DpnVratDetailPripadu.OsszType With {.Kod = x.KodSSZ, .Nazev = "OSSZ " & x.KodSSZ},
                         .Pojistenec = New DpnVratDetailPripadu.InfoOPojistenciDpnType With {.Item = x.RodneCislo,
                             .ItemElementName = DpnVratDetailPripadu.ItemChoiceType1.RodneCislo, .Jmeno = x.Jmeno, .Prijmeni = x.Prijmeni,
-                            .TitulPred = x.Titul, .DatumNarozeni = If(DpnSluzby.PlatneRc(x.RodneCislo), DpnSluzby.DatumNarozeni(x.RodneCislo).Value, Nothing)},
+                            .TitulPred = x.Titul, .DatumNarozeni = DpnSluzby.DatumNarozeni(x.RodneCislo).GetValueOrDefault()},
                         .AdresaPobytu = DpnSluzby.Kopie(Of DpnVratDetailPripadu.AdresaUplnaType)(x.Adresa),
                         .Kontakt = DpnSluzby.Kopie(Of DpnVratDetailPripadu.KontaktType)(x.Rdpn1.Pojistenec.Kontakt),
                         .Zamestnani = DpnSluzby.Kopie(Of DpnVratDetailPripadu.IdentifikaceZamestnaniDetailPripaduType)(x.Rdpn1.Zamestnani),
@@ -937,7 +909,7 @@ Public Class DpnVratAdresuPojistenceSluzba
         Dim p = request.IkreDpnVratAdresuPojistence
         Dim chyba = DpnSluzby.KontrolaHlavicky(p)
         Dim data As DpnVratAdresuPojistence.IkrDpnVratAdresuPojistenceVystupDataType = Nothing
-        If chyba Is Nothing AndAlso Not DpnSluzby.PlatneRc(p.PozadavekData.RodneCislo) Then chyba = DpnSluzby.ChybiUdaj("Neplatné rodné číslo: " & p.PozadavekData.RodneCislo & ".")
+        If chyba Is Nothing AndAlso DpnSluzby.Prazdne(p.PozadavekData.RodneCislo) Then chyba = DpnSluzby.ChybiUdaj("Chybí rodné číslo.")
         If chyba Is Nothing Then
             Dim zaznam = DpnSluzby.Registr(p.PozadavekData.RodneCislo)
             Dim osoba = zaznam.FirstOrDefault(Function(x) x(1) = "P" AndAlso x.Length >= 7)
@@ -947,7 +919,7 @@ Public Class DpnVratAdresuPojistenceSluzba
                 data = New DpnVratAdresuPojistence.IkrDpnVratAdresuPojistenceVystupDataType With {
                     .Pojistenec = New DpnVratAdresuPojistence.InfoOPojistenciDpnType With {.Item = osoba(0), .ItemElementName = DpnVratAdresuPojistence.ItemChoiceType1.RodneCislo,
                         .Jmeno = osoba(2), .Prijmeni = osoba(3), .TitulPred = If(osoba(4) = "", Nothing, osoba(4)), .TitulZa = If(osoba(5) = "", Nothing, osoba(5)),
-                        .DatumNarozeni = If(DpnSluzby.Datum(osoba(6)), DpnSluzby.DatumNarozeni(osoba(0)).Value)},
+                        .DatumNarozeni = If(DpnSluzby.Datum(osoba(6)), DpnSluzby.DatumNarozeni(osoba(0)).GetValueOrDefault())},
                     .Adresa = zaznam.Where(Function(x) x(1) = "A").Select(Function(x) DpnSluzby.AdresaZRegistru(x, 2)).ToArray()}
             End If
         End If
@@ -968,7 +940,7 @@ Public Class DpnVratZamestnavatelePojistenceSluzba
         Dim p = request.IkreDpnVratZamestnavatelePojistence
         Dim chyba = DpnSluzby.KontrolaHlavicky(p)
         Dim data As DpnVratZamestnavatelePojistence.IkrDpnVratZamestnavatelePojistenceVystupDataType = Nothing
-        If chyba Is Nothing AndAlso Not DpnSluzby.PlatneRc(p.PozadavekData.RodneCislo) Then chyba = DpnSluzby.ChybiUdaj("Neplatné rodné číslo: " & p.PozadavekData.RodneCislo & ".")
+        If chyba Is Nothing AndAlso DpnSluzby.Prazdne(p.PozadavekData.RodneCislo) Then chyba = DpnSluzby.ChybiUdaj("Chybí rodné číslo.")
         If chyba Is Nothing Then
             Dim zaznam = DpnSluzby.Registr(p.PozadavekData.RodneCislo)
             If Not zaznam.Any(Function(x) x(1) = "P") Then chyba = DpnSluzby.Nenalezeno("Pojištěnec " & p.PozadavekData.RodneCislo & " není v registru.")

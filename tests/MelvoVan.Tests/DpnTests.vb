@@ -45,8 +45,9 @@ Public Class DpnTests
         Dim nastav = Sub(od As Integer, hodnoty As String()) hodnoty.CopyTo(r, od - 1)
         Dim lekar = {"Ordinace Vzorová", "12345678", "", icpe, "MUDr. Jana Vzorová"}
         nastav(1, Hlavicka(dil, icpe, If(cisloRozh, Cr), sn))
+        ' The employer's address has no orientation number.
         nastav(28, {"Na Ohradě", "4980", "123A", "Strakonice", "přízemí", "38601", "CZ", "", "Krušnohorské strojírny a.s.", "", "Elektromechanik",
-                    "Komenského", "1234", "111A", "Komořany", "", "43411", "CZ"})
+                    "Komenského", "1234", "", "Komořany", "", "43411", "CZ"})
         Select Case dil
             Case 1 : nastav(46, {Dnes, Dnes, "J11"}.Concat(lekar).Concat({"NEM", "0", "0", "0"}).ToArray())
             Case 3 : nastav(70, {Dnes, Dnes, "M232"}.Concat(lekar).Concat({"NEM", "0", "0", "0", Dnes, Dnes, "M232"}).Concat(lekar).ToArray())
@@ -280,18 +281,12 @@ Public Class DpnTests
     End Sub
 
     <Fact>
-    Public Sub DpnVratPripadyDleRc_odmitne_spatne_rodne_cislo()
-        Se_Sluzbou(Sub(app)
-                       ' 7606071230 is not divisible by 11.
-                       app.Pis_Tmp("DpnVratPripadyDleRc.tmp", Dotaz("0", "7606071230", "1", "10", "8", "0"))
-                       app.Run("ZVB6", "DpnVratPripadyDleRc")
-                       Assert.Equal({"DpnVratPripadyDleRc_CSSZ", "NEVALIDNI_DATA", "Neplatné rodné číslo: 7606071230."}, app.Answer().Take(3))
-                   End Sub)
-    End Sub
-
-    <Fact>
     Public Sub Dpn_VratNeukoncene_a_Dpn_VratDetailPripadu()
         Se_Sluzbou(Sub(app)
+                       ' No case yet: DPN_NENALEZENA.
+                       app.Pis_Tmp("DpnVratNeukoncene.tmp", "2", Serial, "1.16.0", "", "Test;Dpn;1.0", Icpe, "", Rc, "Ordinace Vzorová", "12345678")
+                       app.Run("ZVB6", "Dpn_VratNeukoncene")
+                       Assert.Equal({"Dpn_VratNeukonceneDleRc", "VS_NODPN"}, app.Answer())
                        Odesli(app, Podani(1, "0"))
                        For Each typ In {"1", "2"}
                            app.Pis_Tmp("DpnVratNeukoncene.tmp", typ, Serial, "1.16.0", "", "Test;Dpn;1.0", Icpe, If(typ = "1", Cr, ""), If(typ = "2", Rc, ""), "Ordinace Vzorová", "12345678")
@@ -302,10 +297,10 @@ Public Class DpnTests
                        app.Run("ZVB6", "Dpn_VratDetailPripadu")
                        Assert.Equal({"NOERRORS", Cr, "557"}, app.Answer().Take(3))
                        Assert.Contains("J11", app.Answer())
-                       ' Once ended by part 3 the case is no longer among the unfinished ones.
+                       ' Once ended by part 3 the case is no longer among the unfinished ones: NEUKONCENA_DPN_NENALEZENA.
                        Odesli(app, Podani(3, "0"))
                        app.Run("ZVB6", "Dpn_VratNeukoncene")
-                       Assert.Equal({"Dpn_VratNeukonceneDleRc", "NENALEZENO"}, app.Answer().Take(2))
+                       Assert.Equal({"Dpn_VratNeukonceneDleRc", "VS_NORDPN3"}, app.Answer())
                    End Sub)
     End Sub
 

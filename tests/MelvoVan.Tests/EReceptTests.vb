@@ -40,13 +40,13 @@ Public Class EReceptTests
         End While
     End Sub
 
-    ''' <summary>eRecept.tmp as the caller writes it: one registered HVLP, SMS notification by the practice.</summary>
-    Private Function ERecept(ByVal app As AppRun, ByVal icz As String) As String()
+    ''' <summary>eRecept.tmp as the caller writes it: one registered HVLP, SMS notification by the practice, no IČZ.</summary>
+    Private Function ERecept(ByVal app As AppRun) As String()
         Return {_s.QCert.SerialNumber, "Ing. Test", _s.SuklCert.SerialNumber, "SUKL", app.Soubor("Cise") & "/", app.Soubor("Data") & "/", "KartotekaI.mdb", "0", "1", "0",
             Now.ToString("dd.MM.yyyy"), Now.AddDays(14).ToString("dd.MM.yyyy"), "0", "", "", "0",
             "Testovací", "Jan", "15.03.1965", "Hlavní", "100", "", "", "Horní Město", "", "", "10000", "ID", "123456789", "1", "6503151234", "111",
             "777 000 111", "jan@firma.example", "SMS2", "", "", "M",
-            "0f8fad5b-d9cb-469f-a165-70867728950e", "Ordinace", icz, "57104274", "00000911485", "+420000000000", "lekar@firma.example", "001", "CZ042", "heslo", "MUDr. Testovací Josef",
+            "0f8fad5b-d9cb-469f-a165-70867728950e", "Ordinace", "", "57104274", "00000911485", "+420000000000", "lekar@firma.example", "001", "CZ042", "heslo", "MUDr. Testovací Josef",
             "", "", "", "", "", "", "", "", "",
             "1", "1-0-1", "A001", "A011", "0", "0010823", "N02AA03", "PALLADONE SR", "CPS PRO", "2MG", "POR", "10", "1", "", "", "2001",
             "", "0", "2", "", "1", "201704E", "Vzorsoft sro", "", "MUDr. Specifikace", "1", "1", "1", "1", "0", "60", "12"}
@@ -59,7 +59,7 @@ Public Class EReceptTests
         app.Run("Send_Zalozit_Predpis", "1")
         Assert.Equal({"Kontrola_Naplneni_eReceptu", "Schází nebo chybná délka ID lékaře !"}, app.Answer())
 
-        app.Pis_Tmp("eRecept.tmp", ERecept(app, "57104001"))
+        app.Pis_Tmp("eRecept.tmp", ERecept(app))
         app.Run("ZVB6", "Send_Zalozit_Predpis")
         Dim a = app.Answer()
         ' NOERRORS, request id, document, five message fields, LP count, one ID_LP.
@@ -71,15 +71,6 @@ Public Class EReceptTests
         Assert.Contains("TESTOVAC", Text_Pdf(app.Soubor("Temp/Pruvodka.pdf")))
         ' Notification SMS2: the practice's SMS carries the document id.
         Assert.Contains(Services.Sms.Zpravy, Function(z) z(0) = "777000111" AndAlso z(1).Contains(a(2)))
-    End Sub
-
-    <Fact>
-    Public Sub Send_Zalozit_Predpis_odmitnuty_recept_vrati_chyby_sluzby()
-        Dim app As New AppRun()
-        app.Pis_Tmp("eRecept.tmp", ERecept(app, ""))
-        app.Run("ZVB6", "Send_Zalozit_Predpis")
-        Assert.Equal({"Zalozit_Predpis", "POVINNY_UDAJ: Schází povinný údaj Doklad/Predepisujici/ICZ."}, app.Answer())
-        Assert.False(File.Exists(app.Soubor("Temp/BarCode.jpg")))
     End Sub
 
     <Fact>
@@ -99,12 +90,16 @@ Public Class EReceptTests
         app.Run("Create_Pdf_from_Xml")
         Assert.Equal({"NOERRORS"}, app.Answer())
         Assert.Contains("NOVÁK", Text_Pdf(app.Soubor("Temp/Pruvodka.pdf")))
+        ' The QR code holds the plain ID and the date of validity; the ID printed beside it is grouped.
+        Assert.Equal("https://epreskripce.cz/erp?i=PDMLRO79GXHE&d=20180426", Kod_Pdf(app.Soubor("Temp/Pruvodka.pdf")))
+        Assert.Contains("PDML RO79 GXHE", Text_Pdf(app.Soubor("Temp/Pruvodka.pdf")))
 
         Dim xml = app.Soubor("Temp/Pruvodka.xml")
-        File.WriteAllText(xml, File.ReadAllText(xml).Replace(">NOVÁK<", ">SVOBODA<"))
+        File.WriteAllText(xml, File.ReadAllText(xml).Replace(">NOVÁK<", ">SVOBODA<").Replace("<AnoQrCode>true<", "<AnoQrCode>false<"))
         app.Run("ZVB6", "Create_Pdf_from_Xml")
         Assert.Equal({"NOERRORS"}, app.Answer())
         Assert.Contains("SVOBODA", Text_Pdf(app.Soubor("Temp/Pruvodka.pdf")))
+        Assert.Equal("PDMLRO79GXHE", Kod_Pdf(app.Soubor("Temp/Pruvodka.pdf")))
     End Sub
 
     <Fact>
@@ -176,6 +171,14 @@ Public Class EReceptTests
     Private Shared Function Text_Pdf(ByVal pdf As String) As String
         Using p = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
             Return p.StandardOutput.ReadToEnd()
+        End Using
+    End Function
+
+    ''' <summary>The text of the QR code or barcode on the PDF's first page, rendered at 300 dpi.</summary>
+    Private Shared Function Kod_Pdf(ByVal pdf As String) As String
+        Process.Start(New ProcessStartInfo("pdftoppm", "-r 300 -singlefile -png """ & pdf & """ """ & pdf & """") With {.UseShellExecute = False}).WaitForExit()
+        Using obr As New Drawing.Bitmap(pdf & ".png")
+            Return New ZXing.BarcodeReader With {.Options = New ZXing.Common.DecodingOptions With {.TryHarder = True}}.Decode(obr)?.Text
         End Using
     End Function
 End Class

@@ -231,10 +231,10 @@ Public Module ClassFce
         Return Not String.IsNullOrEmpty(inStr) AndAlso inStr.All(Function(c) c >= "0"c AndAlso c <= "9"c)
     End Function
     ''' <summary>
-    ''' Orientation number: at most 4 digits, or at most 3 digits and one letter without diacritics.
+    ''' Orientation number: empty, at most 4 digits, or at most 3 digits and one letter without diacritics.
     ''' </summary>
     Public Function Test_CisOri(ByVal inCisOri As String) As Boolean
-        Return Regex.IsMatch(MyStr(inCisOri, True), "^([0-9]{1,4}|[0-9]{1,3}[A-Za-z])$")
+        Return Regex.IsMatch(MyStr(inCisOri, True), "^([0-9]{0,4}|[0-9]{1,3}[A-Za-z])$")
     End Function
     ''' <summary>
     ''' Decision number: 17 digits and a digit or a letter E-Z except K (DPN all digits, NP e.g.

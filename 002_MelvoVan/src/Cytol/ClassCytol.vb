@@ -228,9 +228,9 @@ Public Class ClassCytol
                         e.Graphics.DrawString(.Dodb, myBolder, Brushes.Black, _zleva + 105, _shora + radaY - 1)
                         ' Exactly one of the two options is circled, chosen by bit 2^0 of Hpv.
                         If _hpv(0).ToUpperInvariant = "X" Then
-                            e.Graphics.DrawEllipse(myPen, 65, 55, 7, 5)
+                            e.Graphics.DrawEllipse(myPen, _zleva + 65, _shora + 55, 7, 5)
                         Else
-                            e.Graphics.DrawEllipse(myPen, 65 + 9, 55, 7, 5)
+                            e.Graphics.DrawEllipse(myPen, _zleva + 65 + 9, _shora + 55, 7, 5)
                         End If
                         e.Graphics.DrawString(.RokHpv, myBolder, Brushes.Black, _zleva + 120, _shora + 56 - 1)
                         e.Graphics.DrawString(_hpv(1), myBolder, Brushes.Black, _zleva + 120 + 45, _shora + 56)

@@ -1460,6 +1460,7 @@ Public Class ClassPdfPruv
                         myGraph.DrawText(myPdfFont_Arial, 10, Vlevo(15), Zhora(32), PdfFileWriter.TextJustify.Left, Uprav_Telef(.Telef))
 
                         ' ID Dokladu - zmena formatu na skupiny po 4 znacich
+                        Dim idDokladu As String = .IdDokladu
                         .IdDokladu = Uprav_IDDokladu(.IdDokladu)
 
                         If .AnoQrCode Then
@@ -1469,7 +1470,7 @@ Public Class ClassPdfPruv
                             myGraph.DrawText(myPdfFontBold_Arial, 12, 31 + .OdLeva, Zhora(51.5), PdfFileWriter.TextJustify.Center, .IdDokladu)
 
                             ' QR Code url
-                            Dim url As String = "https://epreskripce.cz/erp?i=" & .IdDokladu & "&d=" & Now.ToString("yyyyMMdd")
+                            Dim url As String = "https://epreskripce.cz/erp?i=" & idDokladu & "&d=" & DateValue(.PlatnostDo).ToString("yyyyMMdd")
 
                             ' vytvor QR code
                             Dim qrCode As PdfFileWriter.PdfQRCode = New PdfFileWriter.PdfQRCode(myDoc, url, PdfFileWriter.ErrorCorrection.H, 4)
@@ -1492,7 +1493,7 @@ Public Class ClassPdfPruv
                             myGraph.DrawText(myPdfFontBold_Arial, 12, 45 + .OdLeva, Zhora(44), PdfFileWriter.TextJustify.Center, .IdDokladu)
 
                             ' Barcode                         
-                            Dim barcode As PdfFileWriter.Barcode39 = New PdfFileWriter.Barcode39(.IdDokladu)
+                            Dim barcode As PdfFileWriter.Barcode39 = New PdfFileWriter.Barcode39(idDokladu)
                             ' The barcode is centred on the frame middle with its bottom at
                             ' Zhora(59), a 0.25 mm narrow bar and an 11 mm height. The ID text is
                             ' drawn separately above it at Zhora(44).
