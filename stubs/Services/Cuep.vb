@@ -4,17 +4,19 @@ Imports System.ServiceModel.Channels
 Imports System.ServiceModel.Description
 Imports System.ServiceModel.Dispatcher
 Imports System.Xml
+Imports PdfSharp.Drawing
+Imports PdfSharp.Fonts
 Imports Services.CUEPService
 
 ' Stand-in of the CUEP voucher service of SUKL (ePoukazy; contract CUEPService.CuepWebServiceSoap,
 ' XmlSerializer message contracts): Mono WCF ServiceHost, BasicHttpBinding, 127.0.0.1 port Ports.Cuep,
 ' path /cuep. ZalozitPoukaz checks the XML signature HackBehavior puts into the request element and the
-' voucher's required fields, numbers the voucher and its items and keeps it in memory; ZrusitPoukaz,
-' NacistPoukaz, ZmenitStavPoukazu, ZalozitVydej and StahnoutPruvodku (a PDF written from the held
-' voucher) work on what it holds; AppPing/AppPingZEP answer with the time received. A rejection goes
-' back as a SOAP fault, the error route the ePoukazy code reads, with the Chyba list as its detail.
-' Other operations answer a fault.
-' SoapPomoc below (host, signature check, copying by name, PDF) also serves Cuzo.vb.
+' voucher's required fields, numbers the voucher and its items and keeps it in memory in the state
+' the request gives; ZrusitPoukaz, NacistPoukaz, ZmenitStavPoukazu, ZalozitVydej and StahnoutPruvodku
+' (a PDF written from the held voucher) work on what it holds; AppPing/AppPingZEP answer with the time
+' received. A rejection goes back as a SOAP fault, the error route the ePoukazy code reads, with the
+' Chyba list as its detail. Other operations answer a fault.
+' SoapPomoc below (host, signature check, copying by name, PDF) also serves Cuzo.vb; its PDF also Isin.vb.
 Public Class Cuep
     Private Shared _host As ServiceHost
 
@@ -113,7 +115,7 @@ Public Class CuepSluzba
         End If
         If chyby.Count > 0 Then Throw Odmitnuti(chyby)
         Dim odp As New ulozeni_dokladu_odpoved_type With {.ZpravaOdpoved = Odpoved(dotaz?.Zprava)}
-        Dim p As New PoukazZaznam With {.IdDokladu = NoveCislo("EP"), .Doklad = d}
+        Dim p As New PoukazZaznam With {.IdDokladu = NoveCislo("EP"), .Doklad = d, .Stav = SoapPomoc.Prenes(d.StavPoukazu, GetType(stav_elektronickeho_poukazu))}
         Dim zp = Polozky(d)
         For i = 0 To zp.Length - 1
             p.IdZp.Add(p.IdDokladu & (i + 1).ToString("D2"))
@@ -567,35 +569,24 @@ Public Class SoapPomoc
         Return cil
     End Function
 
-    ''' <summary>A plain PDF (A4, Helvetica 10 pt, 60 lines a page) with the given lines, diacritics left out.</summary>
+    ''' <summary>
+    ''' A plain PDF (A4, 10 pt, 60 lines a page) with the given lines, made by PDFsharp in the font its
+    ''' package ships (Segoe WP, through its FailsafeFontResolver), so no font need be installed.
+    ''' </summary>
     Public Shared Function Pdf(ByVal radky As IEnumerable(Of String)) As Byte()
-        Dim stranky = radky.Select(Function(r, i) New With {r, i}).GroupBy(Function(x) x.i \ 60, Function(x) x.r).ToList()
-        Dim objekty As New List(Of String) From {"<< /Type /Catalog /Pages 2 0 R >>", "", "<< /Type /Font /Subtype /Type1 /BaseFont /Helvetica /Encoding /WinAnsiEncoding >>"}
-        Dim kids As New List(Of String)
-        For Each s In stranky
-            Dim obsah As New StringBuilder("BT /F1 10 Tf 50 800 Td 13 TL")
-            For Each r In s
-                Dim t = New String((If(r, "")).Normalize(NormalizationForm.FormD).Where(Function(ch) Globalization.CharUnicodeInfo.GetUnicodeCategory(ch) <> Globalization.UnicodeCategory.NonSpacingMark AndAlso AscW(ch) < 128).ToArray())
-                obsah.Append(" (" & t.Replace("\", "\\").Replace("(", "\(").Replace(")", "\)") & ") '")
-            Next
-            obsah.Append(" ET")
-            objekty.Add("<< /Length " & obsah.Length & " >>" & vbLf & "stream" & vbLf & obsah.ToString() & vbLf & "endstream")
-            objekty.Add("<< /Type /Page /Parent 2 0 R /MediaBox [0 0 595 842] /Resources << /Font << /F1 3 0 R >> >> /Contents " & objekty.Count & " 0 R >>")
-            kids.Add(objekty.Count & " 0 R")
+        If GlobalFontSettings.FontResolver Is Nothing Then GlobalFontSettings.FontResolver = New PdfSharp.Snippets.Font.FailsafeFontResolver()
+        Dim doc As New PdfSharp.Pdf.PdfDocument
+        Dim pismo As New XFont("Segoe WP", 10)
+        For Each stranka In radky.Select(Function(r, i) New With {r, i}).GroupBy(Function(x) x.i \ 60)
+            Using g = XGraphics.FromPdfPage(doc.AddPage())
+                For Each x In stranka
+                    g.DrawString(If(x.r, ""), pismo, XBrushes.Black, 50, 50 + (x.i Mod 60) * 13)
+                Next
+            End Using
         Next
-        objekty(1) = "<< /Type /Pages /Kids [" & String.Join(" ", kids) & "] /Count " & kids.Count & " >>"
-        Dim pdfText As New StringBuilder("%PDF-1.4" & vbLf)
-        Dim posuny As New List(Of Integer)
-        For i = 0 To objekty.Count - 1
-            posuny.Add(pdfText.Length)
-            pdfText.Append((i + 1) & " 0 obj" & vbLf & objekty(i) & vbLf & "endobj" & vbLf)
-        Next
-        Dim xref = pdfText.Length
-        pdfText.Append("xref" & vbLf & "0 " & (objekty.Count + 1) & vbLf & "0000000000 65535 f " & vbLf)
-        For Each p In posuny
-            pdfText.Append(p.ToString("D10") & " 00000 n " & vbLf)
-        Next
-        pdfText.Append("trailer" & vbLf & "<< /Size " & (objekty.Count + 1) & " /Root 1 0 R >>" & vbLf & "startxref" & vbLf & xref & vbLf & "%%EOF" & vbLf)
-        Return Encoding.ASCII.GetBytes(pdfText.ToString())
+        Using ms As New MemoryStream
+            doc.Save(ms)
+            Return ms.ToArray()
+        End Using
     End Function
 End Class

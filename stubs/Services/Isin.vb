@@ -327,7 +327,7 @@ Public Class Isin
                                  {"jmenoAPrijmeniUzivatele", "NRZP " & nrzp}}
     End Function
 
-    ''' <summary>One-page PDF (Helvetica, text without diacritics) listing the vaccination and its doses.</summary>
+    ''' <summary>PDF (SoapPomoc.Pdf) listing the vaccination and its doses.</summary>
     Private Shared Function Certifikat(ByVal v As JObject) As Byte()
         Dim p = Pacient(v.Value(Of String)("pacientId"))
         Dim radky As New List(Of String) From {
@@ -341,28 +341,7 @@ Public Class Isin
             i += 1
             radky.Add(i & ". davka: " & d.Value(Of Date)("datumVakcinace").ToString("dd.MM.yyyy") & "  latka " & Bez(d("ockovaciLatkaKod")) & "  sarze " & Bez(d("sarze")))
         Next
-        Dim obsah As New StringBuilder("BT /F1 12 Tf 60 780 Td 16 TL")
-        For Each r In radky
-            obsah.Append(" (" & r.Replace("\", "\\").Replace("(", "\(").Replace(")", "\)") & ") '")
-        Next
-        obsah.Append(" ET")
-        Dim objekty = {"<< /Type /Catalog /Pages 2 0 R >>", "<< /Type /Pages /Kids [3 0 R] /Count 1 >>",
-                       "<< /Type /Page /Parent 2 0 R /MediaBox [0 0 595 842] /Resources << /Font << /F1 4 0 R >> >> /Contents 5 0 R >>",
-                       "<< /Type /Font /Subtype /Type1 /BaseFont /Helvetica >>",
-                       "<< /Length " & obsah.Length & " >>" & vbLf & "stream" & vbLf & obsah.ToString() & vbLf & "endstream"}
-        Dim pdf As New StringBuilder("%PDF-1.4" & vbLf)
-        Dim pozice As New List(Of Integer)
-        For n = 0 To objekty.Length - 1
-            pozice.Add(pdf.Length)
-            pdf.Append((n + 1) & " 0 obj" & vbLf & objekty(n) & vbLf & "endobj" & vbLf)
-        Next
-        Dim xref = pdf.Length
-        pdf.Append("xref" & vbLf & "0 " & (objekty.Length + 1) & vbLf & "0000000000 65535 f " & vbLf)
-        For Each poz In pozice
-            pdf.Append(poz.ToString("0000000000") & " 00000 n " & vbLf)
-        Next
-        pdf.Append("trailer" & vbLf & "<< /Size " & (objekty.Length + 1) & " /Root 1 0 R >>" & vbLf & "startxref" & vbLf & xref & vbLf & "%%EOF" & vbLf)
-        Return Encoding.ASCII.GetBytes(pdf.ToString())
+        Return SoapPomoc.Pdf(radky)
     End Function
 #End Region
 End Class

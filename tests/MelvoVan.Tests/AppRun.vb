@@ -79,7 +79,7 @@ Public Class AppRun
         Return nove.Select(Function(f) Text_Pdf(f)).ToArray()
     End Function
 
-    Private Shared Function Text_Pdf(ByVal pdf As String) As String
+    Public Shared Function Text_Pdf(ByVal pdf As String) As String
         Dim psi As New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         Using p = Process.Start(psi)
             Dim t = p.StandardOutput.ReadToEnd()

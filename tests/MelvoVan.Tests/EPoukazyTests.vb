@@ -68,6 +68,34 @@ Public Class EPoukazyTests
     End Sub
 
     <Fact>
+    Public Sub Send_Zalozit_Poukaz_opticky_posle_obe_polozky()
+        Dim app As New AppRun()
+        app.Run("Send_Zalozit_Poukaz", "2")
+        Dim tmp = app.Soubor("Temp/ZalozitPoukaz.tmp")
+        Dim radky = File.ReadAllLines(tmp, Encoding.Default).ToList()
+        radky(1) = _s.QCertSn
+        radky(3) = _s.SuklSn
+        radky(radky.Count - 5) = "1" ' StavPoukazu CEKA_NA_PODKLADY
+        ' PocZpl (index 48) and the sample's one empty item become two items; Vzdalenost BLIZKO, right sphere -1,5.
+        radky.RemoveRange(48, 9)
+        radky.InsertRange(48, {"2", "1234567", "BRÝLOVÁ ČOČKA", "01", "2", "ks", "1", "0", "", "7654321", "OBRUBA", "02", "1", "ks", "1", "0", ""})
+        radky(66) = "1"
+        radky(69) = "-1,5"
+        File.WriteAllLines(tmp, radky, Encoding.Default)
+        app.Run("ZVB6", "Send_Zalozit_Poukaz")
+        Dim z = app.Answer()
+        Assert.Equal({"NOERRORS", "2"}, {z(0), z(2)})
+        app.Pis_Tmp("NacistPoukaz.tmp", Dotaz(z(1)))
+        app.Run("ZVB6", "Send_Nacist_Poukaz")
+        Dim a = app.Answer()
+        ' The answer carries the type (2) and the state code (5) it read back; the items stay with the voucher.
+        Assert.Equal({"NOERRORS", z(1), "2", "5"}, {a(0), a(1), a(a.Length - 20), a(a.Length - 11)})
+        Dim o = Services.CuepSluzba.Poukazy(z(1)).Doklad.Opticka
+        Assert.Equal({"1234567", "7654321"}, o.ZPL.Select(Function(x) x.Kod))
+        Assert.Equal({optika_vzdalenost.BLIZKO, -1.5D}, {CObj(o.Vzdalenost), o.PraveOko.SferaDioptrie})
+    End Sub
+
+    <Fact>
     Public Sub Send_Nacist_Poukaz_vrati_drzeny_poukaz()
         Dim app As New AppRun()
         Dim id = Zaloz(app)(1)
@@ -118,7 +146,7 @@ Public Class EPoukazyTests
         app.Run("ZVB6", "Send_Stahnout_Pruvodku")
         ' Saved into Doku; opening it in the viewer afterwards fails under Mono (see README).
         Dim pdf = Directory.GetFiles(app.Soubor("Doku"), "PRUVODKA_*.pdf").Single()
-        Assert.Contains("ID poukazu: " & id, File.ReadAllText(pdf))
+        Assert.Contains("ID poukazu: " & id, AppRun.Text_Pdf(pdf))
     End Sub
 
     <Fact>

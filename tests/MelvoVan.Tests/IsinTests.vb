@@ -217,8 +217,7 @@ Public Class IsinTests
         ' The certificate PDF comes from the held vaccination.
         Klik(f, "ButCertifikat")
         Dim pdf = Directory.GetFiles(ClassDekl.GCestaDoku, "VAKCERT_NOVAK_JAN_*.PDF").Single()
-        Assert.StartsWith("%PDF-", File.ReadAllText(pdf))
-        Assert.Contains("sarze AB124", File.ReadAllText(pdf))
+        Assert.Contains("sarze AB124", AppRun.Text_Pdf(pdf))
 
         ' Ending it ends it in ISIN; afterwards no dose is accepted.
         Klik(f, "ButUkoncitVakcinaci")

@@ -232,9 +232,7 @@ Namespace ePoukazy
                                     If a > 0 Then
                                         ReDim .ZPL(a - 1)
                                         For b = 0 To a - 1
-                                            .ZPL(b) = New ulozeni_poukaz_zdrav_prostredek_epo_type
-                                            With .ZPL(b)
-                                            End With 'ZPL(b)
+                                            .ZPL(b) = Fill_Zpl(ePoukaz.Doklad.Foniatricka.Zpl(b))
                                         Next
                                     End If
                                     If Je_Text(ePoukaz.Doklad.Foniatricka.IndikacniSkupina) Then .IndikacniSkupina = MyStr(ePoukaz.Doklad.Foniatricka.IndikacniSkupina, True)
@@ -247,12 +245,17 @@ Namespace ePoukazy
                                     If a > 0 Then
                                         ReDim .ZPL(a - 1)
                                         For b = 0 To a - 1
-                                            .ZPL(b) = New ulozeni_poukaz_zdrav_prostredek_epo_type
-                                            With .ZPL(b)
-                                            End With 'ZPL(b)
+                                            .ZPL(b) = Fill_Zpl(ePoukaz.Doklad.Opticka.Zpl(b))
                                         Next
                                     End If
                                     If Je_Text(ePoukaz.Doklad.Opticka.TypPomucky) Then .TypPomucky = MyStr(ePoukaz.Doklad.Opticka.TypPomucky, True)
+                                    ' Vzdalenost and BifokalniTyp are codes in their enum's order from 0, as Uhrada.
+                                    If Je_Text(ePoukaz.Doklad.Opticka.Vzdalenost) Then .Vzdalenost = MyCInt(ePoukaz.Doklad.Opticka.Vzdalenost) : .VzdalenostSpecified = True
+                                    If Je_Text(ePoukaz.Doklad.Opticka.BifokalniTyp) Then .BifokalniTyp = MyCInt(ePoukaz.Doklad.Opticka.BifokalniTyp) : .BifokalniTypSpecified = True
+                                    If Je_Text(ePoukaz.Doklad.Opticka.AbsorpcniVrstva) Then .AbsorpcniVrstva = MyStr(ePoukaz.Doklad.Opticka.AbsorpcniVrstva, True)
+                                    .PraveOko = Fill_Oko(ePoukaz.Doklad.Opticka.PraveOko)
+                                    .LeveOko = Fill_Oko(ePoukaz.Doklad.Opticka.LeveOko)
+                                    If MyCInt(ePoukaz.Doklad.Opticka.PocSkel) > 0 Then .ProvedeniSkel = ePoukaz.Doklad.Opticka.ProvedeniSkel.Take(MyCInt(ePoukaz.Doklad.Opticka.PocSkel)).ToArray()
                                 End With 'Opticka
 
                             Case 3 'Lecebna pomucka
@@ -269,49 +272,7 @@ Namespace ePoukazy
                                         ' elements, indexed 0 to a - 1.
                                         ReDim .ZPL(a - 1)
                                         For b = 0 To a - 1
-                                            .ZPL(b) = New ulozeni_poukaz_zdrav_prostredek_epo_type
-                                            With .ZPL(b)
-                                                If Je_Text(ePoukaz.Doklad.Lecebna.Zpl(b).Kod) Then .Kod = MyStr(ePoukaz.Doklad.Lecebna.Zpl(b).Kod, True)
-                                                If Je_Text(ePoukaz.Doklad.Lecebna.Zpl(b).Nazev) Then .Nazev = MyStr(ePoukaz.Doklad.Lecebna.Zpl(b).Nazev, True)
-                                                If Je_Text(ePoukaz.Doklad.Lecebna.Zpl(b).Skupina) Then .Skupina = MyStr(ePoukaz.Doklad.Lecebna.Zpl(b).Skupina, True)
-                                                If Je_Text(ePoukaz.Doklad.Lecebna.Zpl(b).Mnozstvi) Then .Mnozstvi = Convert.ToDecimal(MyStr(ePoukaz.Doklad.Lecebna.Zpl(b).Mnozstvi, True))
-                                                If Je_Text(ePoukaz.Doklad.Lecebna.Zpl(b).Mj) Then .MJ = MyStr(ePoukaz.Doklad.Lecebna.Zpl(b).Mj, True)  'Zda nevadi male nebo velke mj
-                                                ' A blank Uhrada becomes "0", which maps to PACIENT.
-                                                ' Codes "0" to "7" map to the uhrada_type values
-                                                ' below. Any other code leaves .Uhrada as it was.
-                                                If Neni_Text(MyStr(ePoukaz.Doklad.Lecebna.Zpl(b).Uhrada, True)) Then ePoukaz.Doklad.Lecebna.Zpl(b).Uhrada = "0"
-                                                If MyStr(ePoukaz.Doklad.Lecebna.Zpl(b).Uhrada, True) = "0" Then
-                                                    .Uhrada = uhrada_type.PACIENT
-                                                ElseIf MyStr(ePoukaz.Doklad.Lecebna.Zpl(b).Uhrada, True) = "1" Then
-                                                    .Uhrada = uhrada_type.UHR1
-                                                ElseIf MyStr(ePoukaz.Doklad.Lecebna.Zpl(b).Uhrada, True) = "2" Then
-                                                    .Uhrada = uhrada_type.UHR2
-                                                ElseIf MyStr(ePoukaz.Doklad.Lecebna.Zpl(b).Uhrada, True) = "3" Then
-                                                    .Uhrada = uhrada_type.UHR3
-                                                ElseIf MyStr(ePoukaz.Doklad.Lecebna.Zpl(b).Uhrada, True) = "4" Then
-                                                    .Uhrada = uhrada_type.PACIENT_ZAM
-                                                ElseIf MyStr(ePoukaz.Doklad.Lecebna.Zpl(b).Uhrada, True) = "5" Then
-                                                    .Uhrada = uhrada_type.UHR1_ZAM
-                                                ElseIf MyStr(ePoukaz.Doklad.Lecebna.Zpl(b).Uhrada, True) = "6" Then
-                                                    .Uhrada = uhrada_type.UHR2_ZAM
-                                                ElseIf MyStr(ePoukaz.Doklad.Lecebna.Zpl(b).Uhrada, True) = "7" Then
-                                                    .Uhrada = uhrada_type.UHR3_ZAM
-                                                End If
-                                                ' Only "1" marks the item as not replaceable.
-                                                ' Anything else sends False, because
-                                                ' NezamenovatSpecified is always True.
-                                                If MyStr(ePoukaz.Doklad.Lecebna.Zpl(b).Nezamenovat, True) = "1" Then
-                                                    .Nezamenovat = True
-                                                    .NezamenovatSpecified = True
-                                                Else
-                                                    .Nezamenovat = False
-                                                    .NezamenovatSpecified = True
-                                                End If
-                                                ' Convert.ToInt64 throws on non-numeric text or on a
-                                                ' value outside the Int64 range, which ends in the
-                                                ' Catch.
-                                                If Je_Text(ePoukaz.Doklad.Lecebna.Zpl(b).IdZpZdroj) Then .ID_ZP_Zdroj = Convert.ToInt64(MyStr(ePoukaz.Doklad.Lecebna.Zpl(b).IdZpZdroj, True))
-                                            End With 'ZPL(b)
+                                            .ZPL(b) = Fill_Zpl(ePoukaz.Doklad.Lecebna.Zpl(b))
                                         Next
                                     End If
                                     'nejspise Cisla 1-5
@@ -434,6 +395,75 @@ Namespace ePoukazy
                 retVal = Nothing
             End Try
 
+            Return retVal
+        End Function
+
+        ''' <summary>
+        ''' One item of the request from zpl, for every voucher type. zpl is passed ByRef because a blank
+        ''' Uhrada is written back into it as "0".
+        ''' </summary>
+        Private Shared Function Fill_Zpl(ByRef zpl As TypZpl) As ulozeni_poukaz_zdrav_prostredek_epo_type
+            Dim retVal As New ulozeni_poukaz_zdrav_prostredek_epo_type
+            With retVal
+                If Je_Text(zpl.Kod) Then .Kod = MyStr(zpl.Kod, True)
+                If Je_Text(zpl.Nazev) Then .Nazev = MyStr(zpl.Nazev, True)
+                If Je_Text(zpl.Skupina) Then .Skupina = MyStr(zpl.Skupina, True)
+                If Je_Text(zpl.Mnozstvi) Then .Mnozstvi = Convert.ToDecimal(MyStr(zpl.Mnozstvi, True))
+                If Je_Text(zpl.Mj) Then .MJ = MyStr(zpl.Mj, True)  'Zda nevadi male nebo velke mj
+                ' A blank Uhrada becomes "0", which maps to PACIENT.
+                ' Codes "0" to "7" map to the uhrada_type values
+                ' below. Any other code leaves .Uhrada as it was.
+                If Neni_Text(MyStr(zpl.Uhrada, True)) Then zpl.Uhrada = "0"
+                If MyStr(zpl.Uhrada, True) = "0" Then
+                    .Uhrada = uhrada_type.PACIENT
+                ElseIf MyStr(zpl.Uhrada, True) = "1" Then
+                    .Uhrada = uhrada_type.UHR1
+                ElseIf MyStr(zpl.Uhrada, True) = "2" Then
+                    .Uhrada = uhrada_type.UHR2
+                ElseIf MyStr(zpl.Uhrada, True) = "3" Then
+                    .Uhrada = uhrada_type.UHR3
+                ElseIf MyStr(zpl.Uhrada, True) = "4" Then
+                    .Uhrada = uhrada_type.PACIENT_ZAM
+                ElseIf MyStr(zpl.Uhrada, True) = "5" Then
+                    .Uhrada = uhrada_type.UHR1_ZAM
+                ElseIf MyStr(zpl.Uhrada, True) = "6" Then
+                    .Uhrada = uhrada_type.UHR2_ZAM
+                ElseIf MyStr(zpl.Uhrada, True) = "7" Then
+                    .Uhrada = uhrada_type.UHR3_ZAM
+                End If
+                ' Only "1" marks the item as not replaceable.
+                ' Anything else sends False, because
+                ' NezamenovatSpecified is always True.
+                If MyStr(zpl.Nezamenovat, True) = "1" Then
+                    .Nezamenovat = True
+                    .NezamenovatSpecified = True
+                Else
+                    .Nezamenovat = False
+                    .NezamenovatSpecified = True
+                End If
+                ' Convert.ToInt64 throws on non-numeric text or on a
+                ' value outside the Int64 range, which ends in the
+                ' Catch.
+                If Je_Text(zpl.IdZpZdroj) Then .ID_ZP_Zdroj = Convert.ToInt64(MyStr(zpl.IdZpZdroj, True))
+            End With
+            Return retVal
+        End Function
+
+        ''' <summary>One eye of the optical voucher; the deviations are codes in their enum's order from 0.</summary>
+        Private Shared Function Fill_Oko(ByVal oko As TypOko) As ulozeni_oko_type
+            Dim retVal As New ulozeni_oko_type
+            With retVal
+                If Je_Text(oko.SferaDioptrie) Then .SferaDioptrie = Convert.ToDecimal(MyStr(oko.SferaDioptrie, True)) : .SferaDioptrieSpecified = True
+                If Je_Text(oko.CylindrDp) Then .CylindrDP = Convert.ToDecimal(MyStr(oko.CylindrDp, True)) : .CylindrDPSpecified = True
+                If Je_Text(oko.CylindrOsa) Then .CylindrOsa = MyCInt(oko.CylindrOsa) : .CylindrOsaSpecified = True
+                If Je_Text(oko.Addice) Then .Addice = Convert.ToDecimal(MyStr(oko.Addice, True)) : .AddiceSpecified = True
+                If Je_Text(oko.OdchylkaVertikalni) Then .OdchylkaVertikalni = MyCInt(oko.OdchylkaVertikalni) : .OdchylkaVertikalniSpecified = True
+                If Je_Text(oko.OdchylkaVertikalniPrisma) Then .OdchylkaVertikalniPrisma = Convert.ToDecimal(MyStr(oko.OdchylkaVertikalniPrisma, True)) : .OdchylkaVertikalniPrismaSpecified = True
+                If Je_Text(oko.OdchylkaHorizontalni) Then .OdchylkaHorizontalni = MyCInt(oko.OdchylkaHorizontalni) : .OdchylkaHorizontalniSpecified = True
+                If Je_Text(oko.OdchylkaHorizontalniPrisma) Then .OdchylkaHorizontalniPrisma = Convert.ToDecimal(MyStr(oko.OdchylkaHorizontalniPrisma, True)) : .OdchylkaHorizontalniPrismaSpecified = True
+                If Je_Text(oko.PrismaDp) Then .PrismaDP = Convert.ToDecimal(MyStr(oko.PrismaDp, True)) : .PrismaDPSpecified = True
+                If Je_Text(oko.PrismaBasis) Then .PrismaBasis = MyCInt(oko.PrismaBasis) : .PrismaBasisSpecified = True
+            End With
             Return retVal
         End Function
 
