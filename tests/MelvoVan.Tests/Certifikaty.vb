@@ -25,7 +25,15 @@ Public Class Certifikaty
             .NotBefore = DateTime.Now.AddDays(-1), .NotAfter = DateTime.Now.AddDays(30)}
         Dim mc As New Mono.Security.X509.X509Certificate(b.Sign(rsa)) With {.RSA = rsa}
         Mono.Security.X509.X509StoreManager.CurrentUser.Personal.Import(mc)
-        Return New X509Certificate2(mc.RawData)
+        Dim cert As New X509Certificate2(mc.RawData)
+        ' Mono reads back no private key for about one certificate in fifty: such a one is made again.
+        Dim store As New X509Store(StoreName.My, StoreLocation.CurrentUser)
+        store.Open(OpenFlags.ReadOnly)
+        Dim sKlicem = store.Certificates.Find(X509FindType.FindByThumbprint, cert.Thumbprint, False)(0).PrivateKey IsNot Nothing
+        store.Close()
+        If sKlicem Then Return cert
+        Odstran(cert)
+        Return Pridej(cn, serial)
     End Function
 
     Public Shared Sub Odstran(ByVal cert As X509Certificate2)
