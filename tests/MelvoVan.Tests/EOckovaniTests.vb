@@ -103,7 +103,7 @@ Public Class EOckovaniTests
         Dim a = Zalozit()
         Assert.Equal("NOERRORS", a(0))
         Dim id = a(1)
-        Assert.True(CuzoSluzba.Zaznamy.ContainsKey(id))
+        Assert.Equal("U07", CuzoSluzba.Zaznamy(id).Doklad.Davka(0).Onemocneni)
         Dim radek = Kartoteka("SELECT PRI, DATNAR, DATAPL, SARZE FROM EOCKOVANI WHERE ID_DOKLADU=?", id).Rows.Cast(Of DataRow).Single()
         Assert.Equal({"Novakova", "01.01.1985", "14.12.2026", "eM2919"}, {radek(0), CDate(radek(1)).ToString("dd.MM.yyyy"), CDate(radek(2)).ToString("dd.MM.yyyy"), radek(3)})
         Assert.Contains(id, File.ReadAllText(_app.Soubor("Data/ID_eOckovani.txt")))
@@ -140,13 +140,15 @@ Public Class EOckovaniTests
         Dim id = Zalozit()(1)
         _app.Pis_Tmp("StahnoutZaznamOckovani.tmp", Hlavicka(Nothing).Concat({id, "", "", "", "", ""}).ToArray())
         _app.Run("ZVB6", "StahnoutZaznamOckovani")
-        Assert.Contains("Zaznam o ockovani " & id, Pdf("ZAZNAM_OCKOVANI_NOVAKOVA_EVA_*.PDF"))
+        Dim text = Pdf("ZAZNAM_OCKOVANI_NOVAKOVA_EVA_*.PDF")
+        Assert.Contains("Zaznam o ockovani " & id, text)
+        Assert.Contains("U07 davka 2", text)
     End Sub
 
     <Fact>
     Public Sub StahnoutVypisProvedenehoOckovani_ulozi_PDF_vypisu()
         Dim id = Zalozit()(1)
-        _app.Pis_Tmp("StahnoutVypisProvedenehoOckovani.tmp", Hlavicka("3064").Concat({"", "", "", "01.01.2000", "31.12.2026", "", "", "", "", "", ""}).ToArray())
+        _app.Pis_Tmp("StahnoutVypisProvedenehoOckovani.tmp", Hlavicka("3064").Concat({"", "", "", "01.01.2000", "31.12.2026", "U07", "", "", "", "", ""}).ToArray())
         _app.Run("ZVB6", "StahnoutVypisProvedenehoOckovani")
         Assert.Contains(id, Pdf("VYPIS_OCKOVANI_NOVAKOVA_EVA_*.PDF"))
     End Sub

@@ -93,6 +93,7 @@ Namespace eOckovani
                     ReDim .Davka(1)
                     .Davka(0) = New CUZOService.ockovani_davka_doklad_type
                     With .Davka(0)
+                        .Onemocneni = zalozitZaznamOckovaniVstup.Onemocneni
                         .PoradiDavky = zalozitZaznamOckovaniVstup.PoradiDavky
                         ' The next-dose dates go to Platne_Datum as dd.MM.yyyy text. A date is
                         ' sent only when that check passes.

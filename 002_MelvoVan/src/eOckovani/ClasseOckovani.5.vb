@@ -28,7 +28,7 @@ Partial Public Class ClasseOckovani
             ' A Nothing result means the request could not be built from the input, so nothing is
             ' sent.
             If IsNothing(zalozitZaznamOckovani) Then
-                Zapis_Chyby_do_Answer_TMP("Chybné naplnění Fill_ZalozeniOckovaniDotaz, očkování nemohlo být odesláno.", "Send_ZrusitZaznamOckovani")
+                Zapis_Chyby_do_Answer_TMP("Chybné naplnění Fill_ZalozeniOckovaniDotaz, očkování nemohlo být odesláno.", "Send_ZalozitZaznamOckovani")
                 Exit Sub
             End If
 
@@ -36,7 +36,7 @@ Partial Public Class ClasseOckovani
             ' This lookup checks only CertSn. Without a match the record is not sent.
             Dim certificate = FindCertificateBySerialNumber(certSerNumHex)
             If IsNothing(certificate) Then
-                Zapis_Chyby_do_Answer_TMP("Nebyl vybrán žádný kvalifikovaný certifikát s příslušným sériovám číslem, očkování nemohlo být odesláno.", "Send_ZrusitZaznamOckovani")
+                Zapis_Chyby_do_Answer_TMP("Nebyl vybrán žádný kvalifikovaný certifikát s příslušným sériovám číslem, očkování nemohlo být odesláno.", "Send_ZalozitZaznamOckovani")
                 Exit Sub
             End If
 
@@ -57,7 +57,7 @@ Partial Public Class ClasseOckovani
             ' written to Answer.tmp.
             ulozeniDokladuOdpoved = Client.ZalozitZaznamOckovani(zalozitZaznamOckovani)
             If IsNothing(ulozeniDokladuOdpoved) Then
-                Zapis_Chyby_do_Answer_TMP("SÚKL nevrátil žádnou odpověd (" & NameOf(ulozeniDokladuOdpoved) & " Is Nothing) .", "Send_ZrusitZaznamOckovani") : Exit Sub
+                Zapis_Chyby_do_Answer_TMP("SÚKL nevrátil žádnou odpověd (" & NameOf(ulozeniDokladuOdpoved) & " Is Nothing) .", "Send_ZalozitZaznamOckovani") : Exit Sub
             End If
 
 
@@ -70,7 +70,7 @@ Partial Public Class ClasseOckovani
                     ' then exactly four lines follow per error (Kod, Skupina, Popis, Doporuceni).
                     ' A missing field still writes an empty line, so a reader can step through the
                     ' list in fours.
-                    Pis_Answer(StreamWriterX, "Send_ZrusitZaznamOckovani")
+                    Pis_Answer(StreamWriterX, "Send_ZalozitZaznamOckovani")
                     For Each chyba As chyba_type In ulozeniDokladuOdpoved.Chyba
                         If Not IsNothing(chyba) Then
                             With chyba
