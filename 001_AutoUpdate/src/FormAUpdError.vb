@@ -86,7 +86,7 @@ Public Class FormAUpdError
     End Sub
 
     Private Sub PicCross_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicCross.MouseLeave
-        PicCross.BackColor = System.Drawing.Color.White
+        PicCross.BackColor = Panel1.BackColor
     End Sub
 
 End Class
