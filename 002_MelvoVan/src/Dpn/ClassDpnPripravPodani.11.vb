@@ -120,10 +120,12 @@ Partial Public Class ClassDpnPripravPodani
                                 ' These header values sit in the sent-values block but are read
                                 ' from the response header, not from the input structure.
                                 str = ClassFce.RtbStr(str, "Kód služby", ikreDpnPripravPodaniOdpoved.OdpovedHlavicka.KodSluzby)
-                                str = ClassFce.RtbStr(str, "Čas odeslání", ikreDpnPripravPodaniOdpoved.OdpovedHlavicka.PozadavekInfo.Cas)
-                                str = ClassFce.RtbStr(str, "Vstup.kanál(6=B2B)", ikreDpnPripravPodaniOdpoved.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
-                                str = ClassFce.RtbStr(str, "Výstup.kanál(6=B2B)", ikreDpnPripravPodaniOdpoved.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
-                                str = ClassFce.RtbStr(str, "Typ klienta(4=PZS)", ikreDpnPripravPodaniOdpoved.OdpovedHlavicka.KlientInfo.TypKlienta)
+                                If Not IsNothing(ikreDpnPripravPodaniOdpoved.OdpovedHlavicka.PozadavekInfo) Then
+                                    str = ClassFce.RtbStr(str, "Čas odeslání", ikreDpnPripravPodaniOdpoved.OdpovedHlavicka.PozadavekInfo.Cas)
+                                    str = ClassFce.RtbStr(str, "Vstup.kanál(6=B2B)", ikreDpnPripravPodaniOdpoved.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
+                                    str = ClassFce.RtbStr(str, "Výstup.kanál(6=B2B)", ikreDpnPripravPodaniOdpoved.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
+                                End If
+                                If Not IsNothing(ikreDpnPripravPodaniOdpoved.OdpovedHlavicka.KlientInfo) Then str = ClassFce.RtbStr(str, "Typ klienta(4=PZS)", ikreDpnPripravPodaniOdpoved.OdpovedHlavicka.KlientInfo.TypKlienta)
                                 str = ClassFce.RtbStr(str, "Číslo Q cert", .CertSn)
                                 str = ClassFce.RtbStr(str, "Subjekt Q cert", .CertSubj)
                                 str = ClassFce.RtbStr(str, "Číslo SÚKL cert", .SuklSn)
@@ -260,6 +262,12 @@ Partial Public Class ClassDpnPripravPodani
             ' Answer.tmp.
             Logger.Error(ex)
             ClassFce.Zapis_Chyby_do_Answer_TMP(ex.Message, "Send_Dpn_PripravPodaniZol")
+        Finally
+            Try
+                If ikreDpnPripravPodaniPortTypev1Cl.State = CommunicationState.Faulted Then ikreDpnPripravPodaniPortTypev1Cl.Abort() Else ikreDpnPripravPodaniPortTypev1Cl.Close()
+            Catch
+                ikreDpnPripravPodaniPortTypev1Cl.Abort()
+            End Try
         End Try
     End Sub
 
@@ -282,6 +290,8 @@ Partial Public Class ClassDpnPripravPodani
                 .PriJmeLek = ""
                 .NazOrd = ""
                 .Ico = ""
+                .Icz = ""
+                .Icp = ""
                 .VarSym = ""
                 .CisCer = ""
                 .IdDatSchr = ""
@@ -357,7 +367,7 @@ Partial Public Class ClassDpnPripravPodani
         Dim stringFile As String = ""
         Dim byteFile() As Byte = Nothing
         If My.Computer.FileSystem.FileExists(fileName) Then
-            Using fileStream As FileStream = New FileStream(fileName, FileMode.Open)
+            Using fileStream As FileStream = New FileStream(fileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
                 Dim binaryReader As BinaryReader = New BinaryReader(fileStream)
                 ' CInt raises OverflowException for files longer than Integer.MaxValue bytes.
                 Dim vysledek_Stream() As Byte = binaryReader.ReadBytes(CInt(fileStream.Length))
