@@ -186,12 +186,16 @@ Partial Public Class ClassDpnPripravPodani
                                     ' These rows are taken from the request header that the
                                     ' service echoes back in its response, not from
                                     ' dpnPripravPodani. KlientInfo and PozadavekInfo are read
-                                    ' without a check.
+                                    ' only when present.
                                     RText = RtbStr(RText, "Kód služby", WResponse1.OdpovedHlavicka.KodSluzby)
-                                    RText = RtbStr(RText, "Čas odeslání", WResponse1.OdpovedHlavicka.PozadavekInfo.Cas)
-                                    RText = RtbStr(RText, "Vstup.kanál(6=B2B)", WResponse1.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
-                                    RText = RtbStr(RText, "Výstup.kanál(6=B2B)", WResponse1.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
-                                    RText = RtbStr(RText, "Typ klienta(4=PZS)", WResponse1.OdpovedHlavicka.KlientInfo.TypKlienta)
+                                    If Not IsNothing(WResponse1.OdpovedHlavicka.PozadavekInfo) Then
+                                        RText = RtbStr(RText, "Čas odeslání", WResponse1.OdpovedHlavicka.PozadavekInfo.Cas)
+                                        RText = RtbStr(RText, "Vstup.kanál(6=B2B)", WResponse1.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
+                                        RText = RtbStr(RText, "Výstup.kanál(6=B2B)", WResponse1.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
+                                    End If
+                                    If Not IsNothing(WResponse1.OdpovedHlavicka.KlientInfo) Then
+                                        RText = RtbStr(RText, "Typ klienta(4=PZS)", WResponse1.OdpovedHlavicka.KlientInfo.TypKlienta)
+                                    End If
                                     RText = RtbStr(RText, "Číslo Q cert", .CertSn)
                                     RText = RtbStr(RText, "Subjekt Q cert", .CertSubj)
                                     RText = RtbStr(RText, "Číslo SÚKL cert", .SuklSn)
@@ -541,6 +545,16 @@ Partial Public Class ClassDpnPripravPodani
             ' goes to the answer file so the caller sees the failure.
             Logger.Error(ex)
             Zapis_Chyby_do_Answer_TMP(ex.Message, "Send_Dpn_PripravPodani")
+        Finally
+            If socket.State = CommunicationState.Faulted Then
+                socket.Abort()
+            Else
+                Try
+                    socket.Close()
+                Catch
+                    socket.Abort()
+                End Try
+            End If
         End Try
     End Sub
 #End Region
