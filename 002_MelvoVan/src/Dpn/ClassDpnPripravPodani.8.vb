@@ -462,6 +462,7 @@ Partial Public Class ClassDpnPripravPodani
 			End If
 			Return False
 		Catch ex As Exception
+			ClassFce.Zapis_Chyby_do_Answer_TMP(ex.Message, "Nacteni_DpnPripravPodani")
 			Return False
 		End Try
 	End Function
@@ -492,8 +493,7 @@ Partial Public Class ClassDpnPripravPodani
 
 	''' <summary>
 	''' Runs the whole sequence: clear old result files, generate, write, read back and check, then
-	''' send. Each failed step writes to Answer.tmp, except a failed read-back, and stops before the
-	''' send.
+	''' send. Each failed step writes to Answer.tmp and stops before the send.
 	''' </summary>
 	Public Shared Sub Dpn_PripravPodani(ByVal dilDpn As Integer)
 		Try
