@@ -451,10 +451,12 @@ Namespace Dpn
                                     ' the response, not from the request object. The entries from
                                     ' the input record follow further down.
                                     pStr = RtbStr(pStr, "Kód služby ADR", ikreDpnVytvorIcpeOdpoved.OdpovedHlavicka.KodSluzby)
-                                    pStr = RtbStr(pStr, "Čas odeslání ADR", ikreDpnVytvorIcpeOdpoved.OdpovedHlavicka.PozadavekInfo.Cas)
-                                    pStr = RtbStr(pStr, "Vstup.kanál(6=B2B)", ikreDpnVytvorIcpeOdpoved.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
-                                    pStr = RtbStr(pStr, "Výstup.kanál(6=B2B)", ikreDpnVytvorIcpeOdpoved.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
-                                    pStr = RtbStr(pStr, "Typ klienta(4=PZS)", ikreDpnVytvorIcpeOdpoved.OdpovedHlavicka.KlientInfo.TypKlienta)
+                                    If Not IsNothing(ikreDpnVytvorIcpeOdpoved.OdpovedHlavicka.PozadavekInfo) Then
+                                        pStr = RtbStr(pStr, "Čas odeslání ADR", ikreDpnVytvorIcpeOdpoved.OdpovedHlavicka.PozadavekInfo.Cas)
+                                        pStr = RtbStr(pStr, "Vstup.kanál(6=B2B)", ikreDpnVytvorIcpeOdpoved.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
+                                        pStr = RtbStr(pStr, "Výstup.kanál(6=B2B)", ikreDpnVytvorIcpeOdpoved.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
+                                    End If
+                                    If Not IsNothing(ikreDpnVytvorIcpeOdpoved.OdpovedHlavicka.KlientInfo) Then pStr = RtbStr(pStr, "Typ klienta(4=PZS)", ikreDpnVytvorIcpeOdpoved.OdpovedHlavicka.KlientInfo.TypKlienta)
                                     pStr = RtbStr(pStr, "Číslo Q cert", outDpnVytvorIcpe.CertSn)
                                     pStr = RtbStr(pStr, "Subjekt Q cert", outDpnVytvorIcpe.CertSubj)
                                     pStr = RtbStr(pStr, "Číslo SÚKL cert", outDpnVytvorIcpe.SuklSn)
@@ -478,31 +480,33 @@ Namespace Dpn
                                     With ikreDpnVytvorIcpeOdpoved.OdpovedHlavicka
                                         pStr = RtbStr(pStr, "JEČ", .JednotneEvidencniCislo)
                                         pStr = RtbStr(pStr, "Kód služby", .KodSluzby)
-                                        With .KlientInfo
-                                            pStr = RtbStr(pStr, "Iden. dat.schránky", .IdentifikatorDatoveSchranky)
-                                            pStr = RtbStr(pStr, "Jméno uživatele", .JmenoUzivatele)
-                                            pStr = RtbStr(pStr, "Klient ID", .KlientId)
-                                            With .OrganizaceInfo
-                                                pStr = RtbStr(pStr, "Číslo certifikátu", .CisloCertifikatu)
-                                                pStr = RtbStr(pStr, "IČO", .ICO)
-                                                pStr = RtbStr(pStr, "Název organizace", .NazevOrganizace)
-                                                pStr = RtbStr(pStr, "Variabilní symbol", .VariabilniSymbol)
+                                        If Not IsNothing(.KlientInfo) Then
+                                            With .KlientInfo
+                                                pStr = RtbStr(pStr, "Iden. dat.schránky", .IdentifikatorDatoveSchranky)
+                                                pStr = RtbStr(pStr, "Jméno uživatele", .JmenoUzivatele)
+                                                pStr = RtbStr(pStr, "Klient ID", .KlientId)
+                                                With .OrganizaceInfo
+                                                    pStr = RtbStr(pStr, "Číslo certifikátu", .CisloCertifikatu)
+                                                    pStr = RtbStr(pStr, "IČO", .ICO)
+                                                    pStr = RtbStr(pStr, "Název organizace", .NazevOrganizace)
+                                                    pStr = RtbStr(pStr, "Variabilní symbol", .VariabilniSymbol)
+                                                End With
+                                                ' Client types other than the five listed are shown as
+                                                ' "???".
+                                                If .TypKlienta = TypKlientaType.FO Then
+                                                    pStr = RtbStr(pStr, "Typ klienta", "FO")
+                                                ElseIf .TypKlienta = TypKlientaType.OSVC Then
+                                                    pStr = RtbStr(pStr, "Typ klienta", "OSVC")
+                                                ElseIf .TypKlienta = TypKlientaType.OVM Then
+                                                    pStr = RtbStr(pStr, "Typ klienta", "OVM")
+                                                ElseIf .TypKlienta = TypKlientaType.PO Then
+                                                    pStr = RtbStr(pStr, "Typ klienta", "PO")
+                                                ElseIf .TypKlienta = TypKlientaType.PZS Then
+                                                    pStr = RtbStr(pStr, "Typ klienta", "PZS")
+                                                Else : pStr = RtbStr(pStr, "Typ klienta", "???")
+                                                End If
                                             End With
-                                            ' Client types other than the five listed are shown as
-                                            ' "???".
-                                            If .TypKlienta = TypKlientaType.FO Then
-                                                pStr = RtbStr(pStr, "Typ klienta", "FO")
-                                            ElseIf .TypKlienta = TypKlientaType.OSVC Then
-                                                pStr = RtbStr(pStr, "Typ klienta", "OSVC")
-                                            ElseIf .TypKlienta = TypKlientaType.OVM Then
-                                                pStr = RtbStr(pStr, "Typ klienta", "OVM")
-                                            ElseIf .TypKlienta = TypKlientaType.PO Then
-                                                pStr = RtbStr(pStr, "Typ klienta", "PO")
-                                            ElseIf .TypKlienta = TypKlientaType.PZS Then
-                                                pStr = RtbStr(pStr, "Typ klienta", "PZS")
-                                            Else : pStr = RtbStr(pStr, "Typ klienta", "???")
-                                            End If
-                                        End With
+                                        End If
                                         With .OdpovedInfo
                                             pStr = RtbStr(pStr, "Čas", .Cas.ToString("dd.MM.yyyy HH:mm:ss"))
                                             pStr = RtbStr(pStr, "Odpověd ID", .OdpovedId)
@@ -546,6 +550,16 @@ Namespace Dpn
                 ' answer writers only.
                 Logger.Error(exception)
                 Zapis_Chyby_do_Answer_TMP(exception.Message, "DpnVytvorIcpe_CSSZ")
+            Finally
+                If ikreDpnVytvorIcpePortTypev1.State = CommunicationState.Faulted Then
+                    ikreDpnVytvorIcpePortTypev1.Abort()
+                Else
+                    Try
+                        ikreDpnVytvorIcpePortTypev1.Close()
+                    Catch
+                        ikreDpnVytvorIcpePortTypev1.Abort()
+                    End Try
+                End If
             End Try
         End Sub
 
