@@ -358,8 +358,8 @@ Public Class ClassDpnTestService
             With response
                 ' The answer file is written only when the header, its info, its status and the
                 ' application status are all present.
-                If Not IsNothing(.OdpovedHlavicka) And Not IsNothing(.AplikacniStatus) _
-                And Not IsNothing(.OdpovedHlavicka.OdpovedInfo) And Not IsNothing(.OdpovedHlavicka.OdpovedInfo.Status) Then
+                If Not IsNothing(.OdpovedHlavicka) AndAlso Not IsNothing(.AplikacniStatus) _
+                AndAlso Not IsNothing(.OdpovedHlavicka.OdpovedInfo) AndAlso Not IsNothing(.OdpovedHlavicka.OdpovedInfo.Status) Then
                     ' False overwrites any earlier file. Encoding.Default is the system ANSI code
                     ' page, so the caller must read the file with the same code page.
                     Using fw As StreamWriter = New StreamWriter(ClassDekl.GCestaTemp & "Answer.tmp", False, System.Text.Encoding.Default)
@@ -387,10 +387,12 @@ Public Class ClassDpnTestService
                         ' These "sent" values are read back from the header the service returned,
                         ' not from the request object built here.
                         Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Kód služby ADR", response.OdpovedHlavicka.KodSluzby)
-                        Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Čas odeslání ADR", response.OdpovedHlavicka.PozadavekInfo.Cas)
-                        Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Vstup.kanál(6=B2B)", response.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
-                        Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Výstup.kanál(6=B2B)", response.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
-                        Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Typ klienta(4=PZS)", response.OdpovedHlavicka.KlientInfo.TypKlienta)
+                        If Not IsNothing(response.OdpovedHlavicka.PozadavekInfo) Then
+                            Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Čas odeslání ADR", response.OdpovedHlavicka.PozadavekInfo.Cas)
+                            Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Vstup.kanál(6=B2B)", response.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
+                            Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Výstup.kanál(6=B2B)", response.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
+                        End If
+                        If Not IsNothing(response.OdpovedHlavicka.KlientInfo) Then Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Typ klienta(4=PZS)", response.OdpovedHlavicka.KlientInfo.TypKlienta)
                         Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Číslo Q cert", dpnData.CertSn)
                         Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Subjekt Q cert", dpnData.CertSubj)
                         Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Číslo SÚKL cert", dpnData.SuklSn)
@@ -413,32 +415,34 @@ Public Class ClassDpnTestService
                         With response.OdpovedHlavicka
                             Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "JEČ", .JednotneEvidencniCislo)
                             Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Kód služby", .KodSluzby)
-                            With .KlientInfo
-                                Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Iden. dat.schránky", .IdentifikatorDatoveSchranky)
-                                Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Jméno uživatele", .JmenoUzivatele)
-                                Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Klient ID", .KlientId)
-                                With .OrganizaceInfo
-                                    Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Číslo certifikátu", .CisloCertifikatu)
-                                    Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "IČO", .ICO)
-                                    Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Název organizace", .NazevOrganizace)
-                                    Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Variabilní symbol", .VariabilniSymbol)
+                            If Not IsNothing(.KlientInfo) Then
+                                With .KlientInfo
+                                    Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Iden. dat.schránky", .IdentifikatorDatoveSchranky)
+                                    Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Jméno uživatele", .JmenoUzivatele)
+                                    Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Klient ID", .KlientId)
+                                    With .OrganizaceInfo
+                                        Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Číslo certifikátu", .CisloCertifikatu)
+                                        Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "IČO", .ICO)
+                                        Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Název organizace", .NazevOrganizace)
+                                        Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Variabilní symbol", .VariabilniSymbol)
+                                    End With
+                                    ' Client types are turned into text one by one. Any value outside
+                                    ' this list is shown as "???".
+                                    If .TypKlienta = DpnTestService.TypKlientaType.FO Then
+                                        Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Typ klienta", "FO")
+                                    ElseIf .TypKlienta = DpnTestService.TypKlientaType.OSVC Then
+                                        Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Typ klienta", "OSVC")
+                                    ElseIf .TypKlienta = DpnTestService.TypKlientaType.OVM Then
+                                        Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Typ klienta", "OVM")
+                                    ElseIf .TypKlienta = DpnTestService.TypKlientaType.PO Then
+                                        Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Typ klienta", "PO")
+                                    ElseIf .TypKlienta = DpnTestService.TypKlientaType.PZS Then
+                                        Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Typ klienta", "PZS")
+                                    Else
+                                        Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Typ klienta", "???")
+                                    End If
                                 End With
-                                ' Client types are turned into text one by one. Any value outside
-                                ' this list is shown as "???".
-                                If .TypKlienta = DpnTestService.TypKlientaType.FO Then
-                                    Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Typ klienta", "FO")
-                                ElseIf .TypKlienta = DpnTestService.TypKlientaType.OSVC Then
-                                    Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Typ klienta", "OSVC")
-                                ElseIf .TypKlienta = DpnTestService.TypKlientaType.OVM Then
-                                    Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Typ klienta", "OVM")
-                                ElseIf .TypKlienta = DpnTestService.TypKlientaType.PO Then
-                                    Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Typ klienta", "PO")
-                                ElseIf .TypKlienta = DpnTestService.TypKlientaType.PZS Then
-                                    Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Typ klienta", "PZS")
-                                Else
-                                    Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Typ klienta", "???")
-                                End If
-                            End With
+                            End If
                             With .OdpovedInfo
                                 Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Čas", .Cas.ToString("dd.MM.yyyy HH:mm:ss"))
                                 Str_txt_Medical = ClassFce.RtbStr(Str_txt_Medical, "Odpověd ID", .OdpovedId)
