@@ -78,6 +78,11 @@ Public Class ClassDpnTiskDokl
 
                 Using printProcess As Process = Process.Start(info)
 
+                    ' An application that is already running takes the job without a new process.
+                    If printProcess Is Nothing Then
+                        Return True
+                    End If
+
                     ' Waits at most 10 seconds (10000 ms) for the application that handles the
                     ' print verb. If it is still running, its main window is asked to close. The
                     ' process is not killed, and Close() below only releases this handle.
