@@ -531,13 +531,13 @@ Public Class ClassDpnVratAdrZamPojistence
                     ' Answer.tmp is written only when both responses carry a header, OdpovedInfo,
                     ' Status and AplikacniStatus. The report below relies on this for
                     ' OdpovedHlavicka and OdpovedInfo.
-                    If IsNothing(outResponseAdr.OdpovedHlavicka) = False And _
-                        IsNothing(outResponseAdr.AplikacniStatus) = False And _
-                        IsNothing(outResponseAdr.OdpovedHlavicka.OdpovedInfo) = False And _
-                        IsNothing(outResponseAdr.OdpovedHlavicka.OdpovedInfo.Status) = False And _
-                        IsNothing(outResponseZam.OdpovedHlavicka) = False And _
-                        IsNothing(outResponseZam.AplikacniStatus) = False And _
-                        IsNothing(outResponseZam.OdpovedHlavicka.OdpovedInfo) = False And _
+                    If IsNothing(outResponseAdr.OdpovedHlavicka) = False AndAlso _
+                        IsNothing(outResponseAdr.AplikacniStatus) = False AndAlso _
+                        IsNothing(outResponseAdr.OdpovedHlavicka.OdpovedInfo) = False AndAlso _
+                        IsNothing(outResponseAdr.OdpovedHlavicka.OdpovedInfo.Status) = False AndAlso _
+                        IsNothing(outResponseZam.OdpovedHlavicka) = False AndAlso _
+                        IsNothing(outResponseZam.AplikacniStatus) = False AndAlso _
+                        IsNothing(outResponseZam.OdpovedHlavicka.OdpovedInfo) = False AndAlso _
                         IsNothing(outResponseZam.OdpovedHlavicka.OdpovedInfo.Status) = False Then
                         ' Answer.tmp is recreated here (append False) in Encoding.Default, the
                         ' machine's ANSI code page. Whatever reads it must use the same code page,
@@ -615,12 +615,15 @@ Public Class ClassDpnVratAdrZamPojistence
                                             End If
                                         End With
                                     Else
-                                        ' With no OdpovedData at all, 1 + 17 lines are written.
-                                        ' That is 18 lines, the same number as 6 patient lines,
-                                        ' one count and one 11-line address.
+                                        ' With no OdpovedData at all, 18 lines are written: 6 empty
+                                        ' patient lines, a count of 1 and one empty 11-line
+                                        ' address.
+                                        For i = 1 To 6
+                                            fw.WriteLine("")
+                                        Next
                                         fw.WriteLine("1")
                                         '1+17
-                                        For i = 1 To 17
+                                        For i = 1 To 11
                                             fw.WriteLine("")
                                         Next
                                     End If
@@ -714,13 +717,21 @@ Public Class ClassDpnVratAdrZamPojistence
                             ' the request objects that were sent.
                             pStrx += "  Kód služby ADR:".PadRight(40) + outResponseAdr.OdpovedHlavicka.KodSluzby + vbCrLf
                             pStrx += "  Kód služby ZAM:".PadRight(40) + outResponseZam.OdpovedHlavicka.KodSluzby + vbCrLf
-                            pStrx += "  Čas odeslání ADR:".PadRight(40) + CStr(outResponseAdr.OdpovedHlavicka.PozadavekInfo.Cas) + vbCrLf
-                            pStrx += "  Čas odeslání ZAM:".PadRight(40) + CStr(outResponseZam.OdpovedHlavicka.PozadavekInfo.Cas) + vbCrLf
+                            If IsNothing(outResponseAdr.OdpovedHlavicka.PozadavekInfo) = False Then
+                                pStrx += "  Čas odeslání ADR:".PadRight(40) + CStr(outResponseAdr.OdpovedHlavicka.PozadavekInfo.Cas) + vbCrLf
+                            End If
+                            If IsNothing(outResponseZam.OdpovedHlavicka.PozadavekInfo) = False Then
+                                pStrx += "  Čas odeslání ZAM:".PadRight(40) + CStr(outResponseZam.OdpovedHlavicka.PozadavekInfo.Cas) + vbCrLf
+                            End If
                             ' CStr of an enum gives its numeric value, hence the 6=B2B and 4=PZS
                             ' legends in the labels.
-                            pStrx += "  Vstup.kanál(6=B2B):".PadRight(40) + CStr(outResponseAdr.OdpovedHlavicka.PozadavekInfo.VstupniKanalId) + vbCrLf
-                            pStrx += "  Výstup.kanál(6=B2B):".PadRight(40) + CStr(outResponseAdr.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId) + vbCrLf
-                            pStrx += "  Typ klienta(4=PZS):".PadRight(40) + CStr(outResponseAdr.OdpovedHlavicka.KlientInfo.TypKlienta) + vbCrLf
+                            If IsNothing(outResponseAdr.OdpovedHlavicka.PozadavekInfo) = False Then
+                                pStrx += "  Vstup.kanál(6=B2B):".PadRight(40) + CStr(outResponseAdr.OdpovedHlavicka.PozadavekInfo.VstupniKanalId) + vbCrLf
+                                pStrx += "  Výstup.kanál(6=B2B):".PadRight(40) + CStr(outResponseAdr.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId) + vbCrLf
+                            End If
+                            If IsNothing(outResponseAdr.OdpovedHlavicka.KlientInfo) = False Then
+                                pStrx += "  Typ klienta(4=PZS):".PadRight(40) + CStr(outResponseAdr.OdpovedHlavicka.KlientInfo.TypKlienta) + vbCrLf
+                            End If
                             pStrx += "  Číslo Q cert:".PadRight(40) + outDpnVratAdrZamPojistence.CertSn + vbCrLf
                             pStrx += "  Subjekt Q cert:".PadRight(40) + outDpnVratAdrZamPojistence.CertSubj + vbCrLf
                             pStrx += "  Číslo SÚKL cert:".PadRight(40) + outDpnVratAdrZamPojistence.SuklSn + vbCrLf
@@ -935,8 +946,25 @@ Public Class ClassDpnVratAdrZamPojistence
         Catch ex As Exception
             Logger.Error(ex)
             Zapis_Chyby_do_Answer_TMP(ex.Message, "DpnVratAdrZamPojistence_CSSZ")
+        Finally
+            Zavri_Klienta(mClientAdr)
+            Zavri_Klienta(mClientZam)
         End Try
         '##########################################################################################
+    End Sub
+    ''' <summary>
+    ''' Closes a service client, or aborts it when it is faulted or Close fails.
+    ''' </summary>
+    Private Shared Sub Zavri_Klienta(ByVal client As System.ServiceModel.ICommunicationObject)
+        Try
+            If client.State = System.ServiceModel.CommunicationState.Faulted Then
+                client.Abort()
+            Else
+                client.Close()
+            End If
+        Catch ex As Exception
+            client.Abort()
+        End Try
     End Sub
     ''' <summary>
     ''' Sets every field listed here to an empty string, so sample filling starts from a known
@@ -1074,7 +1102,7 @@ Public Class ClassDpnVratAdrZamPojistence
     ''' <summary>
     ''' Reads the fields back by position. When Peek returns a negative value at end of file, the
     ''' remaining fields keep their current values, so a short file does not throw. An exception
-    ''' returns False without recording anything.
+    ''' records its message and returns False.
     ''' </summary>
     Private Shared Function Nacteni_DpnVratAdrZamPojistence(ByRef outDpnVratAdrZamPojistence As TypDpnVratAdrZamPojistence) As Boolean
         Try
@@ -1136,6 +1164,7 @@ Public Class ClassDpnVratAdrZamPojistence
             End Using
             Nacteni_DpnVratAdrZamPojistence = True
         Catch ex As Exception
+            Zapis_Chyby_do_Answer_TMP(ex.Message, "Nacteni_DpnVratAdrZamPojistence")
             Nacteni_DpnVratAdrZamPojistence = False
         End Try
     End Function
@@ -1177,8 +1206,8 @@ Public Class ClassDpnVratAdrZamPojistence
                     ' Checked on its own because with GlobalParams.ZVb6 set the file is not
                     ' produced by this class.
                     If File_Exists(GCestaTemp + "DpnVratAdrZamPojistence.tmp") Then
-                        ' A False from Nacteni_DpnVratAdrZamPojistence ends the run without
-                        ' recording an error line.
+                        ' A False from Nacteni_DpnVratAdrZamPojistence ends the run; the error
+                        ' line is recorded there.
                         If Nacteni_DpnVratAdrZamPojistence(mDpnVratAdrZamPojistence) Then
                             DpnVratAdrZamPojistence_CSSZ(mDpnVratAdrZamPojistence)
                         End If
