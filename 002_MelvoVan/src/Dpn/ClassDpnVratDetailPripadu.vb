@@ -559,8 +559,8 @@ Namespace Dpn
                             ' All four header parts must be present before Answer.tmp is opened.
                             ' Otherwise only the "no answer" message is written through
                             ' Zapis_Chyby_do_Answer_TMP.
-                            If Not IsNothing(.OdpovedHlavicka) And Not IsNothing(.AplikacniStatus) And
-                            Not IsNothing(.OdpovedHlavicka.OdpovedInfo) And Not IsNothing(.OdpovedHlavicka.OdpovedInfo.Status) Then
+                            If Not IsNothing(.OdpovedHlavicka) AndAlso Not IsNothing(.AplikacniStatus) AndAlso
+                            Not IsNothing(.OdpovedHlavicka.OdpovedInfo) AndAlso Not IsNothing(.OdpovedHlavicka.OdpovedInfo.Status) Then
                                 ' Answer.tmp is overwritten, not appended. It is written in the
                                 ' system ANSI code page (Encoding.Default), so the caller must
                                 ' read it with the same code page.
@@ -1685,10 +1685,12 @@ Namespace Dpn
                                     Pis_Vysledky_FrmRtb(pStr, vyslednaOdpoved)
                                     pStr &= "  ---------------------  ODESLANÉ HODNOTY ------------------------" & vbNewLine
                                     pStr = Common.ClassFce.RtbStr(pStr, "Kód služby ADR", vyslednaOdpoved.OdpovedHlavicka.KodSluzby)
-                                    pStr = Common.ClassFce.RtbStr(pStr, "Čas odeslání ADR", vyslednaOdpoved.OdpovedHlavicka.PozadavekInfo.Cas)
-                                    pStr = Common.ClassFce.RtbStr(pStr, "Vstup.kanál(6=B2B)", vyslednaOdpoved.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
-                                    pStr = Common.ClassFce.RtbStr(pStr, "Výstup.kanál(6=B2B)", vyslednaOdpoved.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
-                                    pStr = Common.ClassFce.RtbStr(pStr, "Typ klienta(4=PZS)", vyslednaOdpoved.OdpovedHlavicka.KlientInfo.TypKlienta)
+                                    If Not IsNothing(vyslednaOdpoved.OdpovedHlavicka.PozadavekInfo) Then
+                                        pStr = Common.ClassFce.RtbStr(pStr, "Čas odeslání ADR", vyslednaOdpoved.OdpovedHlavicka.PozadavekInfo.Cas)
+                                        pStr = Common.ClassFce.RtbStr(pStr, "Vstup.kanál(6=B2B)", vyslednaOdpoved.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
+                                        pStr = Common.ClassFce.RtbStr(pStr, "Výstup.kanál(6=B2B)", vyslednaOdpoved.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
+                                    End If
+                                    If Not IsNothing(vyslednaOdpoved.OdpovedHlavicka.KlientInfo) Then pStr = Common.ClassFce.RtbStr(pStr, "Typ klienta(4=PZS)", vyslednaOdpoved.OdpovedHlavicka.KlientInfo.TypKlienta)
                                     ' CertSn is only displayed here. The certificate used for the
                                     ' connection is the one found by SuklSn.
                                     pStr = Common.ClassFce.RtbStr(pStr, "Číslo Q cert", outDpnVratDetailPripadu.CertSn)
@@ -1769,30 +1771,32 @@ Namespace Dpn
                                         With .OdpovedHlavicka
                                             pStr = Common.ClassFce.RtbStr(pStr, "JEČ", .JednotneEvidencniCislo)
                                             pStr = Common.ClassFce.RtbStr(pStr, "Kód služby", .KodSluzby)
-                                            With .KlientInfo
-                                                pStr = Common.ClassFce.RtbStr(pStr, "Iden. dat.schránky", .IdentifikatorDatoveSchranky)
-                                                pStr = Common.ClassFce.RtbStr(pStr, "Jméno uživatele", .JmenoUzivatele)
-                                                pStr = Common.ClassFce.RtbStr(pStr, "Klient ID", .KlientId)
-                                                With .OrganizaceInfo
-                                                    pStr = Common.ClassFce.RtbStr(pStr, "Číslo certifikátu", .CisloCertifikatu)
-                                                    pStr = Common.ClassFce.RtbStr(pStr, "IČO", .ICO)
-                                                    pStr = Common.ClassFce.RtbStr(pStr, "Název organizace", .NazevOrganizace)
-                                                    pStr = Common.ClassFce.RtbStr(pStr, "Variabilní symbol", .VariabilniSymbol)
+                                            If Not IsNothing(.KlientInfo) Then
+                                                With .KlientInfo
+                                                    pStr = Common.ClassFce.RtbStr(pStr, "Iden. dat.schránky", .IdentifikatorDatoveSchranky)
+                                                    pStr = Common.ClassFce.RtbStr(pStr, "Jméno uživatele", .JmenoUzivatele)
+                                                    pStr = Common.ClassFce.RtbStr(pStr, "Klient ID", .KlientId)
+                                                    With .OrganizaceInfo
+                                                        pStr = Common.ClassFce.RtbStr(pStr, "Číslo certifikátu", .CisloCertifikatu)
+                                                        pStr = Common.ClassFce.RtbStr(pStr, "IČO", .ICO)
+                                                        pStr = Common.ClassFce.RtbStr(pStr, "Název organizace", .NazevOrganizace)
+                                                        pStr = Common.ClassFce.RtbStr(pStr, "Variabilní symbol", .VariabilniSymbol)
+                                                    End With
+                                                    If .TypKlienta = DpnVratDetailPripadu.TypKlientaType.FO Then
+                                                        pStr = Common.ClassFce.RtbStr(pStr, "Typ klienta", "FO")
+                                                    ElseIf .TypKlienta = DpnVratDetailPripadu.TypKlientaType.OSVC Then
+                                                        pStr = Common.ClassFce.RtbStr(pStr, "Typ klienta", "OSVC")
+                                                    ElseIf .TypKlienta = DpnVratDetailPripadu.TypKlientaType.OVM Then
+                                                        pStr = Common.ClassFce.RtbStr(pStr, "Typ klienta", "OVM")
+                                                    ElseIf .TypKlienta = DpnVratDetailPripadu.TypKlientaType.PO Then
+                                                        pStr = Common.ClassFce.RtbStr(pStr, "Typ klienta", "PO")
+                                                    ElseIf .TypKlienta = DpnVratDetailPripadu.TypKlientaType.PZS Then
+                                                        pStr = Common.ClassFce.RtbStr(pStr, "Typ klienta", "PZS")
+                                                    Else
+                                                        pStr = Common.ClassFce.RtbStr(pStr, "Typ klienta", "???")
+                                                    End If
                                                 End With
-                                                If .TypKlienta = DpnVratDetailPripadu.TypKlientaType.FO Then
-                                                    pStr = Common.ClassFce.RtbStr(pStr, "Typ klienta", "FO")
-                                                ElseIf .TypKlienta = DpnVratDetailPripadu.TypKlientaType.OSVC Then
-                                                    pStr = Common.ClassFce.RtbStr(pStr, "Typ klienta", "OSVC")
-                                                ElseIf .TypKlienta = DpnVratDetailPripadu.TypKlientaType.OVM Then
-                                                    pStr = Common.ClassFce.RtbStr(pStr, "Typ klienta", "OVM")
-                                                ElseIf .TypKlienta = DpnVratDetailPripadu.TypKlientaType.PO Then
-                                                    pStr = Common.ClassFce.RtbStr(pStr, "Typ klienta", "PO")
-                                                ElseIf .TypKlienta = DpnVratDetailPripadu.TypKlientaType.PZS Then
-                                                    pStr = Common.ClassFce.RtbStr(pStr, "Typ klienta", "PZS")
-                                                Else
-                                                    pStr = Common.ClassFce.RtbStr(pStr, "Typ klienta", "???")
-                                                End If
-                                            End With
+                                            End If
                                             With .OdpovedInfo
                                                 ' The response time is shown in local day-first form
                                                 ' with seconds.
@@ -1824,6 +1828,16 @@ Namespace Dpn
                 ' caller sees a message even when the service call throws.
                 Logger.Error(ex)
                 Common.ClassFce.Zapis_Chyby_do_Answer_TMP(ex.Message, "DpnVratDetailPripadu_CSSZ")
+            Finally
+                Try
+                    If objIkreDpnVratDetailPripadu.State = CommunicationState.Faulted Then
+                        objIkreDpnVratDetailPripadu.Abort()
+                    Else
+                        objIkreDpnVratDetailPripadu.Close()
+                    End If
+                Catch
+                    objIkreDpnVratDetailPripadu.Abort()
+                End Try
             End Try
         End Sub
 
@@ -1976,7 +1990,7 @@ Namespace Dpn
         ''' <summary>
         ''' Reads the thirteen lines in the order Zapis_DpnVratDetailPripadu_do_TMP writes them. A
         ''' shorter file leaves the remaining fields at their current values instead of failing. On
-        ''' an exception it returns False without writing anything to the answer file.
+        ''' an exception it writes the message to the answer file and returns False.
         ''' </summary>
         Private Shared Function Nacteni_DpnVratDetailPripadu(ByRef outDpnVratDetailPripadu As TypDpnVratDetailPripadu) As Boolean
             Try
@@ -2002,6 +2016,7 @@ Namespace Dpn
                 Return True
 
             Catch ex As Exception
+                Common.ClassFce.Zapis_Chyby_do_Answer_TMP(ex.Message, "Nacteni_DpnVratDetailPripadu")
                 Return False
             End Try
         End Function
