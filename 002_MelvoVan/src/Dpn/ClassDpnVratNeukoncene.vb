@@ -621,7 +621,7 @@ Public Class ClassDpnVratNeukoncene
 
                 If Not IsNothing(response) Then
                     With response
-                        If Not IsNothing(.OdpovedHlavicka) And Not IsNothing(.AplikacniStatus) And Not IsNothing(.OdpovedHlavicka.OdpovedInfo) And Not IsNothing(.OdpovedHlavicka.OdpovedInfo.Status) Then
+                        If Not IsNothing(.OdpovedHlavicka) AndAlso Not IsNothing(.AplikacniStatus) AndAlso Not IsNothing(.OdpovedHlavicka.OdpovedInfo) AndAlso Not IsNothing(.OdpovedHlavicka.OdpovedInfo.Status) Then
                             ' The answer file is overwritten and uses the ANSI code page that the
                             ' calling application reads. It is written before the optional
                             ' on-screen report.
@@ -665,6 +665,16 @@ Public Class ClassDpnVratNeukoncene
 
         Catch ex As Exception
             Zapis_Chyby_do_Answer_TMP(ex.Message, "Dpn_VratNeukonceneDleCislaRozhodnuti")
+        Finally
+            Try
+                If svc.State = CommunicationState.Faulted Then
+                    svc.Abort()
+                Else
+                    svc.Close()
+                End If
+            Catch
+                svc.Abort()
+            End Try
         End Try
     End Sub
 
@@ -746,7 +756,7 @@ Public Class ClassDpnVratNeukoncene
                 response = svc.IkreDpnVratNeukonceneDpnDleRc(ikreDpnVratNeukonceneDpnDleRc)
                 If Not IsNothing(response) Then
                     With response
-                        If Not IsNothing(.OdpovedHlavicka) And Not IsNothing(.AplikacniStatus) And Not IsNothing(.OdpovedHlavicka.OdpovedInfo) And Not IsNothing(.OdpovedHlavicka.OdpovedInfo.Status) Then
+                        If Not IsNothing(.OdpovedHlavicka) AndAlso Not IsNothing(.AplikacniStatus) AndAlso Not IsNothing(.OdpovedHlavicka.OdpovedInfo) AndAlso Not IsNothing(.OdpovedHlavicka.OdpovedInfo.Status) Then
                             Using fw As StreamWriter = New StreamWriter(GCestaTemp & "Answer.tmp", False, System.Text.Encoding.Default)
                                 Zapis_GcFileAnswerTmp("Dpn_VratNeukonceneDleRc", response, fw)
                                 fw.Close()
@@ -781,6 +791,16 @@ Public Class ClassDpnVratNeukoncene
         Catch ex As Exception
             Logger.Error(ex)
             Zapis_Chyby_do_Answer_TMP(ex.Message, "Dpn_VratNeukonceneDleRc")
+        Finally
+            Try
+                If svc.State = CommunicationState.Faulted Then
+                    svc.Abort()
+                Else
+                    svc.Close()
+                End If
+            Catch
+                svc.Abort()
+            End Try
         End Try
     End Sub
 
@@ -1006,6 +1026,7 @@ Public Class ClassDpnVratNeukoncene
             End If
 
         Catch ex As Exception
+            Zapis_Chyby_do_Answer_TMP(ex.Message, "Nacteni_DpnVratNeukonceneDpn")
             Return False
         End Try
     End Function
