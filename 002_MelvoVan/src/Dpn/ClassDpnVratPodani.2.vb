@@ -369,6 +369,16 @@ Partial Public Class ClassDpnVratPodani
             '--------------------------------------------------
             Logger.Error(ex)
             Call Zapis_Chyby_do_Answer_TMP(ex.Message, "DpnVratPodaniDleIcpe_CSSZ")
+        Finally
+            If port.State = System.ServiceModel.CommunicationState.Faulted Then
+                port.Abort()
+            Else
+                Try
+                    port.Close()
+                Catch
+                    port.Abort()
+                End Try
+            End If
         End Try
 
     End Sub
