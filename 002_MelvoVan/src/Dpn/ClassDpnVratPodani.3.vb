@@ -371,6 +371,16 @@ Partial Public Class ClassDpnVratPodani
             ' alongside the full exception.
             Logger.Error(ex)
             Zapis_Chyby_do_Answer_TMP(ex.Message, "DpnVratPodaniPripadu_CSSZ")
+        Finally
+            Try
+                If CSSZClient.State = CommunicationState.Faulted Then
+                    CSSZClient.Abort()
+                Else
+                    CSSZClient.Close()
+                End If
+            Catch
+                CSSZClient.Abort()
+            End Try
         End Try
     End Sub
 End Class
