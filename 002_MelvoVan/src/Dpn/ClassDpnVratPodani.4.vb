@@ -355,6 +355,16 @@ Partial Public Class ClassDpnVratPodani
         Catch Exception As System.Exception
             Logger.Error(Exception)
             Zapis_Chyby_do_Answer_TMP(Exception.Message, "DpnVratPodaniDleRc_CSSZ")
+        Finally
+            Try
+                If cli.State = System.ServiceModel.CommunicationState.Faulted Then
+                    cli.Abort()
+                Else
+                    cli.Close()
+                End If
+            Catch
+                cli.Abort()
+            End Try
         End Try
     End Sub
 
