@@ -152,7 +152,8 @@ Partial Public Class ClassDpnVratPodani
             End If
 
         Catch ex As Exception
-            ' A read failure returns False without adding an entry to the answer file.
+            ' A read failure is recorded in the answer file and returns False.
+            Zapis_Chyby_do_Answer_TMP(ex.Message, "Nacteni_DpnVratPodani")
             Return False
         End Try
 
