@@ -340,7 +340,7 @@ Namespace Dpn
         Private Shared Sub Zapis_GcFileAnswerTmp(fcDpnVratPodani As String,
                                                       ByRef response As DpnVratPodani.IkreDpnVratPodaniOdpovedType,
                                                       ByRef fw As IO.StreamWriter)
-            ' The count comes from CelkovyPocetZaznamu, not from the length of PodaniDpn. The loop
+            ' The count comes from CelkovyPocetZaznamu, capped at the length of PodaniDpn. The loop
             ' indexes the array up to that count.
             Dim pocet As Int64 = 0
             ' This is declared outside the Try so the catch can log the index it reached.
@@ -361,6 +361,7 @@ Namespace Dpn
                             With .OdpovedData
                                 'Pokud služba bude odpovídat vstupním kritériím, počet návratových položek.
                                 pocet = Convert.ToInt64(.CelkovyPocetZaznamu)
+                                If (IsNothing(.PodaniDpn)) Then pocet = 0 Else pocet = Math.Min(pocet, CLng(.PodaniDpn.Length))
 
                                 ' If the count is Nothing, Convert.ToInt64 gives 0, and the answer
                                 ' goes through the no-records branch.
@@ -446,9 +447,11 @@ Namespace Dpn
                 End With
 
             Catch ex As System.Exception
-                ' Only the index is logged. The lines already written to fw stay, so a failure
-                ' mid-list leaves a partial answer that ends at record i.
-                Logger.Error(i.ToString)
+                ' The index and the exception are logged. The lines already written to fw stay,
+                ' and the service type and the exception message are appended after them.
+                Logger.Error(i.ToString & ": " & ex.ToString)
+                Common.ClassFce.Pis_Answer(fw, fcDpnVratPodani)
+                Common.ClassFce.Pis_Answer(fw, ex.Message)
             End Try
         End Sub
 
@@ -648,10 +651,10 @@ Namespace Dpn
                 End With
 
             Catch ex As System.Exception
-                ' Unlike the other report builders, this one does not add the exception text to
-                ' the report. The text stops where the failure happened and only the loop index
-                ' reaches the log.
-                Logger.Error(i.ToString)
+                ' Like the other report builders, this one adds the exception text to the report
+                ' after the rows built so far. The loop index and the exception reach the log.
+                pstr &= ex.Message & vbCrLf
+                Logger.Error(i.ToString & ": " & ex.ToString)
             End Try
         End Sub
 
