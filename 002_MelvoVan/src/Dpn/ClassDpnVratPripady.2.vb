@@ -47,9 +47,9 @@ Namespace Dpn
                     objIn = objService.IkreDpnVratPripadyDleIcpe(objOut)
                     If Not IsNothing(objIn) Then
                         With objIn
-                            If Not IsNothing(.OdpovedHlavicka) And
-                            Not IsNothing(.AplikacniStatus) And
-                            Not IsNothing(.OdpovedHlavicka.OdpovedInfo) And
+                            If Not IsNothing(.OdpovedHlavicka) AndAlso
+                            Not IsNothing(.AplikacniStatus) AndAlso
+                            Not IsNothing(.OdpovedHlavicka.OdpovedInfo) AndAlso
                             Not IsNothing(.OdpovedHlavicka.OdpovedInfo.Status) Then
 
                                 ' Answer.tmp is overwritten on every call (append is False) and
@@ -69,10 +69,11 @@ Namespace Dpn
 
                                         If Not IsNothing(.OdpovedData) Then
                                             With .OdpovedData
-                                                ' The number of cases written is the smaller of the
-                                                ' service's total and the requested page size. For
-                                                ' example, a total of 250 with Pocet "100" writes
-                                                ' 100 cases, and a total of 40 writes 40. Both
+                                                ' The number of cases written is the smallest of the
+                                                ' service's total, the requested page size and the
+                                                ' number of cases returned. For example, a total
+                                                ' of 250 with Pocet "100" writes 100 cases, and a
+                                                ' total of 40 writes 40. Both
                                                 ' values are converted with Convert.ToInt64, so a
                                                 ' non-numeric Pocet throws and ends in the catch
                                                 ' below.
@@ -80,6 +81,11 @@ Namespace Dpn
                                                     dblPocZaz = System.Convert.ToInt64(objOut.PozadavekData.Strankovani.Pocet)
                                                 Else
                                                     dblPocZaz = System.Convert.ToInt64(.CelkovyPocetZaznamu)
+                                                End If
+                                                If IsNothing(.PripadDpn) Then
+                                                    dblPocZaz = 0
+                                                ElseIf dblPocZaz > .PripadDpn.Length Then
+                                                    dblPocZaz = .PripadDpn.Length
                                                 End If
                                                 Pis_Answer(objWriter, MyStr(dblPocZaz, True))
                                                 'vlastni pripady
@@ -138,10 +144,12 @@ Namespace Dpn
                                     ' response header, not from the request object. The remaining
                                     ' rows come from the input structure.
                                     strStr = RtbStr(strStr, "Kód služby ADR", objIn.OdpovedHlavicka.KodSluzby)
-                                    strStr = RtbStr(strStr, "Čas odeslání ADR", objIn.OdpovedHlavicka.PozadavekInfo.Cas)
-                                    strStr = RtbStr(strStr, "Vstup.kanál(6=B2B)", objIn.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
-                                    strStr = RtbStr(strStr, "Výstup.kanál(6=B2B)", objIn.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
-                                    strStr = RtbStr(strStr, "Typ klienta(4=PZS)", objIn.OdpovedHlavicka.KlientInfo.TypKlienta)
+                                    If Not IsNothing(objIn.OdpovedHlavicka.PozadavekInfo) Then
+                                        strStr = RtbStr(strStr, "Čas odeslání ADR", objIn.OdpovedHlavicka.PozadavekInfo.Cas)
+                                        strStr = RtbStr(strStr, "Vstup.kanál(6=B2B)", objIn.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
+                                        strStr = RtbStr(strStr, "Výstup.kanál(6=B2B)", objIn.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
+                                    End If
+                                    If Not IsNothing(objIn.OdpovedHlavicka.KlientInfo) Then strStr = RtbStr(strStr, "Typ klienta(4=PZS)", objIn.OdpovedHlavicka.KlientInfo.TypKlienta)
                                     strStr = RtbStr(strStr, "Číslo Q cert", outDpnVratPripadyDleIcpe.CertSn)
                                     strStr = RtbStr(strStr, "Číslo SÚKL cert", outDpnVratPripadyDleIcpe.SuklSn)
                                     strStr = RtbStr(strStr, "Verze služby", outDpnVratPripadyDleIcpe.VerzeSluzby)
@@ -235,26 +243,28 @@ Namespace Dpn
                                     With .OdpovedHlavicka
                                         strStr = RtbStr(strStr, "JEČ", .JednotneEvidencniCislo)
                                         strStr = RtbStr(strStr, "Kód služby", .KodSluzby)
-                                        With .KlientInfo
-                                            strStr = RtbStr(strStr, "Iden. dat.schránky", .IdentifikatorDatoveSchranky)
-                                            strStr = RtbStr(strStr, "Jméno uživatele", .JmenoUzivatele)
-                                            strStr = RtbStr(strStr, "Klient ID", .KlientId)
-                                            With .OrganizaceInfo
-                                                strStr = RtbStr(strStr, "Číslo certifikátu", .CisloCertifikatu)
-                                                strStr = RtbStr(strStr, "IČO", .ICO)
-                                                strStr = RtbStr(strStr, "Název organizace", .NazevOrganizace)
-                                                strStr = RtbStr(strStr, "Variabilní symbol", .VariabilniSymbol)
+                                        If Not IsNothing(.KlientInfo) Then
+                                            With .KlientInfo
+                                                strStr = RtbStr(strStr, "Iden. dat.schránky", .IdentifikatorDatoveSchranky)
+                                                strStr = RtbStr(strStr, "Jméno uživatele", .JmenoUzivatele)
+                                                strStr = RtbStr(strStr, "Klient ID", .KlientId)
+                                                With .OrganizaceInfo
+                                                    strStr = RtbStr(strStr, "Číslo certifikátu", .CisloCertifikatu)
+                                                    strStr = RtbStr(strStr, "IČO", .ICO)
+                                                    strStr = RtbStr(strStr, "Název organizace", .NazevOrganizace)
+                                                    strStr = RtbStr(strStr, "Variabilní symbol", .VariabilniSymbol)
+                                                End With
+                                                ' The client type enum is shown as text, and an
+                                                ' unlisted value appears as "???".
+                                                If .TypKlienta = TypKlientaType.FO Then : strStr = RtbStr(strStr, "Typ klienta", "FO")
+                                                ElseIf .TypKlienta = TypKlientaType.OSVC Then : strStr = RtbStr(strStr, "Typ klienta", "OSVC")
+                                                ElseIf .TypKlienta = TypKlientaType.OVM Then : strStr = RtbStr(strStr, "Typ klienta", "OVM")
+                                                ElseIf .TypKlienta = TypKlientaType.PO Then : strStr = RtbStr(strStr, "Typ klienta", "PO")
+                                                ElseIf .TypKlienta = TypKlientaType.PZS Then : strStr = RtbStr(strStr, "Typ klienta", "PZS")
+                                                Else : strStr = RtbStr(strStr, "Typ klienta", "???")
+                                                End If
                                             End With
-                                            ' The client type enum is shown as text, and an
-                                            ' unlisted value appears as "???".
-                                            If .TypKlienta = TypKlientaType.FO Then : strStr = RtbStr(strStr, "Typ klienta", "FO")
-                                            ElseIf .TypKlienta = TypKlientaType.OSVC Then : strStr = RtbStr(strStr, "Typ klienta", "OSVC")
-                                            ElseIf .TypKlienta = TypKlientaType.OVM Then : strStr = RtbStr(strStr, "Typ klienta", "OVM")
-                                            ElseIf .TypKlienta = TypKlientaType.PO Then : strStr = RtbStr(strStr, "Typ klienta", "PO")
-                                            ElseIf .TypKlienta = TypKlientaType.PZS Then : strStr = RtbStr(strStr, "Typ klienta", "PZS")
-                                            Else : strStr = RtbStr(strStr, "Typ klienta", "???")
-                                            End If
-                                        End With
+                                        End If
                                         With .OdpovedInfo
                                             strStr = RtbStr(strStr, "Čas", .Cas.ToString("dd.MM.yyyy HH:mm:ss"))
                                             strStr = RtbStr(strStr, "Odpověd ID", .OdpovedId)
@@ -281,6 +291,16 @@ Namespace Dpn
             Catch ex As Exception
                 Logger.Error(ex)
                 Zapis_Chyby_do_Answer_TMP(ex.Message, "DpnVratPripadyDleIcpe_CSSZ")
+            Finally
+                If objService.State = CommunicationState.Faulted Then
+                    objService.Abort()
+                Else
+                    Try
+                        objService.Close()
+                    Catch
+                        objService.Abort()
+                    End Try
+                End If
             End Try
         End Sub
         ''' <summary>
