@@ -223,6 +223,7 @@ Partial Public Class ClassDpnVratPripady
             Return True
 
         Catch ex As Exception
+            Zapis_Chyby_do_Answer_TMP(ex.Message, "Nacteni_DpnVratPripadyDleIcpe")
             Return False
 
         End Try
