@@ -43,8 +43,8 @@ Partial Public Class ClassDpnVratPripady
                         ' All four parts must be present before the status codes are read. If any
                         ' is missing, no answer file is written here and the no-response error is
                         ' reported instead.
-                        If IsNothing(.OdpovedHlavicka) = False And IsNothing(.AplikacniStatus) = False _
-                                And IsNothing(.OdpovedHlavicka.OdpovedInfo) = False And IsNothing(.OdpovedHlavicka.OdpovedInfo.Status) = False Then
+                        If IsNothing(.OdpovedHlavicka) = False AndAlso IsNothing(.AplikacniStatus) = False _
+                                AndAlso IsNothing(.OdpovedHlavicka.OdpovedInfo) = False AndAlso IsNothing(.OdpovedHlavicka.OdpovedInfo.Status) = False Then
                             ' The answer file is overwritten on every call, not appended to, and
                             ' uses the system default ANSI code page. GCestaTemp is joined to the
                             ' file name without a separator, so it must already end with one.
@@ -68,16 +68,19 @@ Partial Public Class ClassDpnVratPripady
                                             Else
                                                 lPocet = Convert.ToInt64(.CelkovyPocetZaznamu)
                                             End If
+                                            If IsNothing(.PripadDpn) Then
+                                                lPocet = 0
+                                            ElseIf lPocet > .PripadDpn.Length Then
+                                                lPocet = .PripadDpn.Length
+                                            End If
                                             ' The count line comes right after NOERRORS and before
                                             ' the cases, so a reader can take the count first and
                                             ' then read that many case blocks.
                                             Pis_Answer(writer, MyStr(lPocet, True))
                                             If lPocet > 0 Then
                                                 ' The loop reads PripadDpn by position from 0 up to
-                                                ' the capped count. PripadDpn therefore has to hold
-                                                ' at least lPocet entries. Indexing past its end
-                                                ' throws, and the catch below turns that into an
-                                                ' error answer.
+                                                ' the count, which is also capped at the number of
+                                                ' cases returned.
                                                 For i1 As Int64 = 0 To lPocet - 1
                                                     If IsNothing(.PripadDpn(i1)) = False Then
                                                         With .PripadDpn(i1)
@@ -136,10 +139,12 @@ Partial Public Class ClassDpnVratPripady
                                 ' echoes back, not from the request object. The rest of this block
                                 ' comes from the request data.
                                 _TmpTxt = RtbStr(_TmpTxt, "Kód služby ADR", objOdpDpnVratPripadyDleRc.OdpovedHlavicka.KodSluzby)
-                                _TmpTxt = RtbStr(_TmpTxt, "Čas odeslání ADR", objOdpDpnVratPripadyDleRc.OdpovedHlavicka.PozadavekInfo.Cas)
-                                _TmpTxt = RtbStr(_TmpTxt, "Vstup.kanál(6=B2B)", objOdpDpnVratPripadyDleRc.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
-                                _TmpTxt = RtbStr(_TmpTxt, "Výstup.kanál(6=B2B)", objOdpDpnVratPripadyDleRc.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
-                                _TmpTxt = RtbStr(_TmpTxt, "Typ klienta(4=PZS)", objOdpDpnVratPripadyDleRc.OdpovedHlavicka.KlientInfo.TypKlienta)
+                                If Not IsNothing(objOdpDpnVratPripadyDleRc.OdpovedHlavicka.PozadavekInfo) Then
+                                    _TmpTxt = RtbStr(_TmpTxt, "Čas odeslání ADR", objOdpDpnVratPripadyDleRc.OdpovedHlavicka.PozadavekInfo.Cas)
+                                    _TmpTxt = RtbStr(_TmpTxt, "Vstup.kanál(6=B2B)", objOdpDpnVratPripadyDleRc.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
+                                    _TmpTxt = RtbStr(_TmpTxt, "Výstup.kanál(6=B2B)", objOdpDpnVratPripadyDleRc.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
+                                End If
+                                If Not IsNothing(objOdpDpnVratPripadyDleRc.OdpovedHlavicka.KlientInfo) Then _TmpTxt = RtbStr(_TmpTxt, "Typ klienta(4=PZS)", objOdpDpnVratPripadyDleRc.OdpovedHlavicka.KlientInfo.TypKlienta)
                                 _TmpTxt = RtbStr(_TmpTxt, "Číslo Q cert", outDpnVratPripadyDleRc.CertSn)
                                 _TmpTxt = RtbStr(_TmpTxt, "Číslo SÚKL cert", outDpnVratPripadyDleRc.SuklSn)
                                 _TmpTxt = RtbStr(_TmpTxt, "Verze služby", outDpnVratPripadyDleRc.VerzeSluzby)
@@ -228,31 +233,33 @@ Partial Public Class ClassDpnVratPripady
                                 With .OdpovedHlavicka
                                     _TmpTxt = RtbStr(_TmpTxt, "JEČ", .JednotneEvidencniCislo)
                                     _TmpTxt = RtbStr(_TmpTxt, "Kód služby", .KodSluzby)
-                                    With .KlientInfo
-                                        _TmpTxt = RtbStr(_TmpTxt, "Iden. dat.schránky", .IdentifikatorDatoveSchranky)
-                                        _TmpTxt = RtbStr(_TmpTxt, "Jméno uživatele", .JmenoUzivatele)
-                                        _TmpTxt = RtbStr(_TmpTxt, "Klient ID", .KlientId)
-                                        With .OrganizaceInfo
-                                            _TmpTxt = RtbStr(_TmpTxt, "Číslo certifikátu", .CisloCertifikatu)
-                                            _TmpTxt = RtbStr(_TmpTxt, "IČO", .ICO)
-                                            _TmpTxt = RtbStr(_TmpTxt, "Název organizace", .NazevOrganizace)
-                                            _TmpTxt = RtbStr(_TmpTxt, "Variabilní symbol", .VariabilniSymbol)
+                                    If Not IsNothing(.KlientInfo) Then
+                                        With .KlientInfo
+                                            _TmpTxt = RtbStr(_TmpTxt, "Iden. dat.schránky", .IdentifikatorDatoveSchranky)
+                                            _TmpTxt = RtbStr(_TmpTxt, "Jméno uživatele", .JmenoUzivatele)
+                                            _TmpTxt = RtbStr(_TmpTxt, "Klient ID", .KlientId)
+                                            With .OrganizaceInfo
+                                                _TmpTxt = RtbStr(_TmpTxt, "Číslo certifikátu", .CisloCertifikatu)
+                                                _TmpTxt = RtbStr(_TmpTxt, "IČO", .ICO)
+                                                _TmpTxt = RtbStr(_TmpTxt, "Název organizace", .NazevOrganizace)
+                                                _TmpTxt = RtbStr(_TmpTxt, "Variabilní symbol", .VariabilniSymbol)
+                                            End With
+                                            ' Client types not listed here show as "???".
+                                            If .TypKlienta = DpnVratPripady.TypKlientaType.FO Then
+                                                _TmpTxt = RtbStr(_TmpTxt, "Typ klienta", "FO")
+                                            ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.OSVC Then
+                                                _TmpTxt = RtbStr(_TmpTxt, "Typ klienta", "OSVC")
+                                            ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.OVM Then
+                                                _TmpTxt = RtbStr(_TmpTxt, "Typ klienta", "OVM")
+                                            ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.PO Then
+                                                _TmpTxt = RtbStr(_TmpTxt, "Typ klienta", "PO")
+                                            ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.PZS Then
+                                                _TmpTxt = RtbStr(_TmpTxt, "Typ klienta", "PZS")
+                                            Else
+                                                _TmpTxt = RtbStr(_TmpTxt, "Typ klienta", "???")
+                                            End If
                                         End With
-                                        ' Client types not listed here show as "???".
-                                        If .TypKlienta = DpnVratPripady.TypKlientaType.FO Then
-                                            _TmpTxt = RtbStr(_TmpTxt, "Typ klienta", "FO")
-                                        ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.OSVC Then
-                                            _TmpTxt = RtbStr(_TmpTxt, "Typ klienta", "OSVC")
-                                        ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.OVM Then
-                                            _TmpTxt = RtbStr(_TmpTxt, "Typ klienta", "OVM")
-                                        ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.PO Then
-                                            _TmpTxt = RtbStr(_TmpTxt, "Typ klienta", "PO")
-                                        ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.PZS Then
-                                            _TmpTxt = RtbStr(_TmpTxt, "Typ klienta", "PZS")
-                                        Else
-                                            _TmpTxt = RtbStr(_TmpTxt, "Typ klienta", "???")
-                                        End If
-                                    End With
+                                    End If
                                     With .OdpovedInfo
                                         _TmpTxt = RtbStr(_TmpTxt, "Čas", .Cas.ToString("dd.MM.yyyy HH:mm:ss"))
                                         _TmpTxt = RtbStr(_TmpTxt, "Odpověd ID", .OdpovedId)
@@ -280,6 +287,16 @@ Partial Public Class ClassDpnVratPripady
             ' is recorded in both places.
             Logger.Error(ex)
             Zapis_Chyby_do_Answer_TMP(ex.Message, NameOf(DpnVratPripadyDleRc_CSSZ))
+        Finally
+            Try
+                If clsPort.State = System.ServiceModel.CommunicationState.Faulted Then
+                    clsPort.Abort()
+                Else
+                    clsPort.Close()
+                End If
+            Catch
+                clsPort.Abort()
+            End Try
         End Try
     End Sub
 
