@@ -151,7 +151,8 @@ Partial Public Class ClassDpnVratPripady
                 sr.Close()
             End Using
             Return True
-        Catch
+        Catch ex As System.Exception
+            Common.ClassFce.Zapis_Chyby_do_Answer_TMP(ex.Message, "Nacteni_DpnVratPripadyDleRc")
             Return False
         End Try
     End Function
