@@ -46,7 +46,7 @@ Namespace Dpn
                             ' The header, the application status, OdpovedInfo and its Status must
                             ' all be present before the file is written. Otherwise the reply is
                             ' reported the same way as having no reply at all.
-                            If Not IsNothing(.OdpovedHlavicka) And Not IsNothing(.AplikacniStatus) And Not IsNothing(.OdpovedHlavicka.OdpovedInfo) And Not IsNothing(.OdpovedHlavicka.OdpovedInfo.Status) Then
+                            If Not IsNothing(.OdpovedHlavicka) AndAlso Not IsNothing(.AplikacniStatus) AndAlso Not IsNothing(.OdpovedHlavicka.OdpovedInfo) AndAlso Not IsNothing(.OdpovedHlavicka.OdpovedInfo.Status) Then
                                 'Start test prázdného Answer
                                 Using objWriter As New StreamWriter(Common.ClassDekl.GCestaTemp & "Answer.tmp", False, System.Text.Encoding.Default)
                                     ' Both the transport status and the application status must be
@@ -60,13 +60,20 @@ Namespace Dpn
                                         If Not IsNothing(.OdpovedData) Then
                                             With .OdpovedData
                                                 ' The count written is capped at the requested page
-                                                ' size Pocet. For example, a total of 25 with Pocet
+                                                ' size Pocet and at the number of cases actually
+                                                ' returned. For example, a total of 25 with Pocet
                                                 ' 10 writes 10, and a total of 3 with Pocet 10
                                                 ' writes 3.
                                                 If Convert.ToInt64(.CelkovyPocetZaznamu) > Convert.ToInt64(destinationMessage.PozadavekData.Strankovani.Pocet) Then
                                                     VyrNo3 = Convert.ToInt64(destinationMessage.PozadavekData.Strankovani.Pocet)
                                                 Else
                                                     VyrNo3 = Convert.ToInt64(.CelkovyPocetZaznamu)
+                                                End If
+
+                                                If IsNothing(.PripadDpn) Then
+                                                    VyrNo3 = 0
+                                                ElseIf VyrNo3 > .PripadDpn.Length Then
+                                                    VyrNo3 = .PripadDpn.Length
                                                 End If
 
                                                 Pis_Answer(objWriter, MyStr(VyrNo3, True))
@@ -132,10 +139,12 @@ Namespace Dpn
                                     ' the reply. The values from CertSn onward come from the input
                                     ' record.
                                     RtbText = RtbStr(RtbText, "Kód služby ADR", .OdpovedHlavicka.KodSluzby)
-                                    RtbText = RtbStr(RtbText, "Čas odeslání ADR", .OdpovedHlavicka.PozadavekInfo.Cas)
-                                    RtbText = RtbStr(RtbText, "Vstup.kanál(6=B2B)", .OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
-                                    RtbText = RtbStr(RtbText, "Výstup.kanál(6=B2B)", .OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
-                                    RtbText = RtbStr(RtbText, "Typ klienta(4=PZS)", .OdpovedHlavicka.KlientInfo.TypKlienta)
+                                    If Not IsNothing(.OdpovedHlavicka.PozadavekInfo) Then
+                                        RtbText = RtbStr(RtbText, "Čas odeslání ADR", .OdpovedHlavicka.PozadavekInfo.Cas)
+                                        RtbText = RtbStr(RtbText, "Vstup.kanál(6=B2B)", .OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
+                                        RtbText = RtbStr(RtbText, "Výstup.kanál(6=B2B)", .OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
+                                    End If
+                                    If Not IsNothing(.OdpovedHlavicka.KlientInfo) Then RtbText = RtbStr(RtbText, "Typ klienta(4=PZS)", .OdpovedHlavicka.KlientInfo.TypKlienta)
                                     RtbText = RtbStr(RtbText, "Číslo Q cert", outDpnVratCiziPripadyDleRc.CertSn)
                                     RtbText = RtbStr(RtbText, "Číslo SÚKL cert", outDpnVratCiziPripadyDleRc.SuklSn)
                                     RtbText = RtbStr(RtbText, "Verze služby", outDpnVratCiziPripadyDleRc.VerzeSluzby)
@@ -257,34 +266,36 @@ Namespace Dpn
                                         RtbText = RtbStr(RtbText, "JEČ", .JednotneEvidencniCislo)
                                         RtbText = RtbStr(RtbText, "Kód služby", .KodSluzby)
 
-                                        With .KlientInfo
-                                            RtbText = RtbStr(RtbText, "Iden. dat.schránky", .IdentifikatorDatoveSchranky)
-                                            RtbText = RtbStr(RtbText, "Jméno uživatele", .JmenoUzivatele)
-                                            RtbText = RtbStr(RtbText, "Klient ID", .KlientId)
+                                        If Not IsNothing(.KlientInfo) Then
+                                            With .KlientInfo
+                                                RtbText = RtbStr(RtbText, "Iden. dat.schránky", .IdentifikatorDatoveSchranky)
+                                                RtbText = RtbStr(RtbText, "Jméno uživatele", .JmenoUzivatele)
+                                                RtbText = RtbStr(RtbText, "Klient ID", .KlientId)
 
-                                            With .OrganizaceInfo
-                                                RtbText = RtbStr(RtbText, "Číslo certifikátu", .CisloCertifikatu)
-                                                RtbText = RtbStr(RtbText, "IČO", .ICO)
-                                                RtbText = RtbStr(RtbText, "Název organizace", .NazevOrganizace)
-                                                RtbText = RtbStr(RtbText, "Variabilní symbol", .VariabilniSymbol)
+                                                With .OrganizaceInfo
+                                                    RtbText = RtbStr(RtbText, "Číslo certifikátu", .CisloCertifikatu)
+                                                    RtbText = RtbStr(RtbText, "IČO", .ICO)
+                                                    RtbText = RtbStr(RtbText, "Název organizace", .NazevOrganizace)
+                                                    RtbText = RtbStr(RtbText, "Variabilní symbol", .VariabilniSymbol)
+                                                End With
+
+                                                ' Any client type other than these five is shown as
+                                                ' "???".
+                                                If .TypKlienta = DpnVratPripady.TypKlientaType.FO Then
+                                                    RtbText = RtbStr(RtbText, "Typ klienta", "FO")
+                                                ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.OSVC Then
+                                                    RtbText = RtbStr(RtbText, "Typ klienta", "OSVC")
+                                                ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.OVM Then
+                                                    RtbText = RtbStr(RtbText, "Typ klienta", "OVM")
+                                                ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.PO Then
+                                                    RtbText = RtbStr(RtbText, "Typ klienta", "PO")
+                                                ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.PZS Then
+                                                    RtbText = RtbStr(RtbText, "Typ klienta", "PZS")
+                                                Else
+                                                    RtbText = RtbStr(RtbText, "Typ klienta", "???")
+                                                End If
                                             End With
-
-                                            ' Any client type other than these five is shown as
-                                            ' "???".
-                                            If .TypKlienta = DpnVratPripady.TypKlientaType.FO Then
-                                                RtbText = RtbStr(RtbText, "Typ klienta", "FO")
-                                            ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.OSVC Then
-                                                RtbText = RtbStr(RtbText, "Typ klienta", "OSVC")
-                                            ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.OVM Then
-                                                RtbText = RtbStr(RtbText, "Typ klienta", "OVM")
-                                            ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.PO Then
-                                                RtbText = RtbStr(RtbText, "Typ klienta", "PO")
-                                            ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.PZS Then
-                                                RtbText = RtbStr(RtbText, "Typ klienta", "PZS")
-                                            Else
-                                                RtbText = RtbStr(RtbText, "Typ klienta", "???")
-                                            End If
-                                        End With
+                                        End If
 
                                         With .OdpovedInfo
                                             ' The time uses a 24-hour clock.
@@ -312,6 +323,12 @@ Namespace Dpn
             Catch ex As Exception
                 Logger.Error(ex)
                 Zapis_Chyby_do_Answer_TMP(ex.Message, "DpnVratCiziPripadyDleRc_CSSZ")
+            Finally
+                Try
+                    cl.Close()
+                Catch
+                    cl.Abort()
+                End Try
             End Try
         End Sub
 
