@@ -136,7 +136,7 @@ Partial Public Class ClassDpnVratPripady
                         ' The answer file is written only when the response carries a header, an
                         ' application status, response info and a status. Otherwise the "no
                         ' response" message is written instead.
-                        If Not IsNothing(.OdpovedHlavicka) And Not IsNothing(.AplikacniStatus) And Not IsNothing(.OdpovedHlavicka.OdpovedInfo) And Not IsNothing(.OdpovedHlavicka.OdpovedInfo.Status) Then
+                        If Not IsNothing(.OdpovedHlavicka) AndAlso Not IsNothing(.AplikacniStatus) AndAlso Not IsNothing(.OdpovedHlavicka.OdpovedInfo) AndAlso Not IsNothing(.OdpovedHlavicka.OdpovedInfo.Status) Then
                             ' Answer.tmp is overwritten on every call and written in the system
                             ' ANSI code page (Encoding.Default). The calling application must read
                             ' it with the same encoding.
@@ -151,9 +151,16 @@ Partial Public Class ClassDpnVratPripady
                                         With .OdpovedData
                                             ' Celkový počet záznamů (pro stránkování).
                                             iPocet = Convert.ToInt64(.CelkovyPocetZaznamu)
+                                            ' The count written is capped at the number of cases
+                                            ' actually returned.
+                                            If IsNothing(.PripadDpn) Then
+                                                iPocet = 0
+                                            ElseIf iPocet > .PripadDpn.Length Then
+                                                iPocet = .PripadDpn.Length
+                                            End If
                                             Pis_Answer(sw, MyStr(iPocet, True))
                                             If iPocet > 0 Then
-                                                ' Indexes run from 0 to the total count minus 1, and
+                                                ' Indexes run from 0 to the count minus 1, and
                                                 ' each case is read by position from PripadDpn.
                                                 For i As Int64 = 0 To iPocet - 1
                                                     If Not IsNothing(.PripadDpn(i)) Then
@@ -209,10 +216,12 @@ Partial Public Class ClassDpnVratPripady
                                 ' These header values come from the response, so they show what
                                 ' the service recorded as received, not the local request object.
                                 text_Prijmi = RtbStr(text_Prijmi, "Kód služby ADR", Data_Vystup.OdpovedHlavicka.KodSluzby)
-                                text_Prijmi = RtbStr(text_Prijmi, "Čas odeslání ADR", Data_Vystup.OdpovedHlavicka.PozadavekInfo.Cas)
-                                text_Prijmi = RtbStr(text_Prijmi, "Vstup.kanál(6=B2B)", Data_Vystup.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
-                                text_Prijmi = RtbStr(text_Prijmi, "Výstup.kanál(6=B2B)", Data_Vystup.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
-                                text_Prijmi = RtbStr(text_Prijmi, "Typ klienta(4=PZS)", Data_Vystup.OdpovedHlavicka.KlientInfo.TypKlienta)
+                                If Not IsNothing(Data_Vystup.OdpovedHlavicka.PozadavekInfo) Then
+                                    text_Prijmi = RtbStr(text_Prijmi, "Čas odeslání ADR", Data_Vystup.OdpovedHlavicka.PozadavekInfo.Cas)
+                                    text_Prijmi = RtbStr(text_Prijmi, "Vstup.kanál(6=B2B)", Data_Vystup.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
+                                    text_Prijmi = RtbStr(text_Prijmi, "Výstup.kanál(6=B2B)", Data_Vystup.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
+                                End If
+                                If Not IsNothing(Data_Vystup.OdpovedHlavicka.KlientInfo) Then text_Prijmi = RtbStr(text_Prijmi, "Typ klienta(4=PZS)", Data_Vystup.OdpovedHlavicka.KlientInfo.TypKlienta)
                                 ' CertSn is only displayed here and is never put into the request.
                                 text_Prijmi = RtbStr(text_Prijmi, "Číslo Q cert", outDpnVratPripadDleCislaRozhodnuti.CertSn)
                                 text_Prijmi = RtbStr(text_Prijmi, "Číslo SÚKL cert", outDpnVratPripadDleCislaRozhodnuti.SuklSn)
@@ -237,8 +246,7 @@ Partial Public Class ClassDpnVratPripady
                                         With .OdpovedData
                                             ' Celkový počet záznamů (pro stránkování).
                                             text_Prijmi = RtbStr(text_Prijmi, "Celkový počet záznamů", .CelkovyPocetZaznamu)
-                                            ' This is the same number as the total above, because
-                                            ' the loop runs over the total count.
+                                            ' This is the count written to Answer.tmp.
                                             text_Prijmi = RtbStr(text_Prijmi, "Načtený počet záznamů", MyStr(iPocet, True))
                                             text_Prijmi &= "  -------------------------------------------------------------------" & vbCrLf
                                             ' Číslo rozhodnutí.
@@ -297,26 +305,28 @@ Partial Public Class ClassDpnVratPripady
                                     With .OdpovedHlavicka
                                         text_Prijmi = RtbStr(text_Prijmi, "JEČ", .JednotneEvidencniCislo)
                                         text_Prijmi = RtbStr(text_Prijmi, "Kód služby", .KodSluzby)
-                                        With .KlientInfo
-                                            text_Prijmi = RtbStr(text_Prijmi, "Iden. dat.schránky", .IdentifikatorDatoveSchranky)
-                                            text_Prijmi = RtbStr(text_Prijmi, "Jméno uživatele", .JmenoUzivatele)
-                                            text_Prijmi = RtbStr(text_Prijmi, "Klient ID", .KlientId)
-                                            With .OrganizaceInfo
-                                                text_Prijmi = RtbStr(text_Prijmi, "Číslo certifikátu", .CisloCertifikatu)
-                                                text_Prijmi = RtbStr(text_Prijmi, "IČO", .ICO)
-                                                text_Prijmi = RtbStr(text_Prijmi, "Název organizace", .NazevOrganizace)
-                                                text_Prijmi = RtbStr(text_Prijmi, "Variabilní symbol", .VariabilniSymbol)
+                                        If Not IsNothing(.KlientInfo) Then
+                                            With .KlientInfo
+                                                text_Prijmi = RtbStr(text_Prijmi, "Iden. dat.schránky", .IdentifikatorDatoveSchranky)
+                                                text_Prijmi = RtbStr(text_Prijmi, "Jméno uživatele", .JmenoUzivatele)
+                                                text_Prijmi = RtbStr(text_Prijmi, "Klient ID", .KlientId)
+                                                With .OrganizaceInfo
+                                                    text_Prijmi = RtbStr(text_Prijmi, "Číslo certifikátu", .CisloCertifikatu)
+                                                    text_Prijmi = RtbStr(text_Prijmi, "IČO", .ICO)
+                                                    text_Prijmi = RtbStr(text_Prijmi, "Název organizace", .NazevOrganizace)
+                                                    text_Prijmi = RtbStr(text_Prijmi, "Variabilní symbol", .VariabilniSymbol)
+                                                End With
+                                                ' Each client type is shown by name. An enum value not
+                                                ' listed here appears as "???".
+                                                If .TypKlienta = TypKlientaType.FO Then : text_Prijmi = RtbStr(text_Prijmi, "Typ klienta", "FO")
+                                                ElseIf .TypKlienta = TypKlientaType.OSVC Then : text_Prijmi = RtbStr(text_Prijmi, "Typ klienta", "OSVC")
+                                                ElseIf .TypKlienta = TypKlientaType.OVM Then : text_Prijmi = RtbStr(text_Prijmi, "Typ klienta", "OVM")
+                                                ElseIf .TypKlienta = TypKlientaType.PO Then : text_Prijmi = RtbStr(text_Prijmi, "Typ klienta", "PO")
+                                                ElseIf .TypKlienta = TypKlientaType.PZS Then : text_Prijmi = RtbStr(text_Prijmi, "Typ klienta", "PZS")
+                                                Else : text_Prijmi = RtbStr(text_Prijmi, "Typ klienta", "???")
+                                                End If
                                             End With
-                                            ' Each client type is shown by name. An enum value not
-                                            ' listed here appears as "???".
-                                            If .TypKlienta = TypKlientaType.FO Then : text_Prijmi = RtbStr(text_Prijmi, "Typ klienta", "FO")
-                                            ElseIf .TypKlienta = TypKlientaType.OSVC Then : text_Prijmi = RtbStr(text_Prijmi, "Typ klienta", "OSVC")
-                                            ElseIf .TypKlienta = TypKlientaType.OVM Then : text_Prijmi = RtbStr(text_Prijmi, "Typ klienta", "OVM")
-                                            ElseIf .TypKlienta = TypKlientaType.PO Then : text_Prijmi = RtbStr(text_Prijmi, "Typ klienta", "PO")
-                                            ElseIf .TypKlienta = TypKlientaType.PZS Then : text_Prijmi = RtbStr(text_Prijmi, "Typ klienta", "PZS")
-                                            Else : text_Prijmi = RtbStr(text_Prijmi, "Typ klienta", "???")
-                                            End If
-                                        End With
+                                        End If
                                         With .OdpovedInfo
                                             ' The response time is shown with seconds, unlike the
                                             ' date-only fields of the cases.
@@ -349,6 +359,12 @@ Partial Public Class ClassDpnVratPripady
             ' in the answer file.
             Logger.Error(ex)
             Zapis_Chyby_do_Answer_TMP(ex.Message, NameOf(DpnVratPripadDleCislaRozhodnuti_CSSZ))
+        Finally
+            Try
+                WS_c.Close()
+            Catch
+                WS_c.Abort()
+            End Try
         End Try
     End Sub
 
