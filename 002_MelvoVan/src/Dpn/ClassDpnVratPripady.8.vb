@@ -132,6 +132,7 @@ Partial Public Class ClassDpnVratPripady
             End Using
             Return True
         Catch ex As Exception
+            Zapis_Chyby_do_Answer_TMP(ex.Message, "Nacteni_DpnVratPripadDleCislaRozhodnuti")
             Return False
         End Try
     End Function
