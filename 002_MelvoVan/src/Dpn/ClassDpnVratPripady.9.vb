@@ -219,9 +219,9 @@ Partial Public Class ClassDpnVratPripady
                         ' The answer file is written only when the header, the application status,
                         ' the response info and its status are all present. Otherwise the generic
                         ' "no answer" error is written instead.
-                        If (Not (IsNothing(.OdpovedHlavicka)) And
-                            Not (IsNothing(.AplikacniStatus)) And
-                            Not (IsNothing(.OdpovedHlavicka.OdpovedInfo)) And
+                        If (Not (IsNothing(.OdpovedHlavicka)) AndAlso
+                            Not (IsNothing(.AplikacniStatus)) AndAlso
+                            Not (IsNothing(.OdpovedHlavicka.OdpovedInfo)) AndAlso
                             Not (IsNothing(.OdpovedHlavicka.OdpovedInfo.Status))) Then
 
                             ' Answer.tmp is overwritten, not appended, in the system ANSI code
@@ -246,6 +246,12 @@ Partial Public Class ClassDpnVratPripady
 
                                             'Načtený počet případů.
                                             nacitano = Convert.ToInt64(.CelkovyPocetZaznamu)
+                                            ' Capped at the number of cases returned.
+                                            If (IsNothing(.PripadDpn)) Then
+                                                nacitano = 0
+                                            ElseIf (nacitano > .PripadDpn.Length) Then
+                                                nacitano = .PripadDpn.Length
+                                            End If
                                             Common.ClassFce.Pis_Answer(swAnswerTmp, Common.ClassFce.MyStr(nacitano, True))
 
 
@@ -331,14 +337,13 @@ Partial Public Class ClassDpnVratPripady
 
                                 '-------------------------------------------------------------------
                                 hlaska &= "  ---------------------  ODESLANÉ HODNOTY ------------------------" & vbNewLine
-                                ' PozadavekInfo and KlientInfo are used here without being checked
-                                ' for Nothing. Only the parts tested before writing the file are
-                                ' known to be present.
                                 hlaska = Common.ClassFce.RtbStr(hlaska, "Kód služby ADR", outVratCiziPripadDleCislaRozhodnuti.OdpovedHlavicka.KodSluzby)
-                                hlaska = Common.ClassFce.RtbStr(hlaska, "Čas odeslání ADR", outVratCiziPripadDleCislaRozhodnuti.OdpovedHlavicka.PozadavekInfo.Cas)
-                                hlaska = Common.ClassFce.RtbStr(hlaska, "Vstup.kanál(6=B2B)", outVratCiziPripadDleCislaRozhodnuti.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
-                                hlaska = Common.ClassFce.RtbStr(hlaska, "Výstup.kanál(6=B2B)", outVratCiziPripadDleCislaRozhodnuti.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
-                                hlaska = Common.ClassFce.RtbStr(hlaska, "Typ klienta(4=PZS)", outVratCiziPripadDleCislaRozhodnuti.OdpovedHlavicka.KlientInfo.TypKlienta)
+                                If Not IsNothing(outVratCiziPripadDleCislaRozhodnuti.OdpovedHlavicka.PozadavekInfo) Then
+                                    hlaska = Common.ClassFce.RtbStr(hlaska, "Čas odeslání ADR", outVratCiziPripadDleCislaRozhodnuti.OdpovedHlavicka.PozadavekInfo.Cas)
+                                    hlaska = Common.ClassFce.RtbStr(hlaska, "Vstup.kanál(6=B2B)", outVratCiziPripadDleCislaRozhodnuti.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
+                                    hlaska = Common.ClassFce.RtbStr(hlaska, "Výstup.kanál(6=B2B)", outVratCiziPripadDleCislaRozhodnuti.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
+                                End If
+                                If Not IsNothing(outVratCiziPripadDleCislaRozhodnuti.OdpovedHlavicka.KlientInfo) Then hlaska = Common.ClassFce.RtbStr(hlaska, "Typ klienta(4=PZS)", outVratCiziPripadDleCislaRozhodnuti.OdpovedHlavicka.KlientInfo.TypKlienta)
                                 'CIZI PRIPADY a STORNO
                                 hlaska = Common.ClassFce.RtbStr(hlaska, "Číslo Q cert", outDpnVratCiziPripadDleCislaRozhodnuti.CertSn)
                                 hlaska = Common.ClassFce.RtbStr(hlaska, "Číslo SÚKL cert", outDpnVratCiziPripadDleCislaRozhodnuti.SuklSn)
@@ -365,8 +370,8 @@ Partial Public Class ClassDpnVratPripady
                                     With .OdpovedData
                                         'Počet načtených vět.
                                         hlaska = Common.ClassFce.RtbStr(hlaska, "Celkový počet záznamů", .CelkovyPocetZaznamu)
-                                        ' Both lines show the count reported by the service. No
-                                        ' separate count of received entries is kept.
+                                        ' The second line is the count written to Answer.tmp,
+                                        ' capped at the number of cases returned.
                                         hlaska = Common.ClassFce.RtbStr(hlaska, "Načtený počet záznamů", Common.ClassFce.MyStr(nacitano, True))
 
                                         '-------------------------------------------------------------------
@@ -445,36 +450,38 @@ Partial Public Class ClassDpnVratPripady
                                     hlaska = Common.ClassFce.RtbStr(hlaska, "JEČ", .JednotneEvidencniCislo)
                                     hlaska = Common.ClassFce.RtbStr(hlaska, "Kód služby", .KodSluzby)
 
-                                    With .KlientInfo
+                                    If Not IsNothing(.KlientInfo) Then
+                                        With .KlientInfo
 
-                                        hlaska = Common.ClassFce.RtbStr(hlaska, "Iden. dat.schránky", .IdentifikatorDatoveSchranky)
-                                        hlaska = Common.ClassFce.RtbStr(hlaska, "Jméno uživatele", .JmenoUzivatele)
-                                        hlaska = Common.ClassFce.RtbStr(hlaska, "Klient ID", .KlientId)
+                                            hlaska = Common.ClassFce.RtbStr(hlaska, "Iden. dat.schránky", .IdentifikatorDatoveSchranky)
+                                            hlaska = Common.ClassFce.RtbStr(hlaska, "Jméno uživatele", .JmenoUzivatele)
+                                            hlaska = Common.ClassFce.RtbStr(hlaska, "Klient ID", .KlientId)
 
-                                        With .OrganizaceInfo
-                                            hlaska = Common.ClassFce.RtbStr(hlaska, "Číslo certifikátu", .CisloCertifikatu)
-                                            hlaska = Common.ClassFce.RtbStr(hlaska, "IČO", .ICO)
-                                            hlaska = Common.ClassFce.RtbStr(hlaska, "Název organizace", .NazevOrganizace)
-                                            hlaska = Common.ClassFce.RtbStr(hlaska, "Variabilní symbol", .VariabilniSymbol)
+                                            With .OrganizaceInfo
+                                                hlaska = Common.ClassFce.RtbStr(hlaska, "Číslo certifikátu", .CisloCertifikatu)
+                                                hlaska = Common.ClassFce.RtbStr(hlaska, "IČO", .ICO)
+                                                hlaska = Common.ClassFce.RtbStr(hlaska, "Název organizace", .NazevOrganizace)
+                                                hlaska = Common.ClassFce.RtbStr(hlaska, "Variabilní symbol", .VariabilniSymbol)
+                                            End With
+
+                                            ' Client types not listed here are shown as "???" instead
+                                            ' of failing.
+                                            If .TypKlienta = DpnVratPripady.TypKlientaType.FO Then
+                                                hlaska = Common.ClassFce.RtbStr(hlaska, "Typ klienta", "FO")
+                                            ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.OSVC Then
+                                                hlaska = Common.ClassFce.RtbStr(hlaska, "Typ klienta", "OSVC")
+                                            ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.OVM Then
+                                                hlaska = Common.ClassFce.RtbStr(hlaska, "Typ klienta", "OVM")
+                                            ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.PO Then
+                                                hlaska = Common.ClassFce.RtbStr(hlaska, "Typ klienta", "PO")
+                                            ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.PZS Then
+                                                hlaska = Common.ClassFce.RtbStr(hlaska, "Typ klienta", "PZS")
+                                            Else
+                                                hlaska = Common.ClassFce.RtbStr(hlaska, "Typ klienta", "???")
+                                            End If
+
                                         End With
-
-                                        ' Client types not listed here are shown as "???" instead
-                                        ' of failing.
-                                        If .TypKlienta = DpnVratPripady.TypKlientaType.FO Then
-                                            hlaska = Common.ClassFce.RtbStr(hlaska, "Typ klienta", "FO")
-                                        ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.OSVC Then
-                                            hlaska = Common.ClassFce.RtbStr(hlaska, "Typ klienta", "OSVC")
-                                        ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.OVM Then
-                                            hlaska = Common.ClassFce.RtbStr(hlaska, "Typ klienta", "OVM")
-                                        ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.PO Then
-                                            hlaska = Common.ClassFce.RtbStr(hlaska, "Typ klienta", "PO")
-                                        ElseIf .TypKlienta = DpnVratPripady.TypKlientaType.PZS Then
-                                            hlaska = Common.ClassFce.RtbStr(hlaska, "Typ klienta", "PZS")
-                                        Else
-                                            hlaska = Common.ClassFce.RtbStr(hlaska, "Typ klienta", "???")
-                                        End If
-
-                                    End With
+                                    End If
 
                                     With .OdpovedInfo
                                         ' HH is the 24-hour clock, so for example 14:05:09 is
@@ -515,6 +522,16 @@ Partial Public Class ClassDpnVratPripady
             ' sees the message too.
             Logger.Error(ex)
             Common.ClassFce.Zapis_Chyby_do_Answer_TMP(ex.Message, "DpnVratCiziPripadDleCislaRozhodnuti_CSSZ")
+        Finally
+            If IkreDpnVratPripadyPortTypev1Client1.State = CommunicationState.Faulted Then
+                IkreDpnVratPripadyPortTypev1Client1.Abort()
+            Else
+                Try
+                    IkreDpnVratPripadyPortTypev1Client1.Close()
+                Catch
+                    IkreDpnVratPripadyPortTypev1Client1.Abort()
+                End Try
+            End If
         End Try
 
     End Sub
