@@ -500,9 +500,10 @@ Public Class ClassEet
             ' TiskS "1" opens the preview dialog, which is also given the copy count. Any other
             ' value prints straight to the printer.
             If outEet.ParamEet.TiskS = "1" Then
-                Dim myPrintPreviewDlg = New FormTiskEet(myPrintDocument, MyCInt(outEet.ParamEet.PocKopii))
-                myPrintPreviewDlg.FromInit()
-                myPrintPreviewDlg.ShowDialog()
+                Using myPrintPreviewDlg = New FormTiskEet(myPrintDocument, MyCInt(outEet.ParamEet.PocKopii))
+                    myPrintPreviewDlg.FromInit()
+                    myPrintPreviewDlg.ShowDialog()
+                End Using
             Else
                 myPrintDocument.Print()
             End If
