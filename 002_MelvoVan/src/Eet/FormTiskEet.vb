@@ -92,6 +92,7 @@ Public Class FormTiskEet
             ' The form closes after printing whether it succeeded or failed.
             Close()
         Catch ex As Exception
+            Logger.Error(ex)
             If GlobalParams.HlaAll Then MsgBox(ex.Message, MsgBoxStyle.Critical, "CmdTisk_Click")
             Close()
         End Try
