@@ -32,12 +32,14 @@ Public Class ClassHtmlViewer
             If outRecHtml.PrimyTisk <> "1" Then
                 Dim f As New FormHtmlViewer(outRecHtml.CestaHtm, outRecHtml.SouborHtm)
                 f.ShowDialog()
+                f.Dispose()
                 f = Nothing
             Else
                 ' Kopie is parsed again here. Kontrola_Naplneni_Html replaced 0 or anything above
                 ' 10 with "1", so "12" prints one copy.
                 Dim fp As New FormHtmlPrint(outRecHtml.CestaHtm, outRecHtml.SouborHtm, ClassFce.MyCInt(outRecHtml.Kopie))
                 fp.ShowDialog()
+                fp.Dispose()
                 fp = Nothing
             End If
 
@@ -306,6 +308,9 @@ Public Class ClassHtmlViewer
 
                             ' Runs whether or not the document was found, and puts back the
                             ' printer that Kontrola_Naplneni_Html may have made the default.
+                            ClassFce.MySetDefaultPrinter(_defTiskarna)
+                        Else
+                            ' Kontrola_Naplneni_Html may have changed the default before failing.
                             ClassFce.MySetDefaultPrinter(_defTiskarna)
                         End If
                     Else
