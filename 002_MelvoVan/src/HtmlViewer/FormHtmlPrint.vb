@@ -59,6 +59,7 @@ Public Class FormHtmlPrint
             If Common.GlobalParams.HlaAll Then
                 MsgBox(ex.Message, vbCritical, "FormWbTisk_Shown")
             End If
+            Me.Close()
         End Try
     End Sub
 
