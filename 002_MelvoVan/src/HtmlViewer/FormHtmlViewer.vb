@@ -19,8 +19,8 @@ Public Class FormHtmlViewer
     Private Shared ReadOnly Logger As Logger = LogManager.GetCurrentClassLogger()
 
     'Export HTML
-    Private Shared _cestaHtm As String = ""
-    Private Shared _souborHtm As String = ""
+    Private _cestaHtm As String = ""
+    Private _souborHtm As String = ""
 
 #End Region
 
