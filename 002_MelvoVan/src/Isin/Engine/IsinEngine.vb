@@ -58,8 +58,11 @@ Namespace Isin.Engine
 		Private Shared Sub HandleGetResult(Of T As {New, IResponseErrors})(response As IRestResponse(Of T))
 			' If the body did not deserialize into T, an empty T is returned instead of Nothing.
 			' Its Errors are filled only when the raw content begins exactly with {"errors":[; any
-			' other failing body gives an empty T with no errors.
+			' other unsuccessful response leaves Nothing.
 			If response.Data Is Nothing Then
+				If Not response.IsSuccessful AndAlso (response.Content Is Nothing OrElse Not response.Content.StartsWith("{""errors"":[")) Then
+					Exit Sub
+				End If
 				response.Data = New T
 				Dim re = TryCast(TryCast(response.Data, IResponseErrors), IResponseErrors)
 				If Not IsNothing(re) Then
@@ -145,6 +148,7 @@ Namespace Isin.Engine
 			End If
 
 			Dim cert = New X509Store(StoreName.My, StoreLocation.CurrentUser)
+			Try
 			cert.Open(OpenFlags.OpenExistingOnly)
 			Dim certcol = cert.Certificates
 			' validOnly is False, so expired or untrusted matches are returned too. The loop takes
@@ -169,6 +173,9 @@ Namespace Isin.Engine
 
 			' Reached when every match has expired.
 			Throw New CertificateNotFoundException
+			Finally
+				cert.Close()
+			End Try
 
 		End Sub
 
