@@ -434,12 +434,12 @@ Partial Public Class FormIsin
             ' J01 is the indication that the message calls 'Jiná'. It may be chosen in any of the
             ' six boxes, the comparison ignores case, and any match requires a description in
             ' Txt_IndikaceJina.
-            If (Cmb_Indikace1.SelectedValue.ToString.ToUpperInvariant = "J01" Or _
-                Cmb_Indikace2.SelectedValue.ToString.ToUpperInvariant = "J01" Or _
-                Cmb_Indikace3.SelectedValue.ToString.ToUpperInvariant = "J01" Or _
-                Cmb_Indikace4.SelectedValue.ToString.ToUpperInvariant = "J01" Or _
-                Cmb_Indikace5.SelectedValue.ToString.ToUpperInvariant = "J01" Or _
-                Cmb_Indikace6.SelectedValue.ToString.ToUpperInvariant = "J01") And Neni_Text(Txt_IndikaceJina.Text) Then
+            If (Convert.ToString(Cmb_Indikace1.SelectedValue).ToUpperInvariant = "J01" Or _
+                Convert.ToString(Cmb_Indikace2.SelectedValue).ToUpperInvariant = "J01" Or _
+                Convert.ToString(Cmb_Indikace3.SelectedValue).ToUpperInvariant = "J01" Or _
+                Convert.ToString(Cmb_Indikace4.SelectedValue).ToUpperInvariant = "J01" Or _
+                Convert.ToString(Cmb_Indikace5.SelectedValue).ToUpperInvariant = "J01" Or _
+                Convert.ToString(Cmb_Indikace6.SelectedValue).ToUpperInvariant = "J01") And Neni_Text(Txt_IndikaceJina.Text) Then
                 ErrFrm("Zadáváte-li jednu z indikací 'Jiná', musíte vyplnit popis této jiné indikace !", "", "", "kontrola údajů vakcinace", "Z&pět", True)
                 TxtFocus(Txt_IndikaceJina)
                 Return False
