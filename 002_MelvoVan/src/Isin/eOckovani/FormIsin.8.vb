@@ -316,11 +316,7 @@ Partial Public Class FormIsin
                         ElseIf vakVse.Stav.ToUpperInvariant = "Probihajici".ToUpperInvariant Then
                             ButOpravitVakcinaci.Visible = True
                             ButUkoncitVakcinaci.Visible = True
-                            If GlobalParams.HlaAll Then
-                                ButZrusitVakcinaci.Visible = True
-                            Else
-                                ButZrusitVakcinaci.Visible = False
-                            End If
+                            ButZrusitVakcinaci.Visible = False
                         ElseIf vakVse.Stav.ToUpperInvariant = "Indikovano".ToUpperInvariant Then
                             ButOpravitVakcinaci.Visible = True
                             ButUkoncitVakcinaci.Visible = False
