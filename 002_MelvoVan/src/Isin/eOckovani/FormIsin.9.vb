@@ -51,10 +51,10 @@ Partial Public Class FormIsin
 
     Private Sub ButPrehledy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButPrehledy.Click
         Try
-            Dim f As New FormIsinPrehledy(MyStr(Txt_Pri.Text, True), MyStr(Txt_Jme.Text, True), MyStr(Txt_Nrzp.Text, True), MyStr(Txt_Pcz.Text, True), MyStr(Txt_IdPacIsin.Text, True))
-            f.FormInit()
-            f.ShowDialog()
-            f = Nothing
+            Using f As New FormIsinPrehledy(MyStr(Txt_Pri.Text, True), MyStr(Txt_Jme.Text, True), MyStr(Txt_Nrzp.Text, True), MyStr(Txt_Pcz.Text, True), MyStr(Txt_IdPacIsin.Text, True))
+                f.FormInit()
+                f.ShowDialog()
+            End Using
         Catch ex As Exception
             Logger.Error(ex)
             If GlobalParams.HlaAll Then MsgBox(ex.Message, MsgBoxStyle.Critical, "ButPrehledy_Click")
