@@ -86,7 +86,6 @@ Partial Public Class FormIsinPrehledy
                 Else
                     DtpDatNarDo.Value = Date.Today
                 End If
-                DtpDatNarDo.Value = Date.Today
                 Txt_MaxPocZaz.Text = .MaxPocZaz.ToString
                 Txt_VynechPocZaz.Text = "0"
                 ' Stored values 0, 1 and 2 map to Unchecked, Checked and Indeterminate. Any value
