@@ -350,7 +350,9 @@ Namespace Isin.eOckovani
 
                         'datum hlášení
                         If Not IsNothing(.DatumHlaseni) Then
-                            oznameni &= MezPred("Datum hlášení:", 2).PadRight(PRight) & .DatumHlaseni.ToString("dd.MM.yyyy") & vbCrLf
+                            AppMezery(2)
+                            _frmRtb.Rtb.AppendText("Datum hlášení:".PadRight(PRight), _cBlue, _fnt9B, Nothing)
+                            _frmRtb.Rtb.AppendText(CType(.DatumHlaseni, Date).ToString("dd.MM.yyyy"), _cBlack, _fnt9, "")
                         End If
 
                         AppMezery(2)
