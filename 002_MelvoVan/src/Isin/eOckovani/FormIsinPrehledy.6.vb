@@ -117,6 +117,7 @@ Partial Public Class FormIsinPrehledy
         Finally
             ' This runs on every path, including the early exits, so the button is re-enabled and
             ' the viewer is disposed even when nothing was shown.
+            GFormCekej_Close()
             Button_Enabled()
             DisposeFonts()
             If Not IsNothing(_frmRtb) Then
