@@ -198,7 +198,7 @@ Public Class FormIsinRegistrace
                 If Not .PacientValidaceResult Then
                     additionalFormMessage = "Pacient nesplňuje indikačních podmínky k vakcinaci."
                 Else
-                    If .CentralniRegistraceResult.ToUpperInvariant = "OK" Then Return True
+                    If .CentralniRegistraceResult?.ToUpperInvariant = "OK" Then Return True
 
                     additionalFormMessage = "Pacienta nelze přidat na očkovací seznam."
                 End If
@@ -222,10 +222,9 @@ Public Class FormIsinRegistrace
         Finally
             ' Runs on every exit, early Return included, so the buttons and cursor are always
             ' restored.
-            Button_Enabled()
-
             Me.UseWaitCursor = False
             Application.DoEvents()
+            Button_Enabled()
             Me.Cursor = Cursors.Default
         End Try
     End Function
@@ -304,10 +303,9 @@ Public Class FormIsinRegistrace
             If Common.GlobalParams.HlaAll Then MsgBox(ex.Message, vbCritical, "Pridat_Na_Ockovaci_Seznam")
             Return False
         Finally
-            Button_Enabled()
-
             Me.UseWaitCursor = False
             Application.DoEvents()
+            Button_Enabled()
             Me.Cursor = Cursors.Default
         End Try
     End Function
@@ -388,18 +386,19 @@ Public Class FormIsinRegistrace
                 End If
             End With
 
-            ' Any Vysledek other than OK or the two known codes returns False without a message,
-            ' so the click handler shows nothing either.
+            ' Any Vysledek other than OK or the two known codes shows the general message with an
+            ' empty detail and returns False.
+            Common.ClassFce.ErrFrm("Nelze změnit datum plánového očkování.", "", "",
+                                   preferHeaderText, "Z&pět", True)
             Return False
         Catch ex As Exception
             Logger.Error(ex)
             If Common.GlobalParams.HlaAll Then MsgBox(ex.Message, vbCritical, "Zmenit_Datum_Planovaneho_Ockovani")
             Return False
         Finally
-            Button_Enabled()
-
             Me.UseWaitCursor = False
             Application.DoEvents()
+            Button_Enabled()
             Me.Cursor = Cursors.Default
         End Try
     End Function
@@ -480,10 +479,9 @@ Public Class FormIsinRegistrace
             If Common.GlobalParams.HlaAll Then MsgBox(ex.Message, vbCritical, "Odebrat_Pacienta_Z_Ockovaciho_Seznamu")
             Return False
         Finally
-            Button_Enabled()
-
             Me.UseWaitCursor = False
             Application.DoEvents()
+            Button_Enabled()
             Me.Cursor = Cursors.Default
         End Try
     End Function
