@@ -1354,9 +1354,9 @@ Public Class ClassNpPripravPodani
                 With response
                     ' Answer.tmp gets a result only when the header, its info, its status and the
                     ' application status are all present. Otherwise a missing answer is reported.
-                    If Not IsNothing(.OdpovedHlavicka) And
-                       Not IsNothing(.AplikacniStatus) And
-                       Not IsNothing(.OdpovedHlavicka.OdpovedInfo) And
+                    If Not IsNothing(.OdpovedHlavicka) AndAlso
+                       Not IsNothing(.AplikacniStatus) AndAlso
+                       Not IsNothing(.OdpovedHlavicka.OdpovedInfo) AndAlso
                        Not IsNothing(.OdpovedHlavicka.OdpovedInfo.Status) Then
 
                         ' Answer.tmp is created afresh here. It was deleted at the start of
@@ -1448,10 +1448,12 @@ Public Class ClassNpPripravPodani
 
 
                                 pStr = RtbStr(pStr, "Kód služby", response.OdpovedHlavicka.KodSluzby)
-                                pStr = RtbStr(pStr, "Čas odeslání", response.OdpovedHlavicka.PozadavekInfo.Cas)
-                                pStr = RtbStr(pStr, "Vstup.kanál(6=B2B)", response.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
-                                pStr = RtbStr(pStr, "Výstup.kanál(6=B2B)", response.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
-                                pStr = RtbStr(pStr, "Typ klienta(4=PZS)", response.OdpovedHlavicka.KlientInfo.TypKlienta)
+                                If Not IsNothing(response.OdpovedHlavicka.PozadavekInfo) Then
+                                    pStr = RtbStr(pStr, "Čas odeslání", response.OdpovedHlavicka.PozadavekInfo.Cas)
+                                    pStr = RtbStr(pStr, "Vstup.kanál(6=B2B)", response.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
+                                    pStr = RtbStr(pStr, "Výstup.kanál(6=B2B)", response.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
+                                End If
+                                If Not IsNothing(response.OdpovedHlavicka.KlientInfo) Then pStr = RtbStr(pStr, "Typ klienta(4=PZS)", response.OdpovedHlavicka.KlientInfo.TypKlienta)
                             End With
                             pStr &= "  ---------------------  ODESLANÉ HODNOTY (data):  ----------------------------" & vbNewLine
                             With npPripravPodani.OsetrovanaOsoba
@@ -1616,6 +1618,16 @@ Public Class ClassNpPripravPodani
             ' call, is logged through NLog and reported. Nothing is retried.
             Logger.Error(ex)
             Zapis_Chyby_do_Answer_TMP(ex.Message, "Send_Np_PripravPodani")
+        Finally
+            Try
+                If service.State = System.ServiceModel.CommunicationState.Faulted Then
+                    service.Abort()
+                Else
+                    service.Close()
+                End If
+            Catch
+                service.Abort()
+            End Try
         End Try
     End Sub
 
@@ -2208,7 +2220,7 @@ Public Class ClassNpPripravPodani
     ''' <summary>
     ''' Reads celaCesta in the layout written by Zapis_NpPripravPodani_do_TMP, then validates the
     ''' result. Which part block is read depends on the DilNp line read first, so a wrong first line
-    ''' shifts every following field. An exception here returns False; validation messages come only
+    ''' shifts every following field. An exception here is reported and returns False; validation messages come only
     ''' from Kontrola_Naplneni_NpPripravPodani.
     ''' </summary>
     Private Shared Function Nacteni_NpPripravPodani(ByRef npPripravPodani As TypNpPripravPodani, ByVal celaCesta As String) As Boolean
@@ -2366,6 +2378,7 @@ Public Class ClassNpPripravPodani
             If Kontrola_Naplneni_NpPripravPodani(npPripravPodani) Then Return True
             Return False
         Catch e As Exception
+            Zapis_Chyby_do_Answer_TMP(e.Message, "Nacteni_NpPripravPodani")
             Return False
         End Try
     End Function
