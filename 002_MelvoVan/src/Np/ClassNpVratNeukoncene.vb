@@ -25,8 +25,7 @@ Namespace Np
         Private Shared ReadOnly Logger As Logger = LogManager.GetCurrentClassLogger()
         ''' <summary>
         ''' Background of the diagnostic window. It starts MistyRose and turns White once at least
-        ''' one case has been written. Being Shared, it is not reset by later calls in the same
-        ''' process.
+        ''' one case has been written. Each answer write sets it back to MistyRose first.
         ''' </summary>
         Private Shared _rtfBackColor As Color = Color.MistyRose
 
@@ -128,6 +127,7 @@ Namespace Np
                                                  ByRef fw As StreamWriter)
 
             Dim pocet As Long = 0
+            _rtfBackColor = Color.MistyRose
 
             With response
                 ' Uses And, so both sides are evaluated; this relies on Send_Np_VratNeukoncene
@@ -533,10 +533,12 @@ Namespace Np
                         ' info echoed back in the response, not from the request object that was
                         ' sent.
                         str = RtbStr(str, "Kód služby", response.OdpovedHlavicka.KodSluzby.ToSql())
-                        str = RtbStr(str, "Čas odeslání", response.OdpovedHlavicka.PozadavekInfo.Cas)
-                        str = RtbStr(str, "Vstup.kanál(6=B2B)", response.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
-                        str = RtbStr(str, "Výstup.kanál(6=B2B)", response.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
-                        str = RtbStr(str, "Typ klienta(4=PZS)", response.OdpovedHlavicka.KlientInfo.TypKlienta)
+                        If Not IsNothing(response.OdpovedHlavicka.PozadavekInfo) Then
+                            str = RtbStr(str, "Čas odeslání", response.OdpovedHlavicka.PozadavekInfo.Cas)
+                            str = RtbStr(str, "Vstup.kanál(6=B2B)", response.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
+                            str = RtbStr(str, "Výstup.kanál(6=B2B)", response.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
+                        End If
+                        If Not IsNothing(response.OdpovedHlavicka.KlientInfo) Then str = RtbStr(str, "Typ klienta(4=PZS)", response.OdpovedHlavicka.KlientInfo.TypKlienta)
                     End With
 
                     str &= "  ---------------------  ODESLANÉ HODNOTY (data):  ----------------------------" & vbNewLine
@@ -656,6 +658,12 @@ Namespace Np
             Catch ex As Exception
                 Logger.Error(ex)
                 Zapis_Chyby_do_Answer_TMP(ex.Message, "Send_Np_VratNeukoncene")
+            Finally
+                Try
+                    npClient.Close()
+                Catch
+                    npClient.Abort()
+                End Try
             End Try
 
         End Sub
@@ -848,7 +856,7 @@ Namespace Np
 
         ''' <summary>
         ''' Each line is read only while data remains, so a short file leaves the remaining fields
-        ''' as they were. An exception returns False without writing anything to the answer.
+        ''' as they were. An exception returns False after writing its message to the answer.
         ''' </summary>
         Private Shared Function Nacteni_NpVratNeukoncene(ByRef npVratNeukoncene As TypNpVratNeukoncene, celaCesta As String) As Boolean
 
@@ -879,6 +887,7 @@ Namespace Np
                 Return False
 
             Catch ex As Exception
+                Zapis_Chyby_do_Answer_TMP(ex.Message, "Nacteni_NpVratNeukoncene")
                 Return False
             End Try
         End Function
