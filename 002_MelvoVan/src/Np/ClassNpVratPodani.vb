@@ -93,6 +93,7 @@ Public Class ClassNpVratPodani
         Dim pocetPodani As Int64 = 0
         Dim pocetPripadu As Int64 = 0
         Dim datS As String
+        _rtfBackColor = Color.MistyRose
         If Not IsNothing(responseVratDetailPodani) Then
             With responseVratDetailPodani
                 ' Both the transport status and the application status must be OK to write data.
@@ -389,7 +390,7 @@ Public Class ClassNpVratPodani
         End If
 
         ' Reached only when no Exit Sub above fired. The error and no-data exits leave the shared
-        ' colour as it was. The Send_* callers pass this colour to the preview after this sub
+        ' colour as set at the start. The Send_* callers pass this colour to the preview after this sub
         ' returns, so the order of the two calls matters.
         _rtfBackColor = Color.White
     End Sub
@@ -700,9 +701,9 @@ Public Class ClassNpVratPodani
                 Else
                     ' These four members are the ones Zapis_GcFileAnswerTmp and Pis_Chyba_Answer
                     ' read without checking, so both are called only after this guard.
-                    If IsNothing(sklOdp.OdpovedHlavicka) Or
-                       IsNothing(sklOdp.AplikacniStatus) Or
-                       IsNothing(sklOdp.OdpovedHlavicka.OdpovedInfo) Or
+                    If IsNothing(sklOdp.OdpovedHlavicka) OrElse
+                       IsNothing(sklOdp.AplikacniStatus) OrElse
+                       IsNothing(sklOdp.OdpovedHlavicka.OdpovedInfo) OrElse
                        IsNothing(sklOdp.OdpovedHlavicka.OdpovedInfo.Status) Then
 
                         Zapis_Chyby_do_Answer_TMP("Z ČSSZ nedošla žádná odpověď.", "Send_Np_VratDetailPodani")
@@ -737,10 +738,12 @@ Public Class ClassNpVratPodani
                                     ' values" are read from the echo in the response header, not
                                     ' from the request built here.
                                     pStr = RtbStr(pStr, "Kód služby", sklOdp.OdpovedHlavicka.KodSluzby.ToSql)
-                                    pStr = RtbStr(pStr, "Čas odeslání", sklOdp.OdpovedHlavicka.PozadavekInfo.Cas)
-                                    pStr = RtbStr(pStr, "Vstup.kanál(6=B2B)", sklOdp.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
-                                    pStr = RtbStr(pStr, "Výstup.kanál(6=B2B)", sklOdp.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
-                                    pStr = RtbStr(pStr, "Typ klienta(4=PZS)", sklOdp.OdpovedHlavicka.KlientInfo.TypKlienta)
+                                    If Not IsNothing(sklOdp.OdpovedHlavicka.PozadavekInfo) Then
+                                        pStr = RtbStr(pStr, "Čas odeslání", sklOdp.OdpovedHlavicka.PozadavekInfo.Cas)
+                                        pStr = RtbStr(pStr, "Vstup.kanál(6=B2B)", sklOdp.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
+                                        pStr = RtbStr(pStr, "Výstup.kanál(6=B2B)", sklOdp.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
+                                    End If
+                                    If Not IsNothing(sklOdp.OdpovedHlavicka.KlientInfo) Then pStr = RtbStr(pStr, "Typ klienta(4=PZS)", sklOdp.OdpovedHlavicka.KlientInfo.TypKlienta)
 
                                     pStr = pStr & "  ---------------------  ODESLANÉ HODNOTY (data):  ----------------------------" & ControlChars.NewLine
                                     pStr = RtbStr(pStr, "IdPodani", npVratPodani.IdPodani.ToSql)
@@ -788,6 +791,7 @@ Public Class ClassNpVratPodani
                                 pStr = pStr & "  ---------------------  VRÁCENÉ HODNOTY: (data)  ---------------------" & ControlChars.NewLine
                                 If Not IsNothing(ikodp.OdpovedData) Then
                                     With ikodp.OdpovedData
+                                        If Not IsNothing(.Item) Then
                                         With .Item
                                             pStr = RtbStr(pStr, "CisloRozhodnuti", .CisloRozhodnuti.ToSql)
 
@@ -799,6 +803,7 @@ Public Class ClassNpVratPodani
                                             End If
 
                                             pStr = RtbStr(pStr, "KodOssz", .KodOssz.ToSql)
+                                            If Not IsNothing(.LekarVystavil) Then
                                             With .LekarVystavil
                                                 pStr = RtbStr(pStr, "LekarVystavil NazevPzs", .NazevPzs.ToSql)
                                                 pStr = RtbStr(pStr, "LekarVystavil IcoPzs", .IcoPzs.ToSql)
@@ -806,12 +811,14 @@ Public Class ClassNpVratPodani
                                                 pStr = RtbStr(pStr, "LekarVystavil Icpe", .Icpe.ToSql)
                                                 pStr = RtbStr(pStr, "LekarVystavil JmenoLekare", .JmenoLekare.ToSql)
                                             End With
+                                            End If
                                             If .OpravnePodani = PriznakType.A Then
                                                 pStr = RtbStr(pStr, "Opravné podání", "ANO")
                                             ElseIf .OpravnePodani = PriznakType.N Then
                                                 pStr = RtbStr(pStr, "Opravné podání", "NE")
                                             End If
                                         End With
+                                        End If
                                         If .AktivniIcpe = PriznakType.A Then
                                             pStr = RtbStr(pStr, "AktivniIcpe", "ANO")
                                         ElseIf .AktivniIcpe = PriznakType.N Then
@@ -852,6 +859,8 @@ Public Class ClassNpVratPodani
         Catch ex As Exception
             Logger.Error(ex)
             Zapis_Chyby_do_Answer_TMP(ex.Message, "Send_Np_VratDetailPodani")
+        Finally
+            Zavri_Klienta(sklSl)
         End Try
 
     End Sub
@@ -903,18 +912,18 @@ Public Class ClassNpVratPodani
             Else
                 sklOdp = sklSl.IkreNpVratDetailPripadu(requestVratDetailPripad)
                 If IsNothing(sklOdp) Then
-                    Zapis_Chyby_do_Answer_TMP("Z ČSSZ nedošla žádná odpověď.", "Send_Np_VratDetailPodani")
+                    Zapis_Chyby_do_Answer_TMP("Z ČSSZ nedošla žádná odpověď.", "Send_Np_VratDetailPripadu")
                 Else
-                    If IsNothing(sklOdp.OdpovedHlavicka) Or
-                       IsNothing(sklOdp.AplikacniStatus) Or
-                       IsNothing(sklOdp.OdpovedHlavicka.OdpovedInfo) Or
+                    If IsNothing(sklOdp.OdpovedHlavicka) OrElse
+                       IsNothing(sklOdp.AplikacniStatus) OrElse
+                       IsNothing(sklOdp.OdpovedHlavicka.OdpovedInfo) OrElse
                        IsNothing(sklOdp.OdpovedHlavicka.OdpovedInfo.Status) Then
 
-                        Zapis_Chyby_do_Answer_TMP("Z ČSSZ nedošla žádná odpověď.", "Send_Np_VratDetailPodani")
+                        Zapis_Chyby_do_Answer_TMP("Z ČSSZ nedošla žádná odpověď.", "Send_Np_VratDetailPripadu")
 
                     Else
                         Using fw As New StreamWriter(GCestaTemp & "Answer.tmp", False, System.Text.Encoding.Default) 'nutno přepsat "w"
-                            Zapis_GcFileAnswerTmp("Send_Np_VratDetailPodani", Nothing, sklOdp, Nothing, fw)
+                            Zapis_GcFileAnswerTmp("Send_Np_VratDetailPripadu", Nothing, sklOdp, Nothing, fw)
 
                             fw.Close()
                         End Using
@@ -933,10 +942,12 @@ Public Class ClassNpVratPodani
                                     pStr = RtbStr(pStr, "Název ordinace", .NazOrd.ToSql)
                                     pStr = RtbStr(pStr, "IČO", .Ico.ToSql)
                                     pStr = RtbStr(pStr, "Kód služby", sklOdp.OdpovedHlavicka.KodSluzby.ToSql)
-                                    pStr = RtbStr(pStr, "Čas odeslání", sklOdp.OdpovedHlavicka.PozadavekInfo.Cas)
-                                    pStr = RtbStr(pStr, "Vstup.kanál(6=B2B)", sklOdp.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
-                                    pStr = RtbStr(pStr, "Výstup.kanál(6=B2B)", sklOdp.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
-                                    pStr = RtbStr(pStr, "Typ klienta(4=PZS)", sklOdp.OdpovedHlavicka.KlientInfo.TypKlienta)
+                                    If Not IsNothing(sklOdp.OdpovedHlavicka.PozadavekInfo) Then
+                                        pStr = RtbStr(pStr, "Čas odeslání", sklOdp.OdpovedHlavicka.PozadavekInfo.Cas)
+                                        pStr = RtbStr(pStr, "Vstup.kanál(6=B2B)", sklOdp.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
+                                        pStr = RtbStr(pStr, "Výstup.kanál(6=B2B)", sklOdp.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
+                                    End If
+                                    If Not IsNothing(sklOdp.OdpovedHlavicka.KlientInfo) Then pStr = RtbStr(pStr, "Typ klienta(4=PZS)", sklOdp.OdpovedHlavicka.KlientInfo.TypKlienta)
 
                                     pStr = pStr & "  ---------------------  ODESLANÉ HODNOTY (data):  ----------------------------" & ControlChars.NewLine
                                     pStr = RtbStr(pStr, "CisloRozhodnuti", npVratPodani.CisloRozhodnuti.ToSql)
@@ -984,9 +995,11 @@ Public Class ClassNpVratPodani
                                 pStr = pStr & "  ---------------------  VRÁCENÉ HODNOTY: (data)  ---------------------" & ControlChars.NewLine
                                 If Not IsNothing(ikodp.OdpovedData) Then
                                     With ikodp.OdpovedData
+                                        If Not IsNothing(.Item) Then
                                         With .Item
                                             pStr = RtbStr(pStr, "CisloRozhodnuti", .CisloRozhodnuti.ToSql)
                                             pStr = RtbStr(pStr, "KodOssz", .KodOssz.ToSql)
+                                            If Not IsNothing(.LekarVystavil) Then
                                             With .LekarVystavil
                                                 pStr = RtbStr(pStr, "LekarVystavil NazevPzs", .NazevPzs.ToSql)
                                                 pStr = RtbStr(pStr, "LekarVystavil IcoPzs", .IcoPzs.ToSql)
@@ -994,7 +1007,9 @@ Public Class ClassNpVratPodani
                                                 pStr = RtbStr(pStr, "LekarVystavil Icpe", .Icpe.ToSql)
                                                 pStr = RtbStr(pStr, "LekarVystavil JmenoLekare", .JmenoLekare.ToSql)
                                             End With
+                                            End If
                                         End With
+                                        End If
 
                                         If .AktivniIcpe = PriznakType.A Then
                                             pStr = RtbStr(pStr, "AktivniIcpe", "ANO")
@@ -1014,6 +1029,8 @@ Public Class ClassNpVratPodani
         Catch ex As Exception
             Logger.Error(ex)
             Zapis_Chyby_do_Answer_TMP(ex.Message, "Send_Np_VratDetailPripadu")
+        Finally
+            Zavri_Klienta(sklSl)
         End Try
     End Sub
 
@@ -1044,10 +1061,12 @@ Public Class ClassNpVratPodani
                     pStr = RtbStr(pStr, "Název ordinace", .NazOrd.ToSql)
                     pStr = RtbStr(pStr, "IČO", .Ico.ToSql)
                     pStr = RtbStr(pStr, "Kód služby", response.OdpovedHlavicka.KodSluzby.ToSql)
-                    pStr = RtbStr(pStr, "Čas odeslání", response.OdpovedHlavicka.PozadavekInfo.Cas)
-                    pStr = RtbStr(pStr, "Vstup.kanál(6=B2B)", response.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
-                    pStr = RtbStr(pStr, "Výstup.kanál(6=B2B)", response.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
-                    pStr = RtbStr(pStr, "Typ klienta(4=PZS)", response.OdpovedHlavicka.KlientInfo.TypKlienta)
+                    If Not IsNothing(response.OdpovedHlavicka.PozadavekInfo) Then
+                        pStr = RtbStr(pStr, "Čas odeslání", response.OdpovedHlavicka.PozadavekInfo.Cas)
+                        pStr = RtbStr(pStr, "Vstup.kanál(6=B2B)", response.OdpovedHlavicka.PozadavekInfo.VstupniKanalId)
+                        pStr = RtbStr(pStr, "Výstup.kanál(6=B2B)", response.OdpovedHlavicka.PozadavekInfo.PozadovanyVystupniKanalId)
+                    End If
+                    If Not IsNothing(response.OdpovedHlavicka.KlientInfo) Then pStr = RtbStr(pStr, "Typ klienta(4=PZS)", response.OdpovedHlavicka.KlientInfo.TypKlienta)
 
                     pStr = pStr & "  ---------------------  ODESLANÉ HODNOTY (data):  ----------------------------" & ControlChars.NewLine
                     pStr = RtbStr(pStr, "IdPodani", npVratPodani.IdPodani.ToSql)
@@ -1333,9 +1352,9 @@ Public Class ClassNpVratPodani
             Else
                 sklOdp = sklSl.IkreNpVratPodaniDleCislaRozhodnuti(requestPodleCislaRozhod)
 
-                If IsNothing(sklOdp.OdpovedHlavicka) Or
-                   IsNothing(sklOdp.AplikacniStatus) Or
-                   IsNothing(sklOdp.OdpovedHlavicka.OdpovedInfo) Or
+                If IsNothing(sklOdp.OdpovedHlavicka) OrElse
+                   IsNothing(sklOdp.AplikacniStatus) OrElse
+                   IsNothing(sklOdp.OdpovedHlavicka.OdpovedInfo) OrElse
                    IsNothing(sklOdp.OdpovedHlavicka.OdpovedInfo.Status) Then
 
                     Zapis_Chyby_do_Answer_TMP("Z ČSSZ nedošla žádná odpověď.", "Send_Np_VratPodaniDleCislaRozhodnuti")
@@ -1356,6 +1375,8 @@ Public Class ClassNpVratPodani
         Catch ex As Exception
             Logger.Error(ex)
             Zapis_Chyby_do_Answer_TMP(ex.Message, "Send_Np_VratPodaniDleCislaRozhodnuti")
+        Finally
+            Zavri_Klienta(sklSl)
         End Try
     End Sub
 
@@ -1467,9 +1488,9 @@ Public Class ClassNpVratPodani
             Else
                 sklOdp = sklSl.IkreNpVratPodaniDleIcpe(requestPodleIcpe)
 
-                If IsNothing(sklOdp.OdpovedHlavicka) Or
-                   IsNothing(sklOdp.AplikacniStatus) Or
-                   IsNothing(sklOdp.OdpovedHlavicka.OdpovedInfo) Or
+                If IsNothing(sklOdp.OdpovedHlavicka) OrElse
+                   IsNothing(sklOdp.AplikacniStatus) OrElse
+                   IsNothing(sklOdp.OdpovedHlavicka.OdpovedInfo) OrElse
                    IsNothing(sklOdp.OdpovedHlavicka.OdpovedInfo.Status) Then
 
                     Zapis_Chyby_do_Answer_TMP("Z ČSSZ nedošla žádná odpověď.", "Send_Np_VratPodaniDleIcpE")
@@ -1490,6 +1511,8 @@ Public Class ClassNpVratPodani
         Catch ex As Exception
             Logger.Error(ex)
             Zapis_Chyby_do_Answer_TMP(ex.Message, "Send_Np_VratPodaniDleIcpE")
+        Finally
+            Zavri_Klienta(sklSl)
         End Try
     End Sub
 
@@ -1596,9 +1619,9 @@ Public Class ClassNpVratPodani
                 Zapis_Chyby_do_Answer_TMP("Nepodařilo se správně naplnit data ve Fill_IkreNpVratPodaniDleRc", "Send_Np_VratPodaniDleRc")
             Else
                 sklOdp = sklSl.IkreNpVratPodaniDleRc(requestPodleRc)
-                If IsNothing(sklOdp.OdpovedHlavicka) Or
-                   IsNothing(sklOdp.AplikacniStatus) Or
-                   IsNothing(sklOdp.OdpovedHlavicka.OdpovedInfo) Or
+                If IsNothing(sklOdp.OdpovedHlavicka) OrElse
+                   IsNothing(sklOdp.AplikacniStatus) OrElse
+                   IsNothing(sklOdp.OdpovedHlavicka.OdpovedInfo) OrElse
                    IsNothing(sklOdp.OdpovedHlavicka.OdpovedInfo.Status) Then
 
                     Zapis_Chyby_do_Answer_TMP("Z ČSSZ nedošla žádná odpověď.", "Send_Np_VratPodaniDleRc")
@@ -1619,6 +1642,19 @@ Public Class ClassNpVratPodani
         Catch ex As Exception
             Logger.Error(ex)
             Zapis_Chyby_do_Answer_TMP(ex.Message, "Send_Np_VratPodaniDleRc")
+        Finally
+            Zavri_Klienta(sklSl)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Closes the service client, or aborts it when closing fails.
+    ''' </summary>
+    Private Shared Sub Zavri_Klienta(ByVal sklSl As IkreNpVratPodaniPortTypev1Client)
+        Try
+            sklSl.Close()
+        Catch ex As Exception
+            sklSl.Abort()
         End Try
     End Sub
 
@@ -1895,7 +1931,8 @@ Public Class ClassNpVratPodani
                 Return False
             End If
         Catch ex As Exception
-            ' Read errors return False without writing anything to Answer.tmp.
+            ' Read errors are recorded in Answer.tmp and return False.
+            Zapis_Chyby_do_Answer_TMP(ex.Message, "Nacteni_NpVratPodani")
             Return False
         End Try
     End Function
