@@ -113,9 +113,12 @@ Public Class ClassNpTiskDokl
                 }
 
                 ' Process.Start can return Nothing when the shell hands the file to an application
-                ' instance that is already running. The WaitForExit call then throws, and the
-                ' Catch below logs the exception and rethrows it.
+                ' instance that is already running. The job has then been sent, so the method
+                ' returns True without waiting.
                 Using myProcess As Process = System.Diagnostics.Process.Start(startInfo)
+                    If myProcess Is Nothing Then
+                        Return True
+                    End If
                     ' Waits at most 10000 ms, that is 10 seconds, for the print application to
                     ' finish. The wait blocks the calling thread, so the window that started
                     ' printing stays unresponsive for up to that long.
@@ -480,6 +483,7 @@ Public Class ClassNpTiskDokl
                     Dim frmPdfView As New Dpn.FormPdfView(GCestaTemp, pdfFileName, MyCInt(npPripravPodani.Param.TypViewer))
                     frmPdfView.FormInit()
                     frmPdfView.ShowDialog()
+                    frmPdfView.Dispose()
                 Else
                     ' vybraná inicializovaná tiskárna
                     Dim defPrinter As String = MyGetDefaultPrinter()
@@ -713,6 +717,7 @@ Public Class ClassNpTiskDokl
                     Dim frmPdfView As New Dpn.FormPdfView(GCestaTemp, pdfFileName, MyCInt(npPripravPodani.Param.TypViewer))
                     frmPdfView.FormInit()
                     frmPdfView.ShowDialog()
+                    frmPdfView.Dispose()
                 Else
                     ' vybraná inicializovaná tiskárna
                     Dim defPrinter As String = MyGetDefaultPrinter()
@@ -1155,6 +1160,7 @@ Public Class ClassNpTiskDokl
                     Dim frmPdfView As New Dpn.FormPdfView(GCestaTemp, pdfFileName, MyCInt(npPripravPodani.Param.TypViewer))
                     frmPdfView.FormInit()
                     frmPdfView.ShowDialog()
+                    frmPdfView.Dispose()
                 Else
                     ' vybraná inicializovaná tiskárna
                     Dim defPrinter As String = MyGetDefaultPrinter()
@@ -1556,6 +1562,7 @@ Public Class ClassNpTiskDokl
                     Dim frmPdfView As New Dpn.FormPdfView(GCestaTemp, pdfFileName, MyCInt(npPripravPodani.Param.TypViewer))
                     frmPdfView.FormInit()
                     frmPdfView.ShowDialog()
+                    frmPdfView.Dispose()
                 Else
                     ' vybraná inicializovaná tiskárna
                     Dim defPrinter As String = MyGetDefaultPrinter()
@@ -1788,6 +1795,7 @@ Public Class ClassNpTiskDokl
                     Dim frmPdfView As New Dpn.FormPdfView(GCestaTemp, pdfFileName, MyCInt(npPripravPodani.Param.TypViewer))
                     frmPdfView.FormInit()
                     frmPdfView.ShowDialog()
+                    frmPdfView.Dispose()
                 Else
                     ' vybraná inicializovaná tiskárna
                     Dim defPrinter As String = MyGetDefaultPrinter()
@@ -2001,6 +2009,7 @@ Public Class ClassNpTiskDokl
                     Dim frmPdfView As New Dpn.FormPdfView(GCestaTemp, pdfFileName, MyCInt(npPripravPodani.Param.TypViewer))
                     frmPdfView.FormInit()
                     frmPdfView.ShowDialog()
+                    frmPdfView.Dispose()
                 Else
                     ' vybraná inicializovaná tiskárna
                     Dim defPrinter As String = MyGetDefaultPrinter()
@@ -2247,6 +2256,7 @@ Public Class ClassNpTiskDokl
                     Dim frmPdfView As New Dpn.FormPdfView(GCestaTemp, pdfFileName, MyCInt(npPripravPodani.Param.TypViewer))
                     frmPdfView.FormInit()
                     frmPdfView.ShowDialog()
+                    frmPdfView.Dispose()
                 Else
                     ' vybraná inicializovaná tiskárna
                     Dim defPrinter As String = MyGetDefaultPrinter()
