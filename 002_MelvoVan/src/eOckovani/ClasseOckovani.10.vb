@@ -16,6 +16,7 @@ Partial Public Class ClasseOckovani
     ''' Zapis_Chyby_do_Answer_TMP and the sub simply returns, so no exception reaches the caller.
     ''' </summary>
     Private Shared Sub Send_NacistZaznamOckovani(ByRef nacistZaznamOckovaniVstup As TypNacistZaznamOckovaniVstup, ByRef pristupoveUdaje As ClassDekl.TypPristupoveUdaje)
+        Dim klient As CUZOService.CuzoWebServiceSoapClient = Nothing
         Try
             ' *** vytvoření struktury pro odeslání *** 
             Dim nacisteniDokladuDotaz As CUZOService.nacteni_dokladu_dotaz_type = Fill_NacteniOckovaniDotaz(nacistZaznamOckovaniVstup, pristupoveUdaje)
@@ -33,7 +34,7 @@ Partial Public Class ClasseOckovani
                 ClassFce.Zapis_Chyby_do_Answer_TMP("Nebyl vybrán žádný kvalifikovaný certifikát, zrušení dokladu nemohlo být provedeno.", "Send_NacistZaznamOckovani")
                 Exit Sub
             End If
-            Dim klient As CUZOService.CuzoWebServiceSoapClient = New CUZOService.CuzoWebServiceSoapClient
+            klient = New CUZOService.CuzoWebServiceSoapClient
             Dim sUserId As String = pristupoveUdaje.IdLekar
             Dim sPassword As String = pristupoveUdaje.Heslo
             ' WCF throws if no certificate (or more than one) matches SuklSn in CurrentUser\My.
@@ -118,7 +119,7 @@ Partial Public Class ClasseOckovani
                             ' data.
                             dataOdeslani = ClassFce.RtbStr(dataOdeslani, "Množství specified", ClassFce.MyStr(.MnozstviSpecified, True))
                             dataOdeslani = ClassFce.RtbStr(dataOdeslani, "MJ", ClassFce.MyStr(.MJ, True))
-                            For Each davka As CUZOService.ockovani_davka_doklad_type In .Davka
+                            For Each davka As CUZOService.ockovani_davka_doklad_type In If(.Davka, New CUZOService.ockovani_davka_doklad_type() {})
                                 ' Single entries in the dose array can be Nothing; those entries
                                 ' are skipped.
                                 If Not IsNothing(davka) Then
@@ -272,6 +273,14 @@ Partial Public Class ClasseOckovani
             ' The full exception goes to the log, while Answer.tmp gets only its message.
             Logger.Error(ex)
             ClassFce.Zapis_Chyby_do_Answer_TMP(ex.Message, "Send_NacistZaznamOckovani")
+        Finally
+            If Not IsNothing(klient) Then
+                Try
+                    klient.Close()
+                Catch
+                    klient.Abort()
+                End Try
+            End If
         End Try
     End Sub
 #End Region
