@@ -247,6 +247,7 @@ Namespace eOckovani
 
             Catch ex As Exception
 
+                GFormCekej_Close()
                 Logger.Error(ex)
                 Zapis_Chyby_do_Answer_TMP(ex.Message, "Zobraz_VypisProvedenehoOckovani")
 
