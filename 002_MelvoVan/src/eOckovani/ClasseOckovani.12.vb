@@ -25,6 +25,7 @@ Namespace eOckovani
         ''' </summary>
         Private Shared Sub Send_NacistVypisProvedenehoOckovani(ByRef nacistVypisProvedenehoOckovaniVstup As TypNacistVypisProvedenehoOckovaniVstup,
             ByRef pacient As TypPacientEOckovani, ByRef pristupoveUdaje As TypPristupoveUdaje)
+            Dim cuzoClient As CUZOService.CuzoWebServiceSoapClient = Nothing
             Try
                 Dim p As Integer
                 Dim k As Integer
@@ -45,7 +46,7 @@ Namespace eOckovani
                     Exit Sub
                 End If
 
-                Dim cuzoClient As New CUZOService.CuzoWebServiceSoapClient()
+                cuzoClient = New CUZOService.CuzoWebServiceSoapClient()
                 Dim sUser As String = pristupoveUdaje.IdLekar
                 Dim sPassw As String = pristupoveUdaje.Heslo
                 ' WCF's SetCertificate searches CurrentUser\My and throws when no match is found.
@@ -401,6 +402,18 @@ Namespace eOckovani
                 Logger.Error(ex)
                 Zapis_Chyby_do_Answer_TMP(ex.Message, "Send_NacistVypisProvedenehoOckovani")
                 Exit Sub
+            Finally
+                If cuzoClient IsNot Nothing Then
+                    Try
+                        If cuzoClient.State = CommunicationState.Faulted Then
+                            cuzoClient.Abort()
+                        Else
+                            cuzoClient.Close()
+                        End If
+                    Catch
+                        cuzoClient.Abort()
+                    End Try
+                End If
             End Try
         End Sub
 
