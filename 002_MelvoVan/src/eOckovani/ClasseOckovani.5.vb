@@ -55,7 +55,11 @@ Partial Public Class ClasseOckovani
             Dim ulozeniDokladuOdpoved As New ulozeni_dokladu_odpoved_type
             ' Transport and SOAP faults raised by this call go to the Catch at the end and are
             ' written to Answer.tmp.
-            ulozeniDokladuOdpoved = Client.ZalozitZaznamOckovani(zalozitZaznamOckovani)
+            Try
+                ulozeniDokladuOdpoved = Client.ZalozitZaznamOckovani(zalozitZaznamOckovani)
+            Finally
+                ZavritKlienta(Client)
+            End Try
             If IsNothing(ulozeniDokladuOdpoved) Then
                 Zapis_Chyby_do_Answer_TMP("SÚKL nevrátil žádnou odpověd (" & NameOf(ulozeniDokladuOdpoved) & " Is Nothing) .", "Send_ZalozitZaznamOckovani") : Exit Sub
             End If
@@ -85,9 +89,13 @@ Partial Public Class ClasseOckovani
                 End Using
             Else
                 ' The local database insert runs before Answer.tmp is written. If the insert
-                ' throws, the Catch reports that error and the caller never sees NOERRORS,
-                ' although the registry has already accepted the record.
-                InsertZaznamOckovaniMdb(zalozitZaznamOckovaniVstup, pacient, pristupoveUdaje, zalozitZaznamOckovani, ulozeniDokladuOdpoved)
+                ' throws, the error is only logged, so the caller still sees NOERRORS and the
+                ' id of the record the registry has already accepted.
+                Try
+                    InsertZaznamOckovaniMdb(zalozitZaznamOckovaniVstup, pacient, pristupoveUdaje, zalozitZaznamOckovani, ulozeniDokladuOdpoved)
+                Catch exMdb As Exception
+                    Logger.Error(exMdb)
+                End Try
 
                 'No Chyba 
                 Using StreamWriterX = New StreamWriter(GCestaTemp & "Answer.tmp", False, Encoding.Default)
