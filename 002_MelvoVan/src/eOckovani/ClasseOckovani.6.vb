@@ -210,6 +210,7 @@ Namespace eOckovani
         Public Shared Function Send_ZrusitZaznamOckovani(ByRef zrusitZaznamOckovaniVstup As TypZrusitZaznamOckovaniVstup,
                                                          ByRef pristupoveUdaje As TypPristupoveUdaje) As Boolean
             Dim okBackColor As Boolean = True
+            Dim cuzowsh As CUZOService.CuzoWebServiceSoapClient = Nothing
 
             Try
                 ' Any step that fails writes its own error to Answer.tmp and returns False. The
@@ -228,7 +229,7 @@ Namespace eOckovani
                     Return False
                 End If
 
-                Dim cuzowsh As New CUZOService.CuzoWebServiceSoapClient
+                cuzowsh = New CUZOService.CuzoWebServiceSoapClient
                 Dim idUser As String = pristupoveUdaje.IdLekar
                 Dim Heslo As String = pristupoveUdaje.Heslo
                 cuzowsh.ClientCredentials.ClientCertificate.SetCertificate(StoreLocation.CurrentUser, StoreName.My, X509FindType.FindBySerialNumber, pristupoveUdaje.SuklSn)
@@ -356,6 +357,18 @@ Namespace eOckovani
                 Logger.Error(ex)
                 Zapis_Chyby_do_Answer_TMP(ex.Message, NameOf(Send_ZrusitZaznamOckovani))
                 Return False
+            Finally
+                If cuzowsh IsNot Nothing Then
+                    If cuzowsh.State = CommunicationState.Faulted Then
+                        cuzowsh.Abort()
+                    Else
+                        Try
+                            cuzowsh.Close()
+                        Catch
+                            cuzowsh.Abort()
+                        End Try
+                    End If
+                End If
             End Try
 
         End Function
