@@ -451,8 +451,8 @@ Partial Public Class ClasseOckovani
                 ' delete below replaces the first file.
                 Dim soubor = "Zaznam_ockovani_" & RemoveDiacritics(MyStr(pacient.Pri, True).ToUpperInvariant) & "_" & RemoveDiacritics(MyStr(pacient.Jme, True).ToUpperInvariant) & "_" & DateTime.Now.ToString("yyyyMMddHHmmss") & ".pdf"
 
-                ' The PDF is written and opened only when File_Kill returns True. The answer file
-                ' below is written either way. The same upper-cased path is used for the delete,
+                ' The PDF is written and opened only when File_Kill returns True; otherwise the
+                ' error goes to Answer.tmp. The same upper-cased path is used for the delete,
                 ' the write and the open.
                 If File_Kill(GCestaDoku & soubor.ToUpperInvariant) Then
                     ' Doklad holds the raw PDF bytes returned by the service. They are written
@@ -461,6 +461,9 @@ Partial Public Class ClasseOckovani
                     ' Process.Start on a file path opens it with the program associated with .pdf
                     ' on this machine.
                     System.Diagnostics.Process.Start(GCestaDoku & soubor.ToUpperInvariant)
+                Else
+                    Zapis_Chyby_do_Answer_TMP("Nepodařilo se odstranit starý soubor:  '" & soubor.ToUpperInvariant & "' !", "Send_StahnoutZaznamOckovani")
+                    Return
                 End If
 
                 ' The answer file starts with NOERRORS, followed by the document ID taken from the
