@@ -23,6 +23,7 @@ Namespace eOckovani
         ''' answer file and returns, so nothing after a failed check runs.
         ''' </summary>
         Private Shared Sub Send_StahnoutDavkyOckovani(ByRef stahnoutDavkyOckovaniVstup As TypStahnoutDavkyOckovaniVstup, ByRef pristupoveUdaje As TypPristupoveUdaje)
+            Dim klient As CUZOService.CuzoWebServiceSoapClient = Nothing
             Try
                 Dim stahnoutDavkyOckovaniDotaz As CUZOService.davka_dokladu_dotaz_type = Fill_StahnoutDavkyOckovaniDotaz(stahnoutDavkyOckovaniVstup, pristupoveUdaje)
 
@@ -37,7 +38,7 @@ Namespace eOckovani
                     Exit Sub
                 End If
 
-                Dim klient As New CUZOService.CuzoWebServiceSoapClient
+                klient = New CUZOService.CuzoWebServiceSoapClient
 
                 Dim uzivatel = pristupoveUdaje.IdLekar
                 Dim heslo = pristupoveUdaje.Heslo
@@ -66,14 +67,17 @@ Namespace eOckovani
                     ' separate files. Two downloads within the same second share one name, and the
                     ' older file is deleted first.
                     Dim jmeno_souboru As String = "Davky_ockovani_" & Date.Now.ToString("yyyyMMddHHmmss") & ".pdf"
-                    ' The PDF is written and opened only when File_Kill reports success. The
-                    ' upper-cased name is used for the delete, the write and the open alike, so
-                    ' all three refer to the same file.
+                    ' The PDF is written and opened only when File_Kill reports success, else the
+                    ' error goes to Answer.tmp. The upper-cased name is used for the delete, the
+                    ' write and the open alike, so all three refer to the same file.
                     If File_Kill(GCestaDoku & jmeno_souboru.ToUpperInvariant) Then
                         System.IO.File.WriteAllBytes(GCestaDoku & jmeno_souboru.ToUpperInvariant, .Doklad)
                         ' Opens the saved PDF with the application Windows associates with that
                         ' extension.
                         System.Diagnostics.Process.Start(GCestaDoku & jmeno_souboru.ToUpperInvariant)
+                    Else
+                        Zapis_Chyby_do_Answer_TMP("Nepodařilo se odstranit starý soubor:  '" & jmeno_souboru.ToUpperInvariant & "' !", "Send_StahnoutDavkyOckovani")
+                        Exit Sub
                     End If
                 End With
 
@@ -137,6 +141,14 @@ Namespace eOckovani
                 ' with its message.
                 Logger.Error(ex)
                 Zapis_Chyby_do_Answer_TMP(ex.Message, "Send_StahnoutDavkyOckovani")
+            Finally
+                If klient IsNot Nothing Then
+                    Try
+                        If klient.State = CommunicationState.Faulted Then klient.Abort() Else klient.Close()
+                    Catch
+                        klient.Abort()
+                    End Try
+                End If
             End Try
         End Sub
 
