@@ -56,7 +56,19 @@ Partial Public Class ClasseOckovani
             cuzoSoapClient.Endpoint.Behaviors.Add(New HackBehavior(cUser, cPsw, False, ""))
 
             Dim stazeni_souboru_odpoved_type As New stazeni_souboru_odpoved_type
-            stazeni_souboru_odpoved_type = cuzoSoapClient.StahnoutVypisProvedenehoOckovani(vypisZaznamuOckovaniVstup)
+            Try
+                stazeni_souboru_odpoved_type = cuzoSoapClient.StahnoutVypisProvedenehoOckovani(vypisZaznamuOckovaniVstup)
+            Finally
+                If cuzoSoapClient.State = CommunicationState.Faulted Then
+                    cuzoSoapClient.Abort()
+                Else
+                    Try
+                        cuzoSoapClient.Close()
+                    Catch
+                        cuzoSoapClient.Abort()
+                    End Try
+                End If
+            End Try
             ' The service may return no response object, or a response without the PDF bytes. Both
             ' cases are reported as errors before any file is touched.
             If IsNothing(stazeni_souboru_odpoved_type) Then
@@ -77,8 +89,8 @@ Partial Public Class ClasseOckovani
                 ' get the same name, so the second replaces the first.
                 Dim cSouborVystup As String = "Vypis_ockovani_" & RemoveDiacritics(MyStr(pacient.Pri, True).ToUpperInvariant) & "_" & RemoveDiacritics(MyStr(pacient.Jme, True).ToUpperInvariant) & "_" & Date.Now.ToString("yyyyMMddHHmmss") & ".pdf"
                 ' The PDF is written and opened only when the old file of that name could be
-                ' removed. If removal fails, nothing is saved or shown, but Answer.tmp below still
-                ' receives NOERRORS.
+                ' removed. If removal fails, nothing is saved or shown, and the error goes to
+                ' Answer.tmp.
                 If File_Kill(GCestaDoku & cSouborVystup.ToUpperInvariant) Then
                     System.IO.File.WriteAllBytes(GCestaDoku & cSouborVystup.ToUpperInvariant, .Doklad)
 
@@ -86,6 +98,9 @@ Partial Public Class ClasseOckovani
                     ' Opening a path with Process.Start uses the shell, so the PDF appears in
                     ' whatever program is registered for .pdf.
                     Dim proc As Process = Process.Start(HlaFile)
+                Else
+                    Zapis_Chyby_do_Answer_TMP("Nepodařilo se odstranit starý soubor:  '" & cSouborVystup.ToUpperInvariant & "' !", "Send_StahnoutVypisProvedenehoOckovani")
+                    Exit Sub
                 End If
 
                 ' Append is False, so NOERRORS replaces the whole answer file rather than adding
