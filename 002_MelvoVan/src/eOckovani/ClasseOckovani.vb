@@ -115,13 +115,14 @@ Namespace eOckovani
             End Try
         End Function
         Private Shared Sub Send_PripravitZaznamOckovani(ByRef pripravitZaznamOckovaniVstup As TypPripravitZaznamOckovaniVstup, ByRef pacient As ClassDekl.TypPacientEOckovani, ByRef pristupoveUdaje As ClassDekl.TypPristupoveUdaje)
+            Dim cuzoWebServiceSoapClient As CuzoWebServiceSoapClient = Nothing
             Try
                 Dim pripravaOckovaniDotaz As priprava_ockovani_dotaz_type = Fill_PripravaOckovaniDotaz(pripravitZaznamOckovaniVstup, pacient, pristupoveUdaje)
                 If IsNothing(pripravaOckovaniDotaz) Then Zapis_Chyby_do_Answer_TMP("Chybné naplnění Fill_PripravaOckovaniDotaz, příprava očkování nemohla být odeslána.", "Send_PripravitZaznamOckovani") : Exit Sub
 
                 Dim cert2 As X509Certificate2 = FindCertificateBySerialNumber(pristupoveUdaje.CertSn)
                 If IsNothing(cert2) Then Zapis_Chyby_do_Answer_TMP("Nebyl vybrán žádný kvalifikovaný certifikát, očkování nemohlo být odesláno.", "Send_PripravitZaznamOckovani") : Exit Sub
-                Dim cuzoWebServiceSoapClient As New CuzoWebServiceSoapClient
+                cuzoWebServiceSoapClient = New CuzoWebServiceSoapClient
                 Dim userName As String = pristupoveUdaje.IdLekar
                 Dim password As String = pristupoveUdaje.Heslo
                 cuzoWebServiceSoapClient.ClientCredentials.ClientCertificate.SetCertificate(StoreLocation.CurrentUser, StoreName.My, X509FindType.FindBySerialNumber, pristupoveUdaje.SuklSn)
@@ -285,6 +286,16 @@ Namespace eOckovani
             Catch ex As Exception
                 Logger.Error(ex)
                 Zapis_Chyby_do_Answer_TMP(ex.Message, "Send_PripravitZaznamOckovani")
+            Finally
+                ZavritKlienta(cuzoWebServiceSoapClient)
+            End Try
+        End Sub
+        Private Shared Sub ZavritKlienta(ByVal klient As CuzoWebServiceSoapClient)
+            If klient Is Nothing Then Return
+            Try
+                If klient.State = CommunicationState.Faulted Then klient.Abort() Else klient.Close()
+            Catch ex As Exception
+                klient.Abort()
             End Try
         End Sub
         Private Shared Function Generace_PripravitZaznamOckovaniVstup_Tmp() As Boolean
