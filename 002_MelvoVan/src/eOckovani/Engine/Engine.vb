@@ -131,6 +131,7 @@ Public Class Engine
         Dim x509Store As New System.Security.Cryptography.X509Certificates.X509Store(System.Security.Cryptography.X509Certificates.StoreName.My, System.Security.Cryptography.X509Certificates.StoreLocation.CurrentUser)
         ' OpenExistingOnly throws if the store is missing instead of creating it.
         x509Store.Open(System.Security.Cryptography.X509Certificates.OpenFlags.OpenExistingOnly)
+        Try
         Dim certs As System.Security.Cryptography.X509Certificates.X509Certificate2Collection = x509Store.Certificates
         ' validOnly False keeps certificates that fail chain validation; only NotAfter is checked
         ' below.
@@ -155,6 +156,9 @@ Public Class Engine
             Next
         End If
         Throw New CertificateNotFoundException
+        Finally
+            x509Store.Close()
+        End Try
     End Sub
 
     ''' <summary>
