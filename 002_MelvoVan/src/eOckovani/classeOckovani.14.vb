@@ -326,6 +326,7 @@ Partial Public Class ClasseOckovani
     ''' </summary>
     Private Shared Function Get_Test_EOCKO_Result(ByVal inSCertifikatem As Boolean) As String
         Dim vTestEOckovani As TypTestEOckovani
+        Dim client As CuzoWebServiceSoapClient = Nothing
         Try
             If Directory_Exists(GCestaTemp) = False Then
                 Zapis_Chyby_do_Answer_TMP("Neexistuje adresář " & GCestaTemp & " !", "Get_Test_EOCKO_Result")
@@ -368,7 +369,7 @@ Partial Public Class ClasseOckovani
                 If reader.Peek >= 0 Then vTestEOckovani.SwKlienta = reader.ReadLine()
             End Using
 
-            Dim client As CuzoWebServiceSoapClient = New CuzoWebServiceSoapClient()
+            client = New CuzoWebServiceSoapClient()
             ' The client certificate is looked up by serial number in the current user's personal
             ' store, so the SÚKL certificate must be installed for the Windows account that runs
             ' this.
@@ -452,6 +453,18 @@ Partial Public Class ClasseOckovani
             Logger.Error(ex)
             Zapis_Chyby_do_Answer_TMP(ex.Message, "Get_Test_EOCKO_Result")
             Return Nothing
+        Finally
+            If client IsNot Nothing Then
+                If client.State = CommunicationState.Faulted Then
+                    client.Abort()
+                Else
+                    Try
+                        client.Close()
+                    Catch
+                        client.Abort()
+                    End Try
+                End If
+            End If
         End Try
     End Function
 
