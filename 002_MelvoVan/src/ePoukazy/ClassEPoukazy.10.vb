@@ -275,6 +275,7 @@ Namespace ePoukazy
         ''' </summary>
         Private Shared Function Get_Test_EPOUK_Result(inSCertifikatem As Boolean) As String
             Dim TestU As TypTestEPoukaz : TestU = New TypTestEPoukaz
+            Dim zepService As CuepWebServiceSoapClient = Nothing
             Try
 
                 If Not ClassFce.Directory_Exists(ClassDekl.GCestaTemp) Then
@@ -320,7 +321,6 @@ Namespace ePoukazy
                     If sr.Peek() >= 0 Then TestU.SwKlienta = sr.ReadLine()
                 End Using
 
-                Dim zepService As CuepWebServiceSoapClient
                 zepService = New CuepWebServiceSoapClient
 
                 ' The client certificate is taken from the current user's personal store by the
@@ -418,6 +418,8 @@ Namespace ePoukazy
                 Logger.Error(ex)
                 ClassFce.Zapis_Chyby_do_Answer_TMP(ex.Message, "Get_Test_EPOUK_Result")
                 Return Nothing
+            Finally
+                ZavritKlienta(zepService)
             End Try
         End Function
 
