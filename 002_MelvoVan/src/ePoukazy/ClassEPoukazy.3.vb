@@ -28,6 +28,7 @@ Namespace ePoukazy
         ''' AnoPdf is "1", it also downloads the printed voucher.
         ''' </summary>
         Private Shared Sub Zalozit_Poukaz(ByRef ePoukaz As TypZalozitPoukaz, Optional test As Boolean = False)
+            Dim u As CuepWebServiceSoapClient = Nothing
             Try
                 Dim Req As zalozeni_predpisu_epo_dotaz_type = Fill_ZalozitPoukazDotaz(ePoukaz)
                 ' When the request cannot be built, the method returns here without writing
@@ -43,7 +44,7 @@ Namespace ePoukazy
                     Exit Sub
                 End If
                 '
-                Dim u As New CuepWebServiceSoapClient
+                u = New CuepWebServiceSoapClient
                 Dim XmlCredUsername As String = ""
                 Dim XmlCredPassword As String = ""
                 XmlCredUsername = ePoukaz.Doklad.Predepisujici.Uzivatel
@@ -347,6 +348,8 @@ Namespace ePoukazy
                 ' includes exceptions raised after the service has already accepted the voucher.
                 Logger.Error(ex)
                 Zapis_Chyby_do_Answer_TMP(ex.Message, "Zalozit_Predpis")
+            Finally
+                ZavritKlienta(u)
             End Try
         End Sub
 
@@ -357,6 +360,7 @@ Namespace ePoukazy
         ''' </summary>
         Private Shared Sub Stahnout_Vydeje(Optional test As Boolean = False)
             Dim ePoukaz As New TypZalozitPoukaz
+            Dim u As CuepWebServiceSoapClient = Nothing
             Try
                 ePoukaz.QCertSn = "QUALIFIED-CERT-SERIAL"
                 ePoukaz.QCertSubj = "Ing. Jan Novák"
@@ -412,7 +416,7 @@ Namespace ePoukazy
                     Exit Sub
                 End If
                 '
-                Dim u As New CuepWebServiceSoapClient
+                u = New CuepWebServiceSoapClient
                 Dim XmlCredUsername As String = ""
                 Dim XmlCredPassword As String = ""
                 XmlCredUsername = ePoukaz.Doklad.Predepisujici.Uzivatel
@@ -449,6 +453,21 @@ Namespace ePoukazy
             Catch ex As Exception
                 Logger.Error(ex)
                 Zapis_Chyby_do_Answer_TMP(ex.Message, "Stahnout_Vydeje")
+            Finally
+                ZavritKlienta(u)
+            End Try
+        End Sub
+
+        Private Shared Sub ZavritKlienta(klient As CuepWebServiceSoapClient)
+            If IsNothing(klient) Then Exit Sub
+            Try
+                If klient.State = CommunicationState.Faulted Then
+                    klient.Abort()
+                Else
+                    klient.Close()
+                End If
+            Catch
+                klient.Abort()
             End Try
         End Sub
 
