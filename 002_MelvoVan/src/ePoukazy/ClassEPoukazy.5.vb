@@ -223,8 +223,9 @@ Partial Public Class ClassEPoukazy
 
         Catch ex As Exception
             ' Unlike the other methods, this one shows errors in a message box as well as logging
-            ' them, and does not write them to Answer.tmp.
+            ' them and writing them to Answer.tmp.
             Logger.Error(ex)
+            Zapis_Chyby_do_Answer_TMP(ex.Message, "Zapis_ZalozitPoukaz_do_TMP")
             MsgBox(ex.Message)
             Zapis_ZalozitPoukaz_do_TMP = False
         End Try
