@@ -61,7 +61,13 @@ Partial Public Class ClassEPoukazy
             service.Endpoint.Behaviors.Add(New Common.HackBehavior(UserName, PassWord, False, ""))
 
             Dim answer As New CUEPService.zruseni_dokladu_odpoved_type
-            answer = service.ZrusitPoukaz(dotaz)
+            Try
+                answer = service.ZrusitPoukaz(dotaz)
+                service.Close()
+            Catch
+                service.Abort()
+                Throw
+            End Try
 
             ' With HlaAll set, what was sent and received is shown before Answer.tmp is written.
             ' The answer file is only written after the display call returns.
@@ -241,7 +247,13 @@ Partial Public Class ClassEPoukazy
             service.Endpoint.Behaviors.Add(New Common.HackBehavior(UserName, PassWord, False, ""))
 
             Dim answer As New CUEPService.nacteni_predpisu_epo_odpoved_type
-            answer = service.NacistPoukaz(dotaz)
+            Try
+                answer = service.NacistPoukaz(dotaz)
+                service.Close()
+            Catch
+                service.Abort()
+                Throw
+            End Try
 
             ' With HlaAll set, what was sent and received is shown before Answer.tmp is written.
             ' The answer file is only written after the display call returns.
