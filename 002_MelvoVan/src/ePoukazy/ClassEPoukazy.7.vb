@@ -77,6 +77,7 @@ Partial Public Class ClassEPoukazy
     End Sub
 
     Private Shared Sub Zmenit_Stav_Poukazu(ByRef poukazDotaz As TypPoukazDotaz)
+        Dim Proxy As CUEPService.CuepWebServiceSoapClient = Nothing
 
         Try
 
@@ -121,7 +122,7 @@ Partial Public Class ClassEPoukazy
             }
 
             ' Volat proxy server
-            Dim Proxy As New CUEPService.CuepWebServiceSoapClient
+            Proxy = New CUEPService.CuepWebServiceSoapClient
 
             Dim username, password As String
 
@@ -141,6 +142,7 @@ Partial Public Class ClassEPoukazy
 
             Dim Odpoved As New CUEPService.ulozeni_dokladu_odpoved_type
             Odpoved = Proxy.ZmenitStavPoukazu(zmenaStavuPoukazuDotaz)
+            Proxy.Close()
 
             If GlobalParams.HlaAll = True Then
                 Dim Message As String = "  ---------------------  ODESLÁNO:  ----------------------------" + vbCrLf
@@ -235,6 +237,7 @@ Partial Public Class ClassEPoukazy
             End Using
 
         Catch ex As Exception
+            If Proxy IsNot Nothing Then Proxy.Abort()
             Logger.Error(ex)
             ClassFce.Zapis_Chyby_do_Answer_TMP(ex.Message, "Zmenit_Stav_Poukazu")
         End Try
