@@ -17,6 +17,7 @@ Partial Public Class ClassEPoukazy
     ''' GlobalParams.HlaAll is set, it first shows a dump of the request and the reply.
     ''' </summary>
     Private Shared Sub Nacist_Poukaz(ByRef poukazDotaz As TypPoukazDotaz)
+        Dim cuepRef As CUEPService.CuepWebServiceSoapClient = Nothing
         Try
             ' A new GUID is made for each request, so every call is a separate message. The "o"
             ' format gives a round-trip ISO 8601 time with the local UTC offset, because Now is
@@ -30,7 +31,7 @@ Partial Public Class ClassEPoukazy
             }
             ' A new client is created for each load, so the credentials, certificate and behavior
             ' set below apply only to this request.
-            Dim cuepRef = New CUEPService.CuepWebServiceSoapClient()
+            cuepRef = New CUEPService.CuepWebServiceSoapClient()
 
             Dim uzivatel = ""
             Dim heslo = ""
@@ -579,6 +580,8 @@ Partial Public Class ClassEPoukazy
             ' Zapis_Chyby_do_Answer_TMP writes, after the error has been logged.
             Logger.Error(ex)
             Zapis_Chyby_do_Answer_TMP(ex.Message, "Nacist_Poukaz")
+        Finally
+            ZavritKlienta(cuepRef)
         End Try
     End Sub
 
