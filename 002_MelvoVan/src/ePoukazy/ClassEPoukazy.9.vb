@@ -72,6 +72,7 @@ Partial Public Class ClassEPoukazy
     End Sub
 
     Private Shared Sub Zalozit_Vydej(ByRef poukazDotaz As TypZalozitVydej)
+        Dim myService As CuepWebServiceSoapClient = Nothing
 
 
         Try
@@ -118,7 +119,7 @@ Partial Public Class ClassEPoukazy
                 Exit Sub
             End If
 
-            Dim myService As New CuepWebServiceSoapClient
+            myService = New CuepWebServiceSoapClient
             Dim UserString As String = ""
             Dim PassString As String = ""
             UserString = poukazDotaz.UserName
@@ -208,6 +209,8 @@ Partial Public Class ClassEPoukazy
         Catch ex As Exception
             Logger.Error(ex)
             Zapis_Chyby_do_Answer_TMP(ex.Message, "Zalozit_Vydej")
+        Finally
+            ZavritKlienta(myService)
         End Try
 
     End Sub
@@ -329,6 +332,7 @@ Partial Public Class ClassEPoukazy
 
 
     Private Shared Sub Stahnout_Pruvodku(ByRef poukazDotaz As TypPoukazDotaz)
+        Dim myService As CuepWebServiceSoapClient = Nothing
 
 
         Try
@@ -356,7 +360,7 @@ Partial Public Class ClassEPoukazy
                 End With
             End With
             'A mám přednastaveno, teď dám volání webu
-            Dim myService As New CuepWebServiceSoapClient
+            myService = New CuepWebServiceSoapClient
             Dim UserString As String = ""
             Dim PassString As String = ""
             UserString = poukazDotaz.Uzivatel
@@ -420,6 +424,8 @@ Partial Public Class ClassEPoukazy
         Catch ex As Exception
             Logger.Error(ex)
             Zapis_Chyby_do_Answer_TMP(ex.Message, "Stahnout_Pruvodku")
+        Finally
+            ZavritKlienta(myService)
         End Try
     End Sub
 
