@@ -75,6 +75,8 @@ Partial Public Class ClassERecepty
             Logger.Error(ex)
             ClassFce.Zapis_Chyby_do_Answer_TMP(ex.Message, "doSelectCertificate")
             Return Nothing
+        Finally
+            store.Close()
         End Try
     End Function
 
