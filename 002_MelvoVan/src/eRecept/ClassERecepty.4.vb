@@ -278,8 +278,9 @@ Partial Public Class ClassERecepty
                             End If
                         End If
                         ' Reads ModryPruh as entered, because it is normalised to "0"/"1" only
-                        ' further below. Only the exact value "1" makes Kraj required here.
-                        If _lokeRecept.Doklad.ModryPruh = "1" Then
+                        ' further below. Any non-empty value other than "0", which later becomes
+                        ' "1", makes Kraj required here.
+                        If Je_Text(_lokeRecept.Doklad.ModryPruh) And _lokeRecept.Doklad.ModryPruh <> "0" Then
                             If Not Je_Text(.Kraj) Then
                                 Chyba = "Předepisujete-li recept s modrým pruhem, je nutno zadat kraj předepisujícího lékaře !"
                                 Return False
@@ -391,10 +392,10 @@ Partial Public Class ClassERecepty
                             Else
                                 .Nezamenovat = "1"
                             End If
-                            ' The value is checked to be numeric first and then cut to 7
-                            ' characters. For example, "123456789" becomes "1234567".
+                            ' The value must be numeric and at most 7 characters. For example,
+                            ' "123456789" is rejected.
                             If Je_Text(.ZadankaZp) Then
-                                If Not IsNumeric(.ZadankaZp) Then
+                                If Not IsNumeric(.ZadankaZp) Or Len(.ZadankaZp) > 7 Then
                                     Chyba = "Chybné číslo žádanky " & MyStr(I + 1) & ".léku (max 7 číslic bez mezery) !"
                                     Return False
                                 End If
