@@ -66,6 +66,7 @@ Partial Public Class ClassERecepty
                     .Odbornost = ""
                     .Kraj = ""
                     .Heslo = ""
+                    .Podpis = ""
                 End With
                 With .Doporucujici
                     .Prijmeni = ""
