@@ -110,13 +110,19 @@ Partial Public Class ClassERecepty
             ' AppPing and AppPingZEP both return zprava_bez_odpoved_type, so one result variable
             ' serves both branches.
             Dim tVysledekBezOdp_Bez_zepreferencovani As zprava_bez_odpoved_type
-            If inSCertifikatem Then
-                tPozadBezOdp_Se_zepreferencovanim.Zprava = Hlavička_požadavku
-                tVysledekBezOdp_Bez_zepreferencovani = srvc.AppPingZEP(tPozadBezOdp_Se_zepreferencovanim)
-            Else
-                tPozadBezOdp_Bez_zepreferencovani.Zprava = Hlavička_požadavku
-                tVysledekBezOdp_Bez_zepreferencovani = srvc.AppPing(tPozadBezOdp_Bez_zepreferencovani)
-            End If
+            Try
+                If inSCertifikatem Then
+                    tPozadBezOdp_Se_zepreferencovanim.Zprava = Hlavička_požadavku
+                    tVysledekBezOdp_Bez_zepreferencovani = srvc.AppPingZEP(tPozadBezOdp_Se_zepreferencovanim)
+                Else
+                    tPozadBezOdp_Bez_zepreferencovani.Zprava = Hlavička_požadavku
+                    tVysledekBezOdp_Bez_zepreferencovani = srvc.AppPing(tPozadBezOdp_Bez_zepreferencovani)
+                End If
+                srvc.Close()
+            Catch
+                srvc.Abort()
+                Throw
+            End Try
 
 
             ' The dump is built and shown only when HlaAll is set. The returned value is the same
