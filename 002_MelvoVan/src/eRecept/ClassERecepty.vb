@@ -429,7 +429,7 @@ Partial Public Class ClassERecepty
                                     ' The component count comes from the prescription as a whole,
                                     ' so each compounded drug is read with the same PocSlozekIplp.
                                     If ClassFce.MyCInt(_lokeRecept.PocSlozekIplp) > 0 Then
-                                        ReDim vysl.Doklad.PLP(pocetZlk).IPLP.Slozka(ClassFce.MyCInt(_lokeRecept.PocSlozekIplp))
+                                        ReDim vysl.Doklad.PLP(pocetZlk).IPLP.Slozka(ClassFce.MyCInt(_lokeRecept.PocSlozekIplp) - 1)
                                         For pocetSlozek = 0 To ClassFce.MyCInt(_lokeRecept.PocSlozekIplp) - 1
                                             vysl.Doklad.PLP(pocetZlk).IPLP.Slozka(pocetSlozek) = New slozka_iplp_predpis_type()
                                             With .Slozka(pocetSlozek)
