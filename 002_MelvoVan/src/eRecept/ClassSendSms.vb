@@ -380,10 +380,10 @@ Public Class ClassSendSms
 
                 Dim req As HttpWebRequest = DirectCast(WebRequest.Create(myFullUrl), HttpWebRequest)
                 'It is needed to create System.Net.HttpWebResponse object that will retrieve the response to the HTTP request that is sent to your web server.
-                Dim res As HttpWebResponse = DirectCast(req.GetResponse(), HttpWebResponse)
+                Using res As HttpWebResponse = DirectCast(req.GetResponse(), HttpWebResponse)
                 'Retrieving is done by calling GetResponseStream method:
 
-                Dim reader = New StreamReader(res.GetResponseStream())
+                Using reader = New StreamReader(res.GetResponseStream())
 
                 Dim contents = reader.ReadToEnd()
                 ' The file is overwritten on every call. After the prevention loop only the last
@@ -397,6 +397,8 @@ Public Class ClassSendSms
                 End If
                 res.Close()
                 Return True
+                End Using
+                End Using
 
             Catch ex As WebException
                 ' Both exception branches keep the message in OutErrStr and return False, so
