@@ -69,6 +69,10 @@ Public Class FormSelCert
      ByVal pwszTitle As String, ByVal pwszDisplayString As String, ByVal dwDontUseColumn As Integer, ByVal dwFlags As Integer, ByVal pvReserved As IntPtr) _
      As IntPtr
     End Function
+
+    <DllImport("crypt32.dll", SetLastError:=True)> _
+     Private Shared Function CertFreeCertificateContext(ByVal pCertContext As IntPtr) As Boolean
+    End Function
 #End Region
     Private Shared Function DoSelectCertificate() As X509Certificate2
         Dim store As New X509Store
@@ -93,6 +97,9 @@ Public Class FormSelCert
             Logger.Error(ex)
             MsgBox(ex.Message)
             Return Nothing
+        Finally
+            store.Close()
+            If ptr <> IntPtr.Zero Then CertFreeCertificateContext(ptr)
         End Try
     End Function
 
@@ -249,12 +256,13 @@ Public Class FormSelCert
                 End Try
             End If
 
+            Dim x509Store As X509Store = Nothing
             Try
                 Dim myCertSnList As String() = Nothing
                 Dim myCollectionCount As Integer = 0
                 Dim linCount As Integer = 0
                 Dim setAllQCertsYes As Boolean = False
-                Dim x509Store As X509Store = New X509Store(StoreName.My, StoreLocation.CurrentUser)
+                x509Store = New X509Store(StoreName.My, StoreLocation.CurrentUser)
                 ' OpenExistingOnly throws if the user's My store does not exist; the error form
                 ' below reports it.
                 x509Store.Open(OpenFlags.OpenExistingOnly)
@@ -330,7 +338,7 @@ Public Class FormSelCert
                                     For Each crt In collection
                                         ' Applies issuer and expiry tests like those for SelCrt
                                         ' directly to the store, ignoring the file's serials.
-                                        If InStr(crt.IssuerName.Name.ToUpper, _issuerNameTest, CompareMethod.Binary) > 0 And
+                                        If InStr(crt.IssuerName.Name.ToUpper, _issuerNameTest.ToUpperInvariant, CompareMethod.Binary) > 0 And
                                             InStr(crt.IssuerName.Name.ToUpper, UCase("intermediate"), CompareMethod.Binary) <= 0 And
                                             InStr(crt.IssuerName.Name.ToUpper, UCase("COMMERCIAL"), CompareMethod.Binary) <= 0 Then
                                             If crt.NotAfter < Now() Then Continue For
@@ -367,6 +375,8 @@ Public Class FormSelCert
                 Logger.Error(ex)
                 ClassFce.ErrFrm("Chyba při výběru certifikátu - nový způsob.", ex.Message, "Volejte firmu Contoso Systems, s.r.o., tel: 555 010 101,  555 010 102,  555 010 103", "výběr cerifikátu", "Z&pět", True)
                 Return False
+            Finally
+                If x509Store IsNot Nothing Then x509Store.Close()
             End Try
 
         Catch ex As Exception
