@@ -94,9 +94,9 @@ Module Mod2_Fce
             If IsDBNull(InVar) Then
                 Return 0
             Else
-                ' CShort limits the result to -32768..32767; larger values throw and are returned
+                ' CInt limits the result to the Integer range; larger values throw and are returned
                 ' as 0, and fractions round to the nearest even number, so 2.5 gives 2.
-                Return CShort(InVar)
+                Return CInt(InVar)
             End If
         Catch ex As Exception
             Return 0
