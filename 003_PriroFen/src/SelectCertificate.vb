@@ -150,6 +150,8 @@ Public Class SelectCertificate
         Catch ex As Exception
             MsgBox(ex.Message)
             Return Nothing
+        Finally
+            certStore.Close()
         End Try
 
         ' *************** tady končí selectce certifikátu ******************
