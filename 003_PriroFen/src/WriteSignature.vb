@@ -44,13 +44,14 @@ Public Class WriteSignature
             Exit Sub
         End If
 
+        Dim vN As Short             '* Používá se pro FileOpen
+
 
         Try
 
             ''''''''''''''''''''''''''''''''''''''''''''''''
             '' načtení souboru vybraného certifikátu S/N
             '''''''''''''''''''''''''''''''''''''''''''''''''
-            Dim vN As Short             '* Používá se pro FileOpen
             vN = FreeFile()
             FileOpen(vN, "" & gCestaTemp & "EP_SerNum.sn", OpenMode.Input)
             gStr_EP_SerNum = LineInput(vN) '-
@@ -154,6 +155,7 @@ Public Class WriteSignature
 
             ' gHlaAll controls whether messages are shown. A partial EP_Xml.xml is removed in
             ' either case.
+            If vN <> 0 Then FileClose(vN)
             If gHlaAll = True Then MsgBox(ex.Message)
             If File_Exists(gCestaTemp & "EP_Xml.xml") = True Then File_Delete(gCestaTemp & "EP_Xml.xml")
 
@@ -309,6 +311,7 @@ Public Class WriteSignature
             xmlDoc.DocumentElement.AppendChild(xmlDoc.ImportNode(xmlDigitalSignature, True))
 
 
+            xmlDoc.PreserveWhitespace = True
             xmlDoc.Save("" & gCestaTemp & "Source.Xml")
 
             'váže dohromady načtení XML (Source) a načtení signature !!!!!
