@@ -65,7 +65,13 @@ Partial Public Class ClassERecepty
             '----------------------------------------------------------------------------------
             Dim lOdpoved As New ulozeni_dokladu_odpoved_type
             '----------------------------------------------------------------------------------
-            lOdpoved = lUsluga.ZalozitPredpis(lDotaz)
+            Try
+                lOdpoved = lUsluga.ZalozitPredpis(lDotaz)
+                lUsluga.Close()
+            Catch
+                lUsluga.Abort()
+                Throw
+            End Try
             ' Odmítnutý recept přijde bez dokladu, důvody nese seznam Chyba.
             If IsNothing(lOdpoved.Doklad) Then
                 Call Common.ClassFce.Zapis_Chyby_do_Answer_TMP(String.Join(vbCrLf, If(lOdpoved.Chyba, {}).Select(Function(c) c.Kod & ": " & c.Popis)), "Zalozit_Predpis")
