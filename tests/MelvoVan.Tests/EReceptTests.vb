@@ -73,6 +73,24 @@ Public Class EReceptTests
         Assert.Contains(Services.Sms.Zpravy, Function(z) z(0) = "777000111" AndAlso z(1).Contains(a(2)))
     End Sub
 
+    ''' <summary>The check refuses, and nothing is sent: a blue stripe given other than as "1" without
+    ''' the prescriber's region, a request form number of more than 7 digits (lines "index=value").</summary>
+    <Theory>
+    <InlineData("Předepisujete-li recept s modrým pruhem, je nutno zadat kraj předepisujícího lékaře !", "78=2", "46=")>
+    <InlineData("Chybné číslo žádanky 1.léku (max 7 číslic bez mezery) !", "72=12345678")>
+    Public Sub Send_Zalozit_Predpis_odmitne_chybny_vstup(ByVal chyba As String, ParamArray radky As String())
+        Dim app As New AppRun()
+        Dim vstup = ERecept(app)
+        For Each r In radky
+            vstup(CInt(r.Split("="c)(0))) = r.Split("="c)(1)
+        Next
+        app.Pis_Tmp("eRecept.tmp", vstup)
+        Dim pocet = Services.Cuer.Predpisy.Count
+        app.Run("ZVB6", "Send_Zalozit_Predpis")
+        Assert.Equal({"Kontrola_Naplneni_eReceptu", chyba}, app.Answer())
+        Assert.Equal(pocet, Services.Cuer.Predpisy.Count)
+    End Sub
+
     <Fact>
     Public Sub Test_ERCP_podepsany_ping()
         Dim app As New AppRun()
