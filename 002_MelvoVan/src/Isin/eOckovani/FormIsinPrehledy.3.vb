@@ -272,6 +272,7 @@ Partial Class FormIsinPrehledy
 			If GlobalParams.HlaAll = True Then MsgBox(ex.Message, MsgBoxStyle.Critical, "Nacist_Moje_Ockovani")
 		Finally
 			' This runs on every path, including each early Exit Sub and the exception path.
+			ClassFce.GFormCekej_Close()
 			Button_Enabled()
 		End Try
 
@@ -399,6 +400,7 @@ Partial Class FormIsinPrehledy
 			ClassFce.GFormCekej_Close()
 			If GlobalParams.HlaAll = True Then MsgBox(ex.Message, MsgBoxStyle.Critical, "Nacist_Pacienty_Na_Ockovacim_Seznamu")
 		Finally
+			ClassFce.GFormCekej_Close()
 			Button_Enabled()
 		End Try
 
