@@ -114,6 +114,7 @@ Partial Public Class FormIsinPrehledy
             ClassFce.GFormCekej_Close()
             If GlobalParams.HlaAll = True Then MsgBox(ex.Message, MsgBoxStyle.Critical, "Nacist_Moje_Pacienty_Ockovani_Covid19")
         Finally
+            ClassFce.GFormCekej_Close()
             Button_Enabled()
         End Try
 
