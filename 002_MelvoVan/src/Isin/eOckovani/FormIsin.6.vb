@@ -246,7 +246,7 @@ Namespace Isin.eOckovani
                 ClassFce.MyStr(Txt_IdPacIsin.Text))
                 frm.FormInit()
                 frm.ShowDialog()
-                frm = Nothing
+                frm.Dispose()
             Catch ex As Exception
                 Logger.Error(ex)
 
