@@ -299,6 +299,21 @@ Public Class IsinTests
     End Sub
 
     <Fact>
+    Public Sub Prehledy_vezmou_ulozene_datum_a_ukazi_datum_hlaseni_izolace()
+        ClassDekl.GSet.DatNarDo = "31.12.2030"
+        CType(Services.Isin.Data("covidTesty")("1000000001")("seznamIzolaci"), JArray).Add(
+            New JObject From {{"khs", "KHS Praha"}, {"datumHlaseni", "2021-03-04T00:00:00"}, {"jmeno", "Jan"}, {"prijmeni", "Novák"}})
+        Dim f As New FormIsinPrehledy("Novák", "Jan", "123456789", "001", "1000000001")
+        f.FormInit()
+        f.Show()
+        Assert.Equal(New Date(2030, 12, 31), Ovladac(Of DateTimePicker)(f, "DtpDatNarDo").Value.Date)
+
+        Ovladac(Of RadioButton)(f, "RadSeznamIzolaci").Checked = True
+        Klik(f, "ButPrehledCovidTestu")
+        Assert.Matches("Datum hlášení:\s*04\.03\.2021", _okna.Single())
+    End Sub
+
+    <Fact>
     Public Sub Lekove_zadanky_najdou_pacienta_bez_Id()
         ClassIsin.Lekove_Zadanky(Novak, Lekar)
         Application.DoEvents()
