@@ -1,4 +1,4 @@
-Imports System.Reflection
+﻿Imports System.Reflection
 Imports System.Text
 Imports System.Windows.Forms
 Imports System.Data.OleDb
@@ -19,6 +19,7 @@ Public Class IsinTests
     Private ReadOnly _okna As New List(Of String)
     Private WithEvents _casovac As New Timer With {.Interval = 150}
     Private _zavritTaky As Type
+    Private _videno As Form
 
     Private Shared ReadOnly Lekar As New ClassIsin.TypLekar With {.Nrzp = "123456789", .Pcz = "001", .Jme = "Petr", .Pri = "Lekar"}
     Private Shared ReadOnly Novak As New ClassIsin.TypPacientIsin With {.Rc = "8001011234", .Dna = "01.01.1980", .Jme = "Jan", .Pri = "Novák", .ZemeObcanstviKod = "CZ"}
@@ -93,7 +94,8 @@ Public Class IsinTests
                 Dim dgv = Ovladac(Of DataGridView)(f, "Dgv")
                 text = String.Join("|", dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(";", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.FormattedValue))))
             ElseIf _zavritTaky IsNot Nothing AndAlso TypeOf f Is Form AndAlso f.GetType() Is _zavritTaky AndAlso f.Visible Then
-                text = ""
+                ' Closed a tick after it is first seen, once its Shown handler has finished.
+                If _videno Is f Then text = "" Else _videno = f
             End If
             If text IsNot Nothing Then
                 _okna.Add(f.Text & ": " & text)

@@ -58,7 +58,7 @@ Public Class TiskTests
         File.Copy(app.Soubor("Temp/doklad.htm"), app.Soubor("Temp/PrehledVelky2.htm"))
         Using p = app.Start("Tisk_Html_Souboru")
             Try
-                Using x = Process.Start(New ProcessStartInfo("xdotool", "search --sync --name ""Tisk HTML"" key --window %1 Escape") With {.UseShellExecute = False})
+                Using x = Process.Start(New ProcessStartInfo("xdotool", "search --sync --name ""Tisk HTML"" sleep 2 key --window %1 Escape") With {.UseShellExecute = False})
                     If Not x.WaitForExit(60000) Then x.Kill() : Assert.Fail("The viewer window did not open.")
                 End Using
                 Assert.True(p.WaitForExit(60000))
