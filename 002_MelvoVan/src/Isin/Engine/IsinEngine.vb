@@ -64,7 +64,7 @@ Namespace Isin.Engine
 					Exit Sub
 				End If
 				response.Data = New T
-				Dim re = TryCast(TryCast(response.Data, IResponseErrors), IResponseErrors)
+				Dim re = TryCast(response.Data, IResponseErrors)
 				If Not IsNothing(re) Then
 					If response.Content.StartsWith("{""errors"":[") Then
 						re = JsonConvert.DeserializeObject(Of ResponseErrors)(response.Content)
