@@ -149,30 +149,30 @@ Namespace Isin.Engine
 
 			Dim cert = New X509Store(StoreName.My, StoreLocation.CurrentUser)
 			Try
-			cert.Open(OpenFlags.OpenExistingOnly)
-			Dim certcol = cert.Certificates
-			' validOnly is False, so expired or untrusted matches are returned too. The loop takes
-			' the first one whose NotAfter is later than local now.
-			Dim found = certcol.Find(X509FindType.FindBySerialNumber, CertificateSerialNumber, False)
-			If found.Count = 0 Then
+				cert.Open(OpenFlags.OpenExistingOnly)
+				Dim certcol = cert.Certificates
+				' validOnly is False, so expired or untrusted matches are returned too. The loop takes
+				' the first one whose NotAfter is later than local now.
+				Dim found = certcol.Find(X509FindType.FindBySerialNumber, CertificateSerialNumber, False)
+				If found.Count = 0 Then
+					Throw New CertificateNotFoundException
+				End If
+				If found.Count >= 1 Then
+					For Each c As X509Certificate2 In found
+						If c.NotAfter > Date.Now Then
+							client.ClientCertificates = New X509CertificateCollection()
+							client.ClientCertificates.Add(c)
+
+							' A WebProxy with no address sends requests directly instead of through
+							' the system default proxy.
+							client.Proxy = New System.Net.WebProxy()
+							Exit Sub
+						End If
+					Next
+				End If
+
+				' Reached when every match has expired.
 				Throw New CertificateNotFoundException
-			End If
-			If found.Count >= 1 Then
-				For Each c As X509Certificate2 In found
-					If c.NotAfter > Date.Now Then
-						client.ClientCertificates = New X509CertificateCollection()
-						client.ClientCertificates.Add(c)
-
-						' A WebProxy with no address sends requests directly instead of through
-						' the system default proxy.
-						client.Proxy = New System.Net.WebProxy()
-						Exit Sub
-					End If
-				Next
-			End If
-
-			' Reached when every match has expired.
-			Throw New CertificateNotFoundException
 			Finally
 				cert.Close()
 			End Try
