@@ -132,30 +132,30 @@ Public Class Engine
         ' OpenExistingOnly throws if the store is missing instead of creating it.
         x509Store.Open(System.Security.Cryptography.X509Certificates.OpenFlags.OpenExistingOnly)
         Try
-        Dim certs As System.Security.Cryptography.X509Certificates.X509Certificate2Collection = x509Store.Certificates
-        ' validOnly False keeps certificates that fail chain validation; only NotAfter is checked
-        ' below.
-        Dim foundCerts As System.Security.Cryptography.X509Certificates.X509Certificate2Collection =
-                certs.Find(System.Security.Cryptography.X509Certificates.X509FindType.FindBySerialNumber, CertificateSerialNumber,
-                           False)
-        If foundCerts.Count() = 0 Then
+            Dim certs As System.Security.Cryptography.X509Certificates.X509Certificate2Collection = x509Store.Certificates
+            ' validOnly False keeps certificates that fail chain validation; only NotAfter is checked
+            ' below.
+            Dim foundCerts As System.Security.Cryptography.X509Certificates.X509Certificate2Collection =
+                    certs.Find(System.Security.Cryptography.X509Certificates.X509FindType.FindBySerialNumber, CertificateSerialNumber,
+                               False)
+            If foundCerts.Count() = 0 Then
+                Throw New CertificateNotFoundException
+            End If
+            If (foundCerts.Count() >= 1) Then
+                ' The first unexpired match in store order is used. If every match has expired,
+                ' CertificateNotFoundException follows.
+                For Each cert As System.Security.Cryptography.X509Certificates.X509Certificate2 In foundCerts
+                    If cert.NotAfter > DateTime.Now Then
+                        client.ClientCertificates = New System.Security.Cryptography.X509Certificates.X509CertificateCollection()
+                        client.ClientCertificates.Add(cert)
+                        ' An empty WebProxy has no address, so certificate calls bypass the system
+                        ' proxy.
+                        client.Proxy = New WebProxy
+                        Return
+                    End If
+                Next
+            End If
             Throw New CertificateNotFoundException
-        End If
-        If (foundCerts.Count() >= 1) Then
-            ' The first unexpired match in store order is used. If every match has expired,
-            ' CertificateNotFoundException follows.
-            For Each cert As System.Security.Cryptography.X509Certificates.X509Certificate2 In foundCerts
-                If cert.NotAfter > DateTime.Now Then
-                    client.ClientCertificates = New System.Security.Cryptography.X509Certificates.X509CertificateCollection()
-                    client.ClientCertificates.Add(cert)
-                    ' An empty WebProxy has no address, so certificate calls bypass the system
-                    ' proxy.
-                    client.Proxy = New WebProxy
-                    Return
-                End If
-            Next
-        End If
-        Throw New CertificateNotFoundException
         Finally
             x509Store.Close()
         End Try
