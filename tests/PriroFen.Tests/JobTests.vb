@@ -110,27 +110,13 @@ Public Class JobTests
             Dim sx As New SignedXml(doc)
             sx.LoadXml(CType(doc.GetElementsByTagName("Signature", SignedXml.XmlDsigNamespaceUrl)(0), XmlElement))
             Assert.True(sx.CheckSignature(lekar, True))
-            Assert.False(File.Exists(app.Soubor("Temp\Source.Xml")))
-        Finally
-            Certifikaty.Odstran(lekar)
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub Wrtsgn_Podpis_Plati_I_Pri_Zachovani_Mezer()
-        Dim lekar = Certifikaty.Pridej("PriroFen dekurs")
-        Try
-            Dim app As New PfRun()
-            File.WriteAllLines(app.Soubor("Temp\EP_SerNum.sn"), {lekar.SerialNumber, "PriroFen dekurs"})
-            File.WriteAllLines(app.Soubor("Temp\EP_Cfg.cfg"), {"ID1", "MUDr. Test", "Ordinace", "001", "PK1", "12345678", "12345679"})
-            File.WriteAllText(app.Soubor("Temp\EP_Dekurs.txt"), "Kontrola tlaku.", Encoding.GetEncoding(1250))
-            Assert.Equal(0, app.Run("WRTSGN"))
             ' A verifier that keeps whitespace sees the file exactly as it was signed.
-            Dim doc As New XmlDocument With {.PreserveWhitespace = True}
+            doc = New XmlDocument With {.PreserveWhitespace = True}
             doc.Load(app.Soubor("Temp\EP_Xml.xml"))
-            Dim sx As New SignedXml(doc)
+            sx = New SignedXml(doc)
             sx.LoadXml(CType(doc.GetElementsByTagName("Signature", SignedXml.XmlDsigNamespaceUrl)(0), XmlElement))
             Assert.True(sx.CheckSignature(lekar, True))
+            Assert.False(File.Exists(app.Soubor("Temp\Source.Xml")))
         Finally
             Certifikaty.Odstran(lekar)
         End Try
