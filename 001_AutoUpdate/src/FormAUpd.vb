@@ -689,6 +689,8 @@ Public Class FormAUpd
                 End If
                 If Not _gBylRestart Then
                     ClassFce.File_Kill(_gCestaDataUpd + _medicalExe)
+                    ' The new program was not installed: its version is not marked, so the update is offered again.
+                    If _keStazeniPrg And _downLoadPrgOk Then ClassFce.File_Kill(_gCestaDataUpd + _fileMedicalWebUpd)
                 End If
                 Me.Cursor = Cursors.Default
                 Me.Close()

@@ -86,6 +86,29 @@ Public Class UpdateTests
         Assert.False(File.Exists(App.Soubor("MelvoVan.exe")))
     End Sub
 
+    <Fact>
+    Public Sub Program_Bez_Beziciho_Hlavniho_Programu_Datum_Nezapise()
+        Priprav_Web()
+        ' The manifest keeps only the program, which the web folder holds with its setup.
+        Dim manifest = Path.Combine(Web, "_update_file/data/update/AutoUpdateDoctorWeb.xml")
+        Dim ser As New XmlSerializer(GetType(AutoUpdate.XmlAutoUpdate))
+        Dim obsah As AutoUpdate.XmlAutoUpdate
+        Using sr As New StreamReader(manifest)
+            obsah = CType(ser.Deserialize(sr), AutoUpdate.XmlAutoUpdate)
+        End Using
+        obsah.soubor = {obsah.soubor(0)}
+        Using sw As New StreamWriter(manifest, False, Text.Encoding.UTF8)
+            ser.Serialize(sw, obsah)
+        End Using
+        File.WriteAllText(Path.Combine(Web, "_update_file/Doctor.exe"), "nova verze")
+        File.WriteAllText(Path.Combine(Web, "_update_file/Setup_DoctorAUpd.exe"), "instalace")
+        Assert.Equal(0, App.Run(Argument(Povoleny, "ANOEXE", "NECISE")))
+        Assert.Equal("instalace", File.ReadAllText(App.Soubor("Setup_DoctorAUpd.exe")))
+        ' No Doctor process runs: the program is not installed, so its version is not marked.
+        Assert.False(File.Exists(App.Soubor("Doctor.exe")))
+        Assert.False(File.Exists(App.Soubor("Data\Update\DoctorWeb.upd")))
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Services.UpdateServer.Zastav()
     End Sub
