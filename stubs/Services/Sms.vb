@@ -4,7 +4,7 @@ Imports System.Security.Cryptography
 ' calls: plain HTTP GET on 127.0.0.1, port Ports.Sms, path /smsconnect/http.php. It checks the
 ' login and auth = MD5 of the account's password, time and salt (UTF-8, uppercase hex, as the caller
 ' makes it), takes action=send_sms with number and message, records the message and answers XML:
-' result/err 0 and a new sms_id; a refused call gets HTTP 403 or 400 and err with its reason.
+' result/err 0 and a new sms_id; a refused call gets HTTP 200 too, with err and its reason.
 Public Class Sms
     Private Shared _listener As HttpListener
     Private Shared _cislo As Integer
@@ -41,13 +41,10 @@ Public Class Sms
             xml = Chyba(4, "Neznámá adresa.")
         ElseIf q("login") Is Nothing OrElse Not Ucty.TryGetValue(q("login"), heslo) OrElse q("time") Is Nothing OrElse q("salt") Is Nothing OrElse
                q("auth") <> Otisk(heslo & q("time") & q("salt")) Then
-            ctx.Response.StatusCode = 403
             xml = Chyba(1, "Neplatné přihlášení (login, auth).")
         ElseIf q("action") <> "send_sms" Then
-            ctx.Response.StatusCode = 400
             xml = Chyba(3, "Neznámá akce: " & q("action"))
         ElseIf String.IsNullOrWhiteSpace(q("number")) OrElse String.IsNullOrWhiteSpace(q("message")) Then
-            ctx.Response.StatusCode = 400
             xml = Chyba(2, "Schází číslo nebo text zprávy.")
         Else
             Zpravy.Enqueue({q("number"), q("message")})

@@ -133,7 +133,7 @@ Public Class EReceptTests
         app.Run("ZVB6", "SendSms_from_TMP")
         Dim a = app.Answer()
         Assert.Equal("SendSms_from_TMP", a(0))
-        Assert.Contains("403", a(1))
+        Assert.Equal("SMS brána vrátila chybu 1", a(1))
         Assert.Single(Services.Sms.Zpravy)
     End Sub
 

@@ -395,6 +395,13 @@ Public Class ClassSendSms
                     res.Close()
                     Return False
                 End If
+                ' The gateway also refuses with HTTP 200: an err other than 0 in the answer says the
+                ' message was not sent.
+                Dim errKod As String = System.Xml.Linq.XElement.Parse(contents).Element("err")?.Value
+                If errKod <> "0" Then
+                    .OutErrStr = "SMS brána vrátila chybu " & errKod
+                    Return False
+                End If
                 res.Close()
                 Return True
                 End Using
