@@ -186,6 +186,11 @@ Public Class EOckovaniTests
         Assert.Equal({"NOERRORS"}, _app.Answer())
         Assert.Equal({"TT2405C", "eM2919"}, Dotaz("Cise/Ciselniky.mdb", "SELECT SARZE FROM EO_SARZE ORDER BY KODSUKL").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
         Assert.Equal(1, Kartoteka("SELECT PARAM_ID FROM PARAM WHERE S128_01='PC-ORDINACE' AND DAT01 IS NOT NULL").Rows.Count)
+
+        ' Nothing listens there: the failed call comes back as no result, not as an empty list.
+        _app.Nastav("SUKL_PREHLEDY_URL", "http://127.0.0.1:18102/")
+        _app.Run("ZVB6", "eOckovani_Sarze")
+        Assert.Equal({"Get_eOckovani_Sarze", "SÚKL nevrátil žádný výsledek (response IsNothing)."}, _app.Answer())
     End Sub
 
     <Fact>

@@ -62,9 +62,14 @@ Public Class Engine
 
     Private Shared Sub HandleGetResult(Of T As {New, IResponseError})(response As IRestResponse(Of T))
 
-        ' An empty or unparsable body still yields a new T, so callers get an object. An error is
+        ' A failed call or an error status without the error body gives Nothing. Otherwise an
+        ' empty or unparsable body still yields a new T, so callers get an object. An error is
         ' attached only when the body starts exactly with {"errors":[ and has no leading
         ' whitespace.
+        If Not response.IsSuccessful AndAlso Not If(response.Content, "").StartsWith("{""errors"":[") Then
+            response.Data = Nothing
+            Exit Sub
+        End If
         If response.Data Is Nothing Then
             response.Data = New T
             Dim rerror As IResponseError =
