@@ -2140,9 +2140,8 @@ Public Class eRecept
 
                 ' The type is trimmed here, but Kontrola_Naplneni_eReceptu later requires exactly
                 ' "0" or "1". The layout of the medicine block is therefore chosen before the type
-                ' is validated. This line only ever sets gJeHotovy to True, and Fill_Xml branches
-                ' on that flag rather than on TypRCP_.
-                If Trim(Lok_eRecept.TypRCP_) = "0" Then gJeHotovy = True
+                ' is validated. Fill_Xml branches on gJeHotovy rather than on TypRCP_.
+                gJeHotovy = Trim(Lok_eRecept.TypRCP_) = "0"
 
                 If gJeHotovy Then
                     For iP = 0 To 1
